@@ -1,0 +1,984 @@
+using Protection;
+using StringEncryption;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Globalization;
+using System.Reflection;
+using System.Resources;
+using System.Runtime.CompilerServices;
+
+namespace Barcode
+{
+	/// <summary>
+	///   Eine stark typisierte Ressourcenklasse zum Suchen von lokalisierten Zeichenfolgen usw.
+	/// </summary>
+	[DebuggerNonUserCode]
+	[GeneratedCode("System.Resources.Tools.StronglyTypedResourceBuilder", "16.0.0.0")]
+	internal class Resource_DEU
+	{
+		private static ResourceManager resourceMan;
+
+		private static CultureInfo resourceCulture;
+
+		/// <summary>
+		///   Gibt die zwischengespeicherte ResourceManager-Instanz zurück, die von dieser Klasse verwendet wird.
+		/// </summary>
+		[EditorBrowsable(EditorBrowsableState.Advanced)]
+		internal static ResourceManager ResourceManager
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				if (resourceMan == null)
+				{
+					resourceMan = new ResourceManager("Barcode.Resource_DEU", typeof(Resource_DEU).Assembly);
+				}
+				return resourceMan;
+			}
+		}
+
+		/// <summary>
+		///   Überschreibt die CurrentUICulture-Eigenschaft des aktuellen Threads für alle
+		///   Ressourcenzuordnungen, die diese stark typisierte Ressourcenklasse verwenden.
+		/// </summary>
+		[EditorBrowsable(EditorBrowsableState.Advanced)]
+		internal static CultureInfo Culture
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return resourceCulture;
+			}
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			set
+			{
+				resourceCulture = value;
+			}
+		}
+
+		internal static string String00001
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(10920), resourceCulture);
+			}
+		}
+
+		internal static string String00002
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3582), resourceCulture);
+			}
+		}
+
+		internal static string String00003
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3608), resourceCulture);
+			}
+		}
+
+		internal static string String00004
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3634), resourceCulture);
+			}
+		}
+
+		internal static string String00005
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3660), resourceCulture);
+			}
+		}
+
+		internal static string String00006
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3686), resourceCulture);
+			}
+		}
+
+		internal static string String00007
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3712), resourceCulture);
+			}
+		}
+
+		internal static string String00008
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3738), resourceCulture);
+			}
+		}
+
+		internal static string String00009
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3764), resourceCulture);
+			}
+		}
+
+		internal static string String00010
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3790), resourceCulture);
+			}
+		}
+
+		internal static string String00011
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3816), resourceCulture);
+			}
+		}
+
+		internal static string String00012
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3842), resourceCulture);
+			}
+		}
+
+		internal static string String00013
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3868), resourceCulture);
+			}
+		}
+
+		internal static string String00014
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(10946), resourceCulture);
+			}
+		}
+
+		internal static string String00015
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(10972), resourceCulture);
+			}
+		}
+
+		internal static string String00016
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(10998), resourceCulture);
+			}
+		}
+
+		internal static string String00017
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11024), resourceCulture);
+			}
+		}
+
+		internal static string String00018
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11050), resourceCulture);
+			}
+		}
+
+		internal static string String00019
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11076), resourceCulture);
+			}
+		}
+
+		internal static string String00020
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11102), resourceCulture);
+			}
+		}
+
+		internal static string String00021
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11128), resourceCulture);
+			}
+		}
+
+		internal static string String00022
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11154), resourceCulture);
+			}
+		}
+
+		internal static string String00023
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11180), resourceCulture);
+			}
+		}
+
+		internal static string String00024
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11206), resourceCulture);
+			}
+		}
+
+		internal static string String00025
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11232), resourceCulture);
+			}
+		}
+
+		internal static string String00026
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11258), resourceCulture);
+			}
+		}
+
+		internal static string String00027
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11284), resourceCulture);
+			}
+		}
+
+		internal static string String00028
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11310), resourceCulture);
+			}
+		}
+
+		internal static string String00029
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11336), resourceCulture);
+			}
+		}
+
+		internal static string String00030
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11362), resourceCulture);
+			}
+		}
+
+		internal static string String00031
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11388), resourceCulture);
+			}
+		}
+
+		internal static string String00032
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11414), resourceCulture);
+			}
+		}
+
+		internal static string String00033
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11440), resourceCulture);
+			}
+		}
+
+		internal static string String00034
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11466), resourceCulture);
+			}
+		}
+
+		internal static string String00035
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11492), resourceCulture);
+			}
+		}
+
+		internal static string String00036
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11518), resourceCulture);
+			}
+		}
+
+		internal static string String00037
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11544), resourceCulture);
+			}
+		}
+
+		internal static string String00038
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11570), resourceCulture);
+			}
+		}
+
+		internal static string String00039
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11596), resourceCulture);
+			}
+		}
+
+		internal static string String00040
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11622), resourceCulture);
+			}
+		}
+
+		internal static string String00041
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11648), resourceCulture);
+			}
+		}
+
+		internal static string String00042
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11674), resourceCulture);
+			}
+		}
+
+		internal static string String00043
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11700), resourceCulture);
+			}
+		}
+
+		internal static string String00044
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11726), resourceCulture);
+			}
+		}
+
+		internal static string String00045
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4974), resourceCulture);
+			}
+		}
+
+		internal static string String00046
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4922), resourceCulture);
+			}
+		}
+
+		internal static string String00047
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3920), resourceCulture);
+			}
+		}
+
+		internal static string String00048
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3946), resourceCulture);
+			}
+		}
+
+		internal static string String00049
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3972), resourceCulture);
+			}
+		}
+
+		internal static string String00050
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3998), resourceCulture);
+			}
+		}
+
+		internal static string String00051
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4354), resourceCulture);
+			}
+		}
+
+		internal static string String00052
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4668), resourceCulture);
+			}
+		}
+
+		internal static string String00053
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11752), resourceCulture);
+			}
+		}
+
+		internal static string String00054
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11778), resourceCulture);
+			}
+		}
+
+		internal static string String00055
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11804), resourceCulture);
+			}
+		}
+
+		internal static string String00056
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4822), resourceCulture);
+			}
+		}
+
+		internal static string String00057
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4896), resourceCulture);
+			}
+		}
+
+		internal static string String00058
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11830), resourceCulture);
+			}
+		}
+
+		internal static string String00059
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11856), resourceCulture);
+			}
+		}
+
+		internal static string String00060
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11882), resourceCulture);
+			}
+		}
+
+		internal static string String00061
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(7908), resourceCulture);
+			}
+		}
+
+		internal static string String00062
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11908), resourceCulture);
+			}
+		}
+
+		internal static string String00063
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11934), resourceCulture);
+			}
+		}
+
+		internal static string String00064
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4076), resourceCulture);
+			}
+		}
+
+		internal static string String00065
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4128), resourceCulture);
+			}
+		}
+
+		internal static string String00066
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3078), resourceCulture);
+			}
+		}
+
+		internal static string String00067
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3104), resourceCulture);
+			}
+		}
+
+		internal static string String00068
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3130), resourceCulture);
+			}
+		}
+
+		internal static string String00069
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3182), resourceCulture);
+			}
+		}
+
+		internal static string String00070
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3208), resourceCulture);
+			}
+		}
+
+		internal static string String00071
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3234), resourceCulture);
+			}
+		}
+
+		internal static string String00072
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3260), resourceCulture);
+			}
+		}
+
+		internal static string String00073
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3286), resourceCulture);
+			}
+		}
+
+		internal static string String00074
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3312), resourceCulture);
+			}
+		}
+
+		internal static string String00075
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3338), resourceCulture);
+			}
+		}
+
+		internal static string String00076
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4182), resourceCulture);
+			}
+		}
+
+		internal static string String00077
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4050), resourceCulture);
+			}
+		}
+
+		internal static string String00078
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11960), resourceCulture);
+			}
+		}
+
+		internal static string String00079
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(11986), resourceCulture);
+			}
+		}
+
+		internal static string String00080
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3156), resourceCulture);
+			}
+		}
+
+		internal static string String00081
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12012), resourceCulture);
+			}
+		}
+
+		internal static string String00082
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4948), resourceCulture);
+			}
+		}
+
+		internal static string String00083
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12038), resourceCulture);
+			}
+		}
+
+		internal static string String00084
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12064), resourceCulture);
+			}
+		}
+
+		internal static string String00085
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3556), resourceCulture);
+			}
+		}
+
+		internal static string String00086
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12090), resourceCulture);
+			}
+		}
+
+		internal static string String00087
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12116), resourceCulture);
+			}
+		}
+
+		internal static string String00088
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4024), resourceCulture);
+			}
+		}
+
+		internal static string String00089
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4380), resourceCulture);
+			}
+		}
+
+		internal static string String00090
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12142), resourceCulture);
+			}
+		}
+
+		internal static string String00091
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12168), resourceCulture);
+			}
+		}
+
+		internal static string String00092
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4102), resourceCulture);
+			}
+		}
+
+		internal static string String00093
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12194), resourceCulture);
+			}
+		}
+
+		internal static string String00094
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(3894), resourceCulture);
+			}
+		}
+
+		internal static string String00095
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12220), resourceCulture);
+			}
+		}
+
+		internal static string String00096
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12246), resourceCulture);
+			}
+		}
+
+		internal static string String00097
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12272), resourceCulture);
+			}
+		}
+
+		internal static string String00098
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12298), resourceCulture);
+			}
+		}
+
+		internal static string String00099
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12324), resourceCulture);
+			}
+		}
+
+		internal static string String00100
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12350), resourceCulture);
+			}
+		}
+
+		internal static string String00101
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(12376), resourceCulture);
+			}
+		}
+
+		internal static string String00102
+		{
+			[MethodImpl(MethodImplOptions.NoInlining)]
+			get
+			{
+				return ResourceManager.GetString(StringDecryptor.Decrypt(4848), resourceCulture);
+			}
+		}
+
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		internal Resource_DEU()
+		{
+			ModuleInitializer.Initialize();
+		}
+	}
+}

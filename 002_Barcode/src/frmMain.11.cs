@@ -1,0 +1,339 @@
+using System;
+using System.IO;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+
+namespace Barcode
+{
+	public partial class frmMain : Form
+	{
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		private void CreaProgrammaTpaEdi32(string sLunghezza, string sAltezza, string sSpessore, string sDescrizione, string sForatura, string sCerniere, string sLuci1, string sLuci2)
+		{
+			try
+			{
+				// The output file name is AG_sDirProduct + separator + AG_sNomeProgrammaStandard +
+				// "_" + AG_nProgressivo + ".rsl", so the same progressive number overwrites an
+				// earlier file of that number.
+				string text = AG_sDirProduct;
+				// The separator is added before concatenating, so the directory setting may be
+				// given with or without a trailing separator.
+				Funzioni.AggiungeSep(ref text);
+				using (StreamWriter streamWriter = new StreamWriter(text + AG_sNomeProgrammaStandard + "_" + AG_nProgressivo + ".rsl"))
+				{
+					string value = "[GENERALI]";
+					streamWriter.WriteLine(value);
+					value = "DESCRIZIONE=" + sDescrizione;
+					streamWriter.WriteLine(value);
+					// The size fields are concatenated as text and are never parsed, so callers
+					// must pass them already formatted; "SEL=10" is glued straight onto sAltezza.
+					value = "PEZZO SP=  " + sLunghezza + "   SEL=10" + sAltezza + " COL=L SPE=" + sSpessore;
+					streamWriter.WriteLine(value);
+					value = "[BASE 0]";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPR0  13  3Y2";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPR8  13  3Y7";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPL0  13  3Y12";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPL8  13  3Y17";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUR0  13  3U22";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUR8  13  3U27";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUV0  13  3U32";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUV8  13  3U37";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUL0  13  3U42";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUL8  10  3U47";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPR0  13  3Y2";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPR8  13  3Y7";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPL0  13  3Y12";
+					streamWriter.WriteLine(value);
+					value = "PCT=LPL8  13  3Y17";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUR0  13  3U22";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUR8  13  3U27";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUV0  13  3U32";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUV8  13  3U37";
+					streamWriter.WriteLine(value);
+					value = "PCT=SUL8  13  3U254";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3AL0";
+					streamWriter.WriteLine(value);
+					// The drilling, hinge and light codes are inserted between fixed prefix and
+					// suffix characters with no padding or check, so their length decides the
+					// shape of each line.
+					value = "PCT=ORZ0  13  3M2" + sForatura + "301";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3_2" + sCerniere + "101";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3E2" + sLuci1 + "O1";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3L2" + sLuci2 + "O1";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3M7 2O0";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3_7 1O0";
+					streamWriter.WriteLine(value);
+					value = "PCT=ORZ0  13  3E7 1O1";
+					streamWriter.WriteLine(value);
+					value = "[PR6]";
+					streamWriter.WriteLine(value);
+					value = "FX=0";
+					streamWriter.WriteLine(value);
+					value = "FY=0";
+					streamWriter.WriteLine(value);
+					value = "FZ=0";
+					streamWriter.WriteLine(value);
+					value = "STP=4";
+					streamWriter.WriteLine(value);
+					value = "EXPA=YL";
+					streamWriter.WriteLine(value);
+					string text2 = "";
+					string text3 = "";
+					string text4 = "";
+					string text5 = "";
+					string text6 = "";
+					string text7 = "";
+					// This loop always writes six face sections, LA1 to LA6, whether or not a face
+					// has any machining.
+					for (int i = 1; i <= 6; i++)
+					{
+						value = "LA" + System.Convert.ToString(i) + "=0\u0080";
+						streamWriter.WriteLine(value);
+						switch (i)
+						{
+						case 1:
+						case 2:
+							// text2 to text7 are only ever empty here, so each face description is
+							// written as a bare "DESCRIZIONE=".
+							value = "DESCRIZIONE=";
+							if (i == 1)
+							{
+								value += text2;
+							}
+							if (i == 2)
+							{
+								value += text3;
+							}
+							streamWriter.WriteLine(value);
+							// Faces 1-2 take the dimensions as length, height, thickness; faces 3
+							// and 5 swap height and thickness; faces 4 and 6 put height first and
+							// length last. Reordering these changes which face each machining
+							// lands on.
+							value = "X=" + sLunghezza + " Y=" + sAltezza + " Z=" + sSpessore;
+							streamWriter.WriteLine(value);
+							break;
+						case 3:
+						case 5:
+							value = "DESCRIZIONE=";
+							if (i == 3)
+							{
+								value += text4;
+							}
+							if (i == 5)
+							{
+								value += text6;
+							}
+							streamWriter.WriteLine(value);
+							value = "X=" + sLunghezza + " Y=" + sSpessore + " Z=" + sAltezza;
+							streamWriter.WriteLine(value);
+							break;
+						case 4:
+						case 6:
+							value = "DESCRIZIONE=";
+							if (i == 4)
+							{
+								value += text5;
+							}
+							if (i == 6)
+							{
+								value += text7;
+							}
+							streamWriter.WriteLine(value);
+							value = "X=" + sAltezza + " Y=" + sSpessore + " Z=" + sLunghezza;
+							streamWriter.WriteLine(value);
+							break;
+						}
+						// Only face 1 gets drilling, and only when sForatura is non-empty; a null
+						// sForatura is not equal to "" and would still write the lines.
+						if (i == 1 && sForatura != "")
+						{
+							value = "AR1=L3";
+							streamWriter.WriteLine(value);
+							value = "PFM=3L" + sForatura + "21";
+							streamWriter.WriteLine(value);
+						}
+						value = "PP03=99697 111  1";
+						streamWriter.WriteLine(value);
+					}
+				}
+			}
+			catch (System.Exception ex)
+			{
+				// On any failure the error goes to the errors file and the error status bar; the
+				// caller is not told, and a partly written .rsl file may be left behind.
+				frmMain.stErrore stErrore;
+				stErrore.nErrore = 1;
+				stErrore.sErrore = ex.Message;
+				stErrore.sNomeFile = "";
+				if (System.IO.File.Exists(this.AG_sFileErrori))
+				{
+					this.swFileErrori = System.IO.File.AppendText(this.AG_sFileErrori);
+				}
+				else
+				{
+					this.swFileErrori = System.IO.File.CreateText(this.AG_sFileErrori);
+				}
+				// Each log line is comma-separated as timestamp, file name, code, message, stack
+				// trace; a comma inside the message shifts the columns.
+				this.swFileErrori.WriteLine(System.DateTime.Now.ToString() + "," + stErrore.sNomeFile + "," + stErrore.nErrore.ToString() + "," + stErrore.sErrore + "," + ex.StackTrace.ToString());
+				this.swFileErrori.Close();
+				this.VisualizzaErrore(ex.Message);
+			}
+		}
+		/// <summary>
+		/// Searches the parts list for the first entry whose label matches exactly. With bAccodato
+		/// it also marks that entry as queued; the match is copied into stPezzoLista1 and the grid
+		/// selects its row.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		private bool CercaEtichetta(string sEtichetta, ref frmMain.stPezzoLista stPezzoLista1, bool bErrore, bool bAccodato)
+		{
+			try
+			{
+				bool result = false;
+				frmMain.stPezzoLista stPezzoLista = default(frmMain.stPezzoLista);
+				stPezzoLista.Resetta();
+				int num = 0;
+				while (num < this.AG_aPezziLista.Count)
+				{
+					// Each entry is copied into a working struct first, so the list entry only
+					// changes through the indexed copy below.
+					this.CopiaPezzoLista(-1, ref stPezzoLista, (frmMain.stPezzoLista)this.AG_aPezziLista[num]);
+					if (stPezzoLista.sEtichetta == sEtichetta)
+					{
+						if (bAccodato)
+						{
+							stPezzoLista.bAccodato = true;
+							frmMain.stPezzoLista stPezzoLista2 = default(frmMain.stPezzoLista);
+							// Copying with index num writes the queued flag back into the list,
+							// apart from stPezzoLista1.
+							this.CopiaPezzoLista(num, ref stPezzoLista2, stPezzoLista);
+						}
+						this.CopiaPezzoLista(-1, ref stPezzoLista1, stPezzoLista);
+						// Invoke is used because the grid may be updated from a thread other than
+						// the UI thread.
+						this.grdLista.Invoke(new frmMain.delGrdListaCurCell(this.SetGrdListaCurCell), new object[]
+						{
+							num
+						});
+						result = true;
+						break;
+					}
+					num++;
+				}
+				if (!result)
+				{
+					// A missing label is logged and shown only when bErrore is set; otherwise it
+					// just returns false.
+					if (bErrore)
+					{
+						frmMain.stAvviso stAvviso = default(frmMain.stAvviso);
+						stAvviso.nAvviso = 1;
+						stAvviso.sNomeFile = "";
+						string text;
+						this.Funzioni.RisorsaStringa("30726", out text);
+						text += sEtichetta;
+						stAvviso.sAvviso = text;
+						if (System.IO.File.Exists(this.AG_sFileAvvisi))
+						{
+							this.swFileAvvisi = System.IO.File.AppendText(this.AG_sFileAvvisi);
+						}
+						else
+						{
+							this.swFileAvvisi = System.IO.File.CreateText(this.AG_sFileAvvisi);
+						}
+						this.swFileAvvisi.WriteLine(System.DateTime.Now.ToString() + "," + stAvviso.sNomeFile + "," + stAvviso.nAvviso.ToString() + "," + stAvviso.sAvviso);
+						this.swFileAvvisi.Close();
+						// The status bar shows the text box contents, while the log records the
+						// sEtichetta argument; the two can differ.
+						this.VisualizzaAvviso("Etichetta non trovata.   " + this.txtEtichetta.Text);
+					}
+				}
+				else
+				{
+					return true;
+				}
+			}
+			catch (System.Exception ex)
+			{
+				frmMain.stErrore stErrore;
+				stErrore.nErrore = 1;
+				stErrore.sNomeFile = "";
+				stErrore.sErrore = ex.Message;
+				if (System.IO.File.Exists(this.AG_sFileErrori))
+				{
+					this.swFileErrori = System.IO.File.AppendText(this.AG_sFileErrori);
+				}
+				else
+				{
+					this.swFileErrori = System.IO.File.CreateText(this.AG_sFileErrori);
+				}
+				this.swFileErrori.WriteLine(System.DateTime.Now.ToString() + "," + stErrore.sNomeFile + "," + stErrore.nErrore.ToString() + "," + stErrore.sErrore + "," + ex.StackTrace.ToString());
+				this.swFileErrori.Close();
+				this.VisualizzaErrore(ex.Message);
+			}
+			return false;
+		}
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		public void VisualizzaAvviso(string strAvviso)
+		{
+			this.statusStrip1.Invoke(new frmMain.delStatusStrip1(this.SetStatusStrip1), new object[]
+			{
+				strAvviso
+			});
+		}
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		public void VisualizzaErrore(string strErrore)
+		{
+			this.statusStrip2.Invoke(new frmMain.delStatusStrip2(this.SetStatusStrip2), new object[]
+			{
+				strErrore
+			});
+		}
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		public void PulisceErrore()
+		{
+			if (this.statusStrip1.Items.Count > 0)
+			{
+				int i;
+				// Items are removed from last to first so the indices still to be removed do not
+				// shift.
+				for (i = this.statusStrip1.Items.Count - 1; i >= 0; i += -1)
+				{
+					this.statusStrip1.Items.RemoveAt(i);
+				}
+			}
+			if (this.statusStrip2.Items.Count > 0)
+			{
+				int i;
+				for (i = this.statusStrip2.Items.Count - 1; i >= 0; i += -1)
+				{
+					this.statusStrip2.Items.RemoveAt(i);
+				}
+			}
+		}
+	}
+}

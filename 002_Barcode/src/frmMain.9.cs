@@ -1,0 +1,726 @@
+using System;
+using System.Diagnostics;
+using System.IO;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+
+namespace Barcode
+{
+	public partial class frmMain : Form
+	{
+		/// <summary>
+		/// Keeps this method as its own frame, so the stack trace written to the error file names
+		/// it.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		private void CalcolaCampiEtichetta(string sEtichetta, ref frmMain.stPezzoLista stPezzoLista)
+		{
+			// Any failure while reading a field ends processing of all remaining triples. The
+			// error is logged and shown, and the caller is not informed by an exception.
+			try
+			{
+				// These start empty so that the compiler sees them as assigned. Every triple
+				// overwrites all three before any use.
+				string text = "";
+				string value = "";
+				string text2 = "";
+				string a = "";
+				int num = 0;
+				// Walks the nineteen triples of AG_aCampiEtichetta: index 0 to 56, with only
+				// multiples of 3 starting a triple. In each triple, the first entry and the third
+				// are passed through to CalcolaCampoEtichetta, and the middle entry is the tag
+				// that picks the target field. Changing the count here means changing the switch
+				// below as well.
+				while (num < 57)
+				{
+					if (num % 3 == 0)
+					{
+						switch (num)
+						{
+						case 0:
+							text = frmMain.AG_aCampiEtichetta[0];
+							value = frmMain.AG_aCampiEtichetta[1];
+							text2 = frmMain.AG_aCampiEtichetta[2];
+							break;
+						case 3:
+							text = frmMain.AG_aCampiEtichetta[3];
+							value = frmMain.AG_aCampiEtichetta[4];
+							text2 = frmMain.AG_aCampiEtichetta[5];
+							break;
+						case 6:
+							text = frmMain.AG_aCampiEtichetta[6];
+							value = frmMain.AG_aCampiEtichetta[7];
+							text2 = frmMain.AG_aCampiEtichetta[8];
+							break;
+						case 9:
+							text = frmMain.AG_aCampiEtichetta[9];
+							value = frmMain.AG_aCampiEtichetta[10];
+							text2 = frmMain.AG_aCampiEtichetta[11];
+							break;
+						case 12:
+							text = frmMain.AG_aCampiEtichetta[12];
+							value = frmMain.AG_aCampiEtichetta[13];
+							text2 = frmMain.AG_aCampiEtichetta[14];
+							break;
+						case 15:
+							text = frmMain.AG_aCampiEtichetta[15];
+							value = frmMain.AG_aCampiEtichetta[16];
+							text2 = frmMain.AG_aCampiEtichetta[17];
+							break;
+						case 18:
+							text = frmMain.AG_aCampiEtichetta[18];
+							value = frmMain.AG_aCampiEtichetta[19];
+							text2 = frmMain.AG_aCampiEtichetta[20];
+							break;
+						case 21:
+							text = frmMain.AG_aCampiEtichetta[21];
+							value = frmMain.AG_aCampiEtichetta[22];
+							text2 = frmMain.AG_aCampiEtichetta[23];
+							break;
+						case 24:
+							text = frmMain.AG_aCampiEtichetta[24];
+							value = frmMain.AG_aCampiEtichetta[25];
+							text2 = frmMain.AG_aCampiEtichetta[26];
+							break;
+						case 27:
+							text = frmMain.AG_aCampiEtichetta[27];
+							value = frmMain.AG_aCampiEtichetta[28];
+							text2 = frmMain.AG_aCampiEtichetta[29];
+							break;
+						case 30:
+							text = frmMain.AG_aCampiEtichetta[30];
+							value = frmMain.AG_aCampiEtichetta[31];
+							text2 = frmMain.AG_aCampiEtichetta[32];
+							break;
+						case 33:
+							text = frmMain.AG_aCampiEtichetta[33];
+							value = frmMain.AG_aCampiEtichetta[34];
+							text2 = frmMain.AG_aCampiEtichetta[35];
+							break;
+						case 36:
+							text = frmMain.AG_aCampiEtichetta[36];
+							value = frmMain.AG_aCampiEtichetta[37];
+							text2 = frmMain.AG_aCampiEtichetta[38];
+							break;
+						case 39:
+							text = frmMain.AG_aCampiEtichetta[39];
+							value = frmMain.AG_aCampiEtichetta[40];
+							text2 = frmMain.AG_aCampiEtichetta[41];
+							break;
+						case 42:
+							text = frmMain.AG_aCampiEtichetta[42];
+							value = frmMain.AG_aCampiEtichetta[43];
+							text2 = frmMain.AG_aCampiEtichetta[44];
+							break;
+						case 45:
+							text = frmMain.AG_aCampiEtichetta[45];
+							value = frmMain.AG_aCampiEtichetta[46];
+							text2 = frmMain.AG_aCampiEtichetta[47];
+							break;
+						case 48:
+							text = frmMain.AG_aCampiEtichetta[48];
+							value = frmMain.AG_aCampiEtichetta[49];
+							text2 = frmMain.AG_aCampiEtichetta[frmMain.AG_cMaxVariabili];
+							break;
+						case 51:
+							text = frmMain.AG_aCampiEtichetta[51];
+							value = frmMain.AG_aCampiEtichetta[52];
+							text2 = frmMain.AG_aCampiEtichetta[53];
+							break;
+						case 54:
+							text = frmMain.AG_aCampiEtichetta[54];
+							value = frmMain.AG_aCampiEtichetta[55];
+							text2 = frmMain.AG_aCampiEtichetta[56];
+							break;
+						}
+						// Tags are fetched from string resources on every triple, so they follow
+						// the resource text rather than the literal braces written here. A triple
+						// whose tag matches none of them changes nothing in the record.
+						Funzioni.RisorsaStringa("{Prog}", out a);
+						// Each tag is checked independently, not as an else-chain. If two triples
+						// carry the same tag, the field is read twice, and the later triple is
+						// handled last.
+						if (value == a)
+						{
+							// stPezzoLista is passed by ref, so fields filled before any exception
+							// remain set in the caller's record even when the loop stops early.
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sProgramma);
+						}
+						Funzioni.RisorsaStringa("{Com}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sCommento);
+						}
+						Funzioni.RisorsaStringa("{Ripetizioni}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sRipetizioni);
+						}
+						Funzioni.RisorsaStringa("{Area}", out a);
+						if (value == a)
+						{
+							// A recognised area code is replaced by its machine area and also sets
+							// sMirror, alternating between "LWIN" and "NO". An unknown code stays
+							// exactly as read from the label, and sMirror is then left untouched.
+							// The lookup is case-sensitive, so "a1" is not mapped.
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sArea);
+							// Copied to a local so that the switch tests the value read from the
+							// label before the cases overwrite sArea.
+							string sArea = stPezzoLista.sArea;
+							switch (sArea)
+							{
+							case "A1":
+								stPezzoLista.sArea = "000020";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A23":
+								stPezzoLista.sArea = "005840";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A3":
+								stPezzoLista.sArea = "000120";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A5C":
+								stPezzoLista.sArea = "000240C";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A10":
+								stPezzoLista.sArea = "002220";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A18":
+								stPezzoLista.sArea = "006420";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A6":
+								stPezzoLista.sArea = "001000";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A7":
+								stPezzoLista.sArea = "002000";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A12":
+								stPezzoLista.sArea = "005320";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A4A":
+								stPezzoLista.sArea = "000140A";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A8B":
+								stPezzoLista.sArea = "002020B";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A11":
+								stPezzoLista.sArea = "005000";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A18B":
+								stPezzoLista.sArea = "006420B";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A13":
+								stPezzoLista.sArea = "006000";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A21":
+								stPezzoLista.sArea = "005640";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A16":
+								stPezzoLista.sArea = "006220";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A15":
+								stPezzoLista.sArea = "006120";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A9":
+								stPezzoLista.sArea = "002120";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A8":
+								stPezzoLista.sArea = "002020";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A5D":
+								stPezzoLista.sArea = "000240D";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A17":
+								stPezzoLista.sArea = "006320";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A6B":
+								stPezzoLista.sArea = "001000B";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A14":
+								stPezzoLista.sArea = "006020";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A22B":
+								stPezzoLista.sArea = "005740B";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A20B":
+								stPezzoLista.sArea = "005540B";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A7C":
+								stPezzoLista.sArea = "002000C";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A22":
+								stPezzoLista.sArea = "005740";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A10B":
+								stPezzoLista.sArea = "002220B";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A23B":
+								stPezzoLista.sArea = "005840B";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A11C":
+								stPezzoLista.sArea = "005000C";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A9C":
+								stPezzoLista.sArea = "002120C";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A13B":
+								stPezzoLista.sArea = "006000B";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A20":
+								stPezzoLista.sArea = "005540";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A14C":
+								stPezzoLista.sArea = "006020C";
+								stPezzoLista.sMirror = "NO";
+								break;
+							case "A3D":
+								stPezzoLista.sArea = "000120D";
+								stPezzoLista.sMirror = "LWIN";
+								break;
+							case "A16C":
+								stPezzoLista.sArea = "006220C";
+								stPezzoLista.sMirror = "NO";
+								break;
+							}
+						}
+						// Triples are handled in array order, so a {Mir} triple placed after the
+						// {Area} triple overrides the mirror set by the area table. A {Mir} triple
+						// placed before it is overwritten whenever the area code is recognised.
+						Funzioni.RisorsaStringa("{Mir}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sMirror);
+						}
+						Funzioni.RisorsaStringa("{Lun}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sLunghezza);
+						}
+						Funzioni.RisorsaStringa("{Alz}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sAltezza);
+						}
+						Funzioni.RisorsaStringa("{Spe}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sSpessore);
+						}
+						Funzioni.RisorsaStringa("{CA}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sCarico);
+						}
+						Funzioni.RisorsaStringa("{SC}", out a);
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sScarico);
+						}
+						// Extra-value tags are the {Var0} resource string plus a suffix. B gives
+						// slot 0, J gives 1, K gives 2, and C through H give 3 to 8. HA through HZ
+						// give 9 to 34, and Ha through Ho give 35 to 49. For example, suffix "HC"
+						// fills sVariabile[11].
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "B";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[0]);
+						}
+						// For customer 4 only, the fields tagged with suffixes J and K are read
+						// through the ASCII variant. All other extra values use the normal reader
+						// for every customer.
+						if (frmMain.AG_nCliente != 4)
+						{
+							Funzioni.RisorsaStringa("{Var0}", out a);
+							a += "J";
+							if (value == a)
+							{
+								this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[1]);
+							}
+							Funzioni.RisorsaStringa("{Var0}", out a);
+							a += "K";
+							if (value == a)
+							{
+								this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[2]);
+							}
+						}
+						else
+						{
+							Funzioni.RisorsaStringa("{Var0}", out a);
+							a += "J";
+							if (value == a)
+							{
+								this.CalcolaCampoEtichettaAscii(sEtichetta, text, text2, ref stPezzoLista.sVariabile[1]);
+							}
+							Funzioni.RisorsaStringa("{Var0}", out a);
+							a += "K";
+							if (value == a)
+							{
+								this.CalcolaCampoEtichettaAscii(sEtichetta, text, text2, ref stPezzoLista.sVariabile[2]);
+							}
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "C";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[3]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "D";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[4]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "E";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[5]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "F";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[6]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "G";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[7]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "H";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[8]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HA";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[9]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HB";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[10]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HC";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[11]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HD";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[12]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HE";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[13]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HF";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[14]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HG";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[15]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HH";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[16]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HI";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[17]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HJ";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[18]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HK";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[19]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HL";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[20]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HM";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[21]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HN";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[22]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HO";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[23]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HP";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[24]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HQ";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[25]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HR";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[26]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HS";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[27]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HT";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[28]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HU";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[29]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HV";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[30]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HW";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[31]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HX";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[32]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HY";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[33]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "HZ";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[34]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						// Lower-case suffixes are distinct tags because the == comparison is
+						// ordinal and case-sensitive, so "Ha" (slot 35) never matches "HA" (slot
+						// 9).
+						a += "Ha";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[35]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hb";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[36]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hc";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[37]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hd";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[38]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "He";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[39]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hf";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[40]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hg";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[41]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hh";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[42]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hi";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[43]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hj";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[44]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hk";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[45]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hl";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[46]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hm";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[47]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Hn";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[48]);
+						}
+						Funzioni.RisorsaStringa("{Var0}", out a);
+						a += "Ho";
+						if (value == a)
+						{
+							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[49]);
+						}
+					}
+					// The counter advances on every step, so the two entries inside each triple
+					// are skipped without doing any work.
+					num++;
+				}
+			}
+			catch (Exception ex)
+			{
+				// Error code 1 with an empty file name marks a fault while reading label fields
+				// rather than one tied to a file.
+				frmMain.stErrore stErrore;
+				stErrore.nErrore = 1;
+				stErrore.sNomeFile = "";
+				stErrore.sErrore = ex.Message;
+				// Appends to an existing error file or creates a new one, so earlier entries are
+				// kept across runs.
+				if (File.Exists(frmMain.AG_sFileErrori))
+				{
+					this.swFileErrori = File.AppendText(frmMain.AG_sFileErrori);
+				}
+				else
+				{
+					this.swFileErrori = File.CreateText(frmMain.AG_sFileErrori);
+				}
+				// One tab-separated line: time, file name, error code, message and stack trace.
+				// Anything reading this file relies on that column order.
+				this.swFileErrori.WriteLine(string.Concat(new string[]
+				{
+					DateTime.Now.ToString(),
+					"\t",
+					stErrore.sNomeFile,
+					"\t",
+					stErrore.nErrore.ToString(),
+					"\t",
+					stErrore.sErrore,
+					"\t",
+					ex.StackTrace.ToString()
+				}));
+				// Closed right away so the file is not held open between errors and the next write
+				// can reopen it.
+				this.swFileErrori.Close();
+				// The message is shown only after the log entry is written, so the record is kept
+				// even if the user dismisses the dialog.
+				this.VisualizzaErrore(ex.Message);
+			}
+		}
+	}
+}
