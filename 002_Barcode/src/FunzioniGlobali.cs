@@ -7,6 +7,8 @@ namespace Barcode
     {
         public frmMain frmMain1;
         public string AG_sLingua;
+        public readonly string C_SEP_EDP = ";";
+        public readonly string CHR_TAB = "\t";
 
         #region metodi inizializzazione
         public FunzioniGlobali()
@@ -893,6 +895,17 @@ namespace Barcode
                 }
             }
             return false;
+        }
+        public bool RisorsaStringa(int nRisorsa, out string sRisorsaLingua)
+        {
+            return RisorsaStringa(Protection.StringDecoder.Decode(nRisorsa), out sRisorsaLingua);
+        }
+
+        public string RisorsaStringa(int nRisorsa)
+        {
+            string sRisorsaLingua;
+            RisorsaStringa(nRisorsa, out sRisorsaLingua);
+            return sRisorsaLingua;
         }
         #endregion
         #region Strings PathNames

@@ -1,5 +1,4 @@
 using Protection;
-using StringEncryption;
 using System.CodeDom.Compiler;
 using System.ComponentModel;
 using System.Diagnostics;

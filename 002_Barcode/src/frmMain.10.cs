@@ -10,7 +10,6 @@ using System.IO;
 using System.Diagnostics;
 using System.Text;
 using System.Windows.Forms;
-using OleParser;
 
 
 namespace Barcode

@@ -3,7 +3,6 @@ using System.IO;
 using System.Windows.Forms;
 using System.Drawing;
 using OLEAlbatros;
-using TpaUBQLib;
 using System.Diagnostics;
 using System.Security;
 using System.Runtime.CompilerServices;

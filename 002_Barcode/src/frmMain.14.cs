@@ -65,11 +65,11 @@ namespace Barcode
 						AG_sFileErrori= AG_sDirReport;
 
 						Funzioni.AggiungeSep(ref AG_sFileErrori);
-						AG_sFileErrori+=Log_A2.Properties.Resources.str221;
+						AG_sFileErrori+=global::Barcode.Resources.str221;
 
 						AG_sFileAvvisi=AG_sDirReport;
 						Funzioni.AggiungeSep(ref AG_sFileAvvisi);
-						AG_sFileAvvisi+=Log_A2.Properties.Resources.str224;
+						AG_sFileAvvisi+=global::Barcode.Resources.str224;
 
 
 						// Lingua
@@ -226,7 +226,7 @@ namespace Barcode
 			string sMsg="";
 			string sTit="";
 
-			sTit=	Log_A2.Properties.Resources.str514;
+			sTit=	global::Barcode.Resources.str514;
 			Funzioni.RisorsaStringa(7908,out sMsg);
 
 			// The confirmation is asked only when the key is present and AG_bFinestraChiude is
@@ -469,7 +469,7 @@ namespace Barcode
 
 			// A new list always gets the same default file name in AG_sDirFileLista. Saving it
 			// overwrites any earlier list with that name.
-			AG_sListaAperta= sFile+ Log_A2.Properties.Resources.str187;
+			AG_sListaAperta= sFile+ global::Barcode.Resources.str187;
 
 			grdLista.Rows.Clear();
 			AG_aPezziLista.Clear();

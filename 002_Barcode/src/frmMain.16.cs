@@ -5,7 +5,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using System.Xml.Serialization;
 using System.IO;
-using OLEAlbatrosLib;
 using System.Media;
 using System.IO.Ports;
 using System.Runtime.CompilerServices;

@@ -5,8 +5,6 @@ using System.Runtime.Remoting;
 using System.Windows.Forms;
 using System.Xml;
 using OLEAlbatros;
-using TpaCommon;
-using TpaCommon.Seriale;
 using TpaUBQ;
 
 namespace Barcode

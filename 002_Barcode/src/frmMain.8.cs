@@ -3,9 +3,6 @@ using System.Windows.Forms;
 using System.Threading;
 using System.Resources;
 using System.IO;
-using Act;
-using Act.App;
-using TpaUBQVK;
 using OLEAlbatros;
 
 #pragma warning disable CS0168

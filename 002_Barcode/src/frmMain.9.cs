@@ -38,99 +38,99 @@ namespace Barcode
 						switch (num)
 						{
 						case 0:
-							text = frmMain.AG_aCampiEtichetta[0];
-							value = frmMain.AG_aCampiEtichetta[1];
-							text2 = frmMain.AG_aCampiEtichetta[2];
+							text = this.AG_aCampiEtichetta[0];
+							value = this.AG_aCampiEtichetta[1];
+							text2 = this.AG_aCampiEtichetta[2];
 							break;
 						case 3:
-							text = frmMain.AG_aCampiEtichetta[3];
-							value = frmMain.AG_aCampiEtichetta[4];
-							text2 = frmMain.AG_aCampiEtichetta[5];
+							text = this.AG_aCampiEtichetta[3];
+							value = this.AG_aCampiEtichetta[4];
+							text2 = this.AG_aCampiEtichetta[5];
 							break;
 						case 6:
-							text = frmMain.AG_aCampiEtichetta[6];
-							value = frmMain.AG_aCampiEtichetta[7];
-							text2 = frmMain.AG_aCampiEtichetta[8];
+							text = this.AG_aCampiEtichetta[6];
+							value = this.AG_aCampiEtichetta[7];
+							text2 = this.AG_aCampiEtichetta[8];
 							break;
 						case 9:
-							text = frmMain.AG_aCampiEtichetta[9];
-							value = frmMain.AG_aCampiEtichetta[10];
-							text2 = frmMain.AG_aCampiEtichetta[11];
+							text = this.AG_aCampiEtichetta[9];
+							value = this.AG_aCampiEtichetta[10];
+							text2 = this.AG_aCampiEtichetta[11];
 							break;
 						case 12:
-							text = frmMain.AG_aCampiEtichetta[12];
-							value = frmMain.AG_aCampiEtichetta[13];
-							text2 = frmMain.AG_aCampiEtichetta[14];
+							text = this.AG_aCampiEtichetta[12];
+							value = this.AG_aCampiEtichetta[13];
+							text2 = this.AG_aCampiEtichetta[14];
 							break;
 						case 15:
-							text = frmMain.AG_aCampiEtichetta[15];
-							value = frmMain.AG_aCampiEtichetta[16];
-							text2 = frmMain.AG_aCampiEtichetta[17];
+							text = this.AG_aCampiEtichetta[15];
+							value = this.AG_aCampiEtichetta[16];
+							text2 = this.AG_aCampiEtichetta[17];
 							break;
 						case 18:
-							text = frmMain.AG_aCampiEtichetta[18];
-							value = frmMain.AG_aCampiEtichetta[19];
-							text2 = frmMain.AG_aCampiEtichetta[20];
+							text = this.AG_aCampiEtichetta[18];
+							value = this.AG_aCampiEtichetta[19];
+							text2 = this.AG_aCampiEtichetta[20];
 							break;
 						case 21:
-							text = frmMain.AG_aCampiEtichetta[21];
-							value = frmMain.AG_aCampiEtichetta[22];
-							text2 = frmMain.AG_aCampiEtichetta[23];
+							text = this.AG_aCampiEtichetta[21];
+							value = this.AG_aCampiEtichetta[22];
+							text2 = this.AG_aCampiEtichetta[23];
 							break;
 						case 24:
-							text = frmMain.AG_aCampiEtichetta[24];
-							value = frmMain.AG_aCampiEtichetta[25];
-							text2 = frmMain.AG_aCampiEtichetta[26];
+							text = this.AG_aCampiEtichetta[24];
+							value = this.AG_aCampiEtichetta[25];
+							text2 = this.AG_aCampiEtichetta[26];
 							break;
 						case 27:
-							text = frmMain.AG_aCampiEtichetta[27];
-							value = frmMain.AG_aCampiEtichetta[28];
-							text2 = frmMain.AG_aCampiEtichetta[29];
+							text = this.AG_aCampiEtichetta[27];
+							value = this.AG_aCampiEtichetta[28];
+							text2 = this.AG_aCampiEtichetta[29];
 							break;
 						case 30:
-							text = frmMain.AG_aCampiEtichetta[30];
-							value = frmMain.AG_aCampiEtichetta[31];
-							text2 = frmMain.AG_aCampiEtichetta[32];
+							text = this.AG_aCampiEtichetta[30];
+							value = this.AG_aCampiEtichetta[31];
+							text2 = this.AG_aCampiEtichetta[32];
 							break;
 						case 33:
-							text = frmMain.AG_aCampiEtichetta[33];
-							value = frmMain.AG_aCampiEtichetta[34];
-							text2 = frmMain.AG_aCampiEtichetta[35];
+							text = this.AG_aCampiEtichetta[33];
+							value = this.AG_aCampiEtichetta[34];
+							text2 = this.AG_aCampiEtichetta[35];
 							break;
 						case 36:
-							text = frmMain.AG_aCampiEtichetta[36];
-							value = frmMain.AG_aCampiEtichetta[37];
-							text2 = frmMain.AG_aCampiEtichetta[38];
+							text = this.AG_aCampiEtichetta[36];
+							value = this.AG_aCampiEtichetta[37];
+							text2 = this.AG_aCampiEtichetta[38];
 							break;
 						case 39:
-							text = frmMain.AG_aCampiEtichetta[39];
-							value = frmMain.AG_aCampiEtichetta[40];
-							text2 = frmMain.AG_aCampiEtichetta[41];
+							text = this.AG_aCampiEtichetta[39];
+							value = this.AG_aCampiEtichetta[40];
+							text2 = this.AG_aCampiEtichetta[41];
 							break;
 						case 42:
-							text = frmMain.AG_aCampiEtichetta[42];
-							value = frmMain.AG_aCampiEtichetta[43];
-							text2 = frmMain.AG_aCampiEtichetta[44];
+							text = this.AG_aCampiEtichetta[42];
+							value = this.AG_aCampiEtichetta[43];
+							text2 = this.AG_aCampiEtichetta[44];
 							break;
 						case 45:
-							text = frmMain.AG_aCampiEtichetta[45];
-							value = frmMain.AG_aCampiEtichetta[46];
-							text2 = frmMain.AG_aCampiEtichetta[47];
+							text = this.AG_aCampiEtichetta[45];
+							value = this.AG_aCampiEtichetta[46];
+							text2 = this.AG_aCampiEtichetta[47];
 							break;
 						case 48:
-							text = frmMain.AG_aCampiEtichetta[48];
-							value = frmMain.AG_aCampiEtichetta[49];
-							text2 = frmMain.AG_aCampiEtichetta[frmMain.AG_cMaxVariabili];
+							text = this.AG_aCampiEtichetta[48];
+							value = this.AG_aCampiEtichetta[49];
+							text2 = this.AG_aCampiEtichetta[frmMain.AG_cMaxVariabili];
 							break;
 						case 51:
-							text = frmMain.AG_aCampiEtichetta[51];
-							value = frmMain.AG_aCampiEtichetta[52];
-							text2 = frmMain.AG_aCampiEtichetta[53];
+							text = this.AG_aCampiEtichetta[51];
+							value = this.AG_aCampiEtichetta[52];
+							text2 = this.AG_aCampiEtichetta[53];
 							break;
 						case 54:
-							text = frmMain.AG_aCampiEtichetta[54];
-							value = frmMain.AG_aCampiEtichetta[55];
-							text2 = frmMain.AG_aCampiEtichetta[56];
+							text = this.AG_aCampiEtichetta[54];
+							value = this.AG_aCampiEtichetta[55];
+							text2 = this.AG_aCampiEtichetta[56];
 							break;
 						}
 						// Tags are fetched from string resources on every triple, so they follow
@@ -361,7 +361,7 @@ namespace Barcode
 						// For customer 4 only, the fields tagged with suffixes J and K are read
 						// through the ASCII variant. All other extra values use the normal reader
 						// for every customer.
-						if (frmMain.AG_nCliente != 4)
+						if (this.AG_nCliente != 4)
 						{
 							Funzioni.RisorsaStringa("{Var0}", out a);
 							a += "J";
@@ -692,13 +692,13 @@ namespace Barcode
 				stErrore.sErrore = ex.Message;
 				// Appends to an existing error file or creates a new one, so earlier entries are
 				// kept across runs.
-				if (File.Exists(frmMain.AG_sFileErrori))
+				if (File.Exists(this.AG_sFileErrori))
 				{
-					this.swFileErrori = File.AppendText(frmMain.AG_sFileErrori);
+					this.swFileErrori = File.AppendText(this.AG_sFileErrori);
 				}
 				else
 				{
-					this.swFileErrori = File.CreateText(frmMain.AG_sFileErrori);
+					this.swFileErrori = File.CreateText(this.AG_sFileErrori);
 				}
 				// One tab-separated line: time, file name, error code, message and stack trace.
 				// Anything reading this file relies on that column order.

@@ -115,6 +115,31 @@ namespace Barcode
 		public string AG_sColumnsWidth;
 		private DateTime AG_dtPrima = System.DateTime.Now;
 
+		//codici lingua confrontati con AG_sLingua
+		public const string MAR_sITA = "ITA";
+		public const string MAR_sENG = "ENG";
+		public const string MAR_sGBR = "GBR";
+		public const string MAR_sFRA = "FRA";
+		public const string MAR_sDEU = "GER";
+		public const string MAR_sESP = "SPA";
+		public const string MAR_sCHS = "CHS";
+		public const string MAR_sRUS = "RUS";
+		//nomi delle funzioni matematiche (stessa lunghezza per gruppo)
+		public const string MA_sLOGN = "LOG";
+		public const string MA_sSIN = "SIN";
+		public const string MA_sCOS = "COS";
+		public const string MA_sTAN = "TAN";
+		public const string MA_sPOW2 = "SQR";
+		public const string MA_sINT = "INT";
+		public const string MA_sABS = "ABS";
+		public const string MA_sSQRT = "SQRT";
+		public const string MA_sFRAC = "FRAC";
+		public const string MA_sASIN = "ASIN";
+		public const string MA_sACOS = "ACOS";
+		public const string MA_sATAN = "ATAN";
+		//file xml di default, copiato quando manca TPALAYOUT.XML
+		private const string FILE_XML = @"Barcode\TPALAYOUT.XML";
+
 		public string AG_sConnAS400 = "";  
 		public string AG_sTabella = "";
 		public System.Data.Odbc.OdbcConnection AG_connAS400 = null;
@@ -383,9 +408,9 @@ namespace Barcode
 
 			//per default. Poi se consentito sara' modificato da XML
 			AG_sDirEseguibile = Application.ExecutablePath;
-			// The executable path is cut at its last backslash to keep only the folder, then a
+			// The executable path is cut at its last separator to keep only the folder, then a
 			// separator is appended. Every default directory below is built from this value.
-			int nPosSep = AG_sDirEseguibile.LastIndexOf(@"\");
+			int nPosSep = AG_sDirEseguibile.LastIndexOfAny(new char[] { '\\', '/' });
 			if (nPosSep >= 0) 
 			{
 				AG_sDirEseguibile = AG_sDirEseguibile.Substring(0, nPosSep);
