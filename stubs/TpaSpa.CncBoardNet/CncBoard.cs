@@ -13,9 +13,9 @@ namespace TpaSpa.CncBoardNet
 {
     public class CncBoard
     {
-        public const string JournalVariable = "CNCBOARD_JOURNAL";
+        private const string JournalVariable = "CNCBOARD_JOURNAL";
         // The control takes a moment to settle after a command: a queue request then finds it busy.
-        public const int BusyMilliseconds = 200;
+        private const int BusyMilliseconds = 200;
         private static readonly object journalLock = new object();
         private readonly Dictionary<int, List<string>> lists = new Dictionary<int, List<string>>();
         private readonly HashSet<int> running = new HashSet<int>();
