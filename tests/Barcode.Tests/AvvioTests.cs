@@ -47,5 +47,21 @@ namespace Barcode.Tests
             Assert.Equal("Nuova Lista", Program.Get<ToolStripMenuItem>(frm, "nuovaToolStripMenuItem").Text);
             Assert.True(frm.IsDisposed);
         }
+
+        [Fact]
+        public void Avvio_SenzaTpalayout_CopiaIlDefaultEScriveAvviso()
+        {
+            Program.Clean();
+            File.WriteAllText(Program.Dir + "TPA.INI", "[RAC-TPA]\r\nPATHREP=/tmp\r\n");
+            File.Delete("/tmp/TpaBarWrn.txt");
+
+            frmMain frm = Program.Form();
+
+            Assert.Equal(File.ReadAllText(Program.Dir + "Barcode/TPALAYOUT.XML"), File.ReadAllText(Program.Dir + "TPALAYOUT.XML"));
+            // The warning went to the executable's folder: PATHREP moves the logs only once TPA.INI is read.
+            Assert.Contains("\t\t1\t", File.ReadAllText(Program.Dir + "TpaBarWrn.txt"));
+            Assert.Equal(@"/tmp\TpaBarErr.txt", frm.AG_sFileErrori);
+            frm.Dispose();
+        }
     }
 }
