@@ -721,7 +721,7 @@ namespace Barcode
 				// These settings are applied before Open so the port opens with them. Any
 				// exception from Open or from the settings lands in the catch and returns false.
 				serialPort1.ReadTimeout=AG_nTimeoutSeriale;
-				serialPort1.DiscardNull=AG_bDiscardNullSeriale;
+				if (AG_bDiscardNullSeriale) serialPort1.DiscardNull=AG_bDiscardNullSeriale;
 				serialPort1.ReadBufferSize=AG_nReadBufferSize;
 				serialPort1.Open();
 			}

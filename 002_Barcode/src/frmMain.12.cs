@@ -48,194 +48,193 @@ namespace Barcode
                 string sNomeColonna = grdLista.Columns[e.ColumnIndex].Name;
                 switch (sNomeColonna)
                 {
-                    case "BMP_TESTO_ETICHETTA":
+                    case "Etichetta":
                         e.Value = stPezzoCorrente.sEtichetta;
                         break;
-                    case "BMP_TESTO_PROGRAMMA":
+                    case "Programma":
                         e.Value = stPezzoCorrente.sProgramma;
                         break;
-                    case "BMP_TESTO_COMMENTO":
+                    case "Commento":
                         e.Value = stPezzoCorrente.sCommento;
                         break;
-                    case "BMP_TESTO_RIPETIZIONI":
+                    case "Ripetizioni":
                         e.Value = stPezzoCorrente.sRipetizioni;
                         break;
-                    case "BMP_TESTO_AREA":
+                    case "Area":
                         e.Value = stPezzoCorrente.sArea;
                         break;
-                    case "BMP_TESTO_MIRROR":
+                    case "Mirror":
                         e.Value = stPezzoCorrente.sMirror;
                         break;
-                    case "BMP_TESTO_LUNGHEZZA":
+                    case "Lunghezza":
                         e.Value = stPezzoCorrente.sLunghezza;
                         break;
-                    case "BMP_TESTO_ALTEZZA":
+                    case "Altezza":
                         e.Value = stPezzoCorrente.sAltezza;
                         break;
-                    case "BMP_TESTO_SPESSORE":
+                    case "Spessore":
                         e.Value = stPezzoCorrente.sSpessore;
                         break;
-                    case "BMP_TESTO_CARICO":
+                    case "Carico":
                         e.Value = stPezzoCorrente.sCarico;
                         break;
-                    case "BMP_TESTO_SCARICO":
+                    case "Scarico":
                         e.Value = stPezzoCorrente.sScarico;
                         break;
                     // The fifty variable columns map one to one onto sVariabile indices 0 to 49,
-                    // for example BMP_TESTO_VARIABILE_1 to index 0 and BMP_TESTO_VARIABILE_50 to
-                    // index 49; sVariabile must hold at least fifty entries or the catch below is
-                    // reached.
-                    case "BMP_TESTO_VARIABILE_1":
+                    // for example Var1 to index 0 and Var50 to index 49; sVariabile must hold at least
+                    // fifty entries or the catch below is reached.
+                    case "Var1":
                         e.Value = stPezzoCorrente.sVariabile[0];
                         break;
-                    case "BMP_TESTO_VARIABILE_2":
+                    case "Var2":
                         e.Value = stPezzoCorrente.sVariabile[1];
                         break;
-                    case "BMP_TESTO_VARIABILE_3":
+                    case "Var3":
                         e.Value = stPezzoCorrente.sVariabile[2];
                         break;
-                    case "BMP_TESTO_VARIABILE_4":
+                    case "Var4":
                         e.Value = stPezzoCorrente.sVariabile[3];
                         break;
-                    case "BMP_TESTO_VARIABILE_5":
+                    case "Var5":
                         e.Value = stPezzoCorrente.sVariabile[4];
                         break;
-                    case "BMP_TESTO_VARIABILE_6":
+                    case "Var6":
                         e.Value = stPezzoCorrente.sVariabile[5];
                         break;
-                    case "BMP_TESTO_VARIABILE_7":
+                    case "Var7":
                         e.Value = stPezzoCorrente.sVariabile[6];
                         break;
-                    case "BMP_TESTO_VARIABILE_8":
+                    case "Var8":
                         e.Value = stPezzoCorrente.sVariabile[7];
                         break;
-                    case "BMP_TESTO_VARIABILE_9":
+                    case "Var9":
                         e.Value = stPezzoCorrente.sVariabile[8];
                         break;
-                    case "BMP_TESTO_VARIABILE_10":
+                    case "Var10":
                         e.Value = stPezzoCorrente.sVariabile[9];
                         break;
-                    case "BMP_TESTO_VARIABILE_11":
+                    case "Var11":
                         e.Value = stPezzoCorrente.sVariabile[10];
                         break;
-                    case "BMP_TESTO_VARIABILE_12":
+                    case "Var12":
                         e.Value = stPezzoCorrente.sVariabile[11];
                         break;
-                    case "BMP_TESTO_VARIABILE_13":
+                    case "Var13":
                         e.Value = stPezzoCorrente.sVariabile[12];
                         break;
-                    case "BMP_TESTO_VARIABILE_14":
+                    case "Var14":
                         e.Value = stPezzoCorrente.sVariabile[13];
                         break;
-                    case "BMP_TESTO_VARIABILE_15":
+                    case "Var15":
                         e.Value = stPezzoCorrente.sVariabile[14];
                         break;
-                    case "BMP_TESTO_VARIABILE_16":
+                    case "Var16":
                         e.Value = stPezzoCorrente.sVariabile[15];
                         break;
-                    case "BMP_TESTO_VARIABILE_17":
+                    case "Var17":
                         e.Value = stPezzoCorrente.sVariabile[16];
                         break;
-                    case "BMP_TESTO_VARIABILE_18":
+                    case "Var18":
                         e.Value = stPezzoCorrente.sVariabile[17];
                         break;
-                    case "BMP_TESTO_VARIABILE_19":
+                    case "Var19":
                         e.Value = stPezzoCorrente.sVariabile[18];
                         break;
-                    case "BMP_TESTO_VARIABILE_20":
+                    case "Var20":
                         e.Value = stPezzoCorrente.sVariabile[19];
                         break;
-                    case "BMP_TESTO_VARIABILE_21":
+                    case "Var21":
                         e.Value = stPezzoCorrente.sVariabile[20];
                         break;
-                    case "BMP_TESTO_VARIABILE_22":
+                    case "Var22":
                         e.Value = stPezzoCorrente.sVariabile[21];
                         break;
-                    case "BMP_TESTO_VARIABILE_23":
+                    case "Var23":
                         e.Value = stPezzoCorrente.sVariabile[22];
                         break;
-                    case "BMP_TESTO_VARIABILE_24":
+                    case "Var24":
                         e.Value = stPezzoCorrente.sVariabile[23];
                         break;
-                    case "BMP_TESTO_VARIABILE_25":
+                    case "Var25":
                         e.Value = stPezzoCorrente.sVariabile[24];
                         break;
-                    case "BMP_TESTO_VARIABILE_26":
+                    case "Var26":
                         e.Value = stPezzoCorrente.sVariabile[25];
                         break;
-                    case "BMP_TESTO_VARIABILE_27":
+                    case "Var27":
                         e.Value = stPezzoCorrente.sVariabile[26];
                         break;
-                    case "BMP_TESTO_VARIABILE_28":
+                    case "Var28":
                         e.Value = stPezzoCorrente.sVariabile[27];
                         break;
-                    case "BMP_TESTO_VARIABILE_29":
+                    case "Var29":
                         e.Value = stPezzoCorrente.sVariabile[28];
                         break;
-                    case "BMP_TESTO_VARIABILE_30":
+                    case "Var30":
                         e.Value = stPezzoCorrente.sVariabile[29];
                         break;
-                    case "BMP_TESTO_VARIABILE_31":
+                    case "Var31":
                         e.Value = stPezzoCorrente.sVariabile[30];
                         break;
-                    case "BMP_TESTO_VARIABILE_32":
+                    case "Var32":
                         e.Value = stPezzoCorrente.sVariabile[31];
                         break;
-                    case "BMP_TESTO_VARIABILE_33":
+                    case "Var33":
                         e.Value = stPezzoCorrente.sVariabile[32];
                         break;
-                    case "BMP_TESTO_VARIABILE_34":
+                    case "Var34":
                         e.Value = stPezzoCorrente.sVariabile[33];
                         break;
-                    case "BMP_TESTO_VARIABILE_35":
+                    case "Var35":
                         e.Value = stPezzoCorrente.sVariabile[34];
                         break;
-                    case "BMP_TESTO_VARIABILE_36":
+                    case "Var36":
                         e.Value = stPezzoCorrente.sVariabile[35];
                         break;
-                    case "BMP_TESTO_VARIABILE_37":
+                    case "Var37":
                         e.Value = stPezzoCorrente.sVariabile[36];
                         break;
-                    case "BMP_TESTO_VARIABILE_38":
+                    case "Var38":
                         e.Value = stPezzoCorrente.sVariabile[37];
                         break;
-                    case "BMP_TESTO_VARIABILE_39":
+                    case "Var39":
                         e.Value = stPezzoCorrente.sVariabile[38];
                         break;
-                    case "BMP_TESTO_VARIABILE_40":
+                    case "Var40":
                         e.Value = stPezzoCorrente.sVariabile[39];
                         break;
-                    case "BMP_TESTO_VARIABILE_41":
+                    case "Var41":
                         e.Value = stPezzoCorrente.sVariabile[40];
                         break;
-                    case "BMP_TESTO_VARIABILE_42":
+                    case "Var42":
                         e.Value = stPezzoCorrente.sVariabile[41];
                         break;
-                    case "BMP_TESTO_VARIABILE_43":
+                    case "Var43":
                         e.Value = stPezzoCorrente.sVariabile[42];
                         break;
-                    case "BMP_TESTO_VARIABILE_44":
+                    case "Var44":
                         e.Value = stPezzoCorrente.sVariabile[43];
                         break;
-                    case "BMP_TESTO_VARIABILE_45":
+                    case "Var45":
                         e.Value = stPezzoCorrente.sVariabile[44];
                         break;
-                    case "BMP_TESTO_VARIABILE_46":
+                    case "Var46":
                         e.Value = stPezzoCorrente.sVariabile[45];
                         break;
-                    case "BMP_TESTO_VARIABILE_47":
+                    case "Var47":
                         e.Value = stPezzoCorrente.sVariabile[46];
                         break;
-                    case "BMP_TESTO_VARIABILE_48":
+                    case "Var48":
                         e.Value = stPezzoCorrente.sVariabile[47];
                         break;
-                    case "BMP_TESTO_VARIABILE_49":
+                    case "Var49":
                         e.Value = stPezzoCorrente.sVariabile[48];
                         break;
-                    case "BMP_TESTO_VARIABILE_50":
+                    case "Var50":
                         e.Value = stPezzoCorrente.sVariabile[49];
                         break;
-                    case "BMP_TESTO_DATA_ACCODAMENTO":
+                    case "DataAccodamento":
                         e.Value = stPezzoCorrente.sDataAccodamento;
                         break;
                 }

@@ -36,7 +36,7 @@ namespace Barcode
                 
                 switch (sValueName)
 				{
-					// Etichetta, Programma, the variables and Accodato are stored as typed. The
+					// Etichetta, Programma, the variables and DataAccodamento are stored as typed. The
 					// other text fields are trimmed.
 					case "Etichetta":
 						AG_stPezzoListaInEdit.sEtichetta = sValue;
@@ -71,159 +71,159 @@ namespace Barcode
 					case "Scarico":
 						AG_stPezzoListaInEdit.sScarico = sValue.Trim();
 						break;
-					// Variabile01 to Variabile50 map to indices 0 to 49. If sVariabile is shorter,
+					// Var1 to Var50 map to indices 0 to 49. If sVariabile is shorter,
 					// the exception is caught and logged below.
-					case "Variabile01":
+					case "Var1":
 						AG_stPezzoListaInEdit.sVariabile[0] = sValue;
 						break;
-					case "Variabile02":
+					case "Var2":
 						AG_stPezzoListaInEdit.sVariabile[1] = sValue;
 						break;
-					case "Variabile03":
+					case "Var3":
 						AG_stPezzoListaInEdit.sVariabile[2] = sValue;
 						break;
-					case "Variabile04":
+					case "Var4":
 						AG_stPezzoListaInEdit.sVariabile[3] = sValue;
 						break;
-					case "Variabile05":
+					case "Var5":
 						AG_stPezzoListaInEdit.sVariabile[4] = sValue;
 						break;
-					case "Variabile06":
+					case "Var6":
 						AG_stPezzoListaInEdit.sVariabile[5] = sValue;
 						break;
-					case "Variabile07":
+					case "Var7":
 						AG_stPezzoListaInEdit.sVariabile[6] = sValue;
 						break;
-					case "Variabile08":
+					case "Var8":
 						AG_stPezzoListaInEdit.sVariabile[7] = sValue;
 						break;
-					case "Variabile09":
+					case "Var9":
 						AG_stPezzoListaInEdit.sVariabile[8] = sValue;
 						break;
-					case "Variabile10":
+					case "Var10":
 						AG_stPezzoListaInEdit.sVariabile[9] = sValue;
 						break;
-					case "Variabile11":
+					case "Var11":
 						AG_stPezzoListaInEdit.sVariabile[10] = sValue;
 						break;
-					case "Variabile12":
+					case "Var12":
 						AG_stPezzoListaInEdit.sVariabile[11] = sValue;
 						break;
-					case "Variabile13":
+					case "Var13":
 						AG_stPezzoListaInEdit.sVariabile[12] = sValue;
 						break;
-					case "Variabile14":
+					case "Var14":
 						AG_stPezzoListaInEdit.sVariabile[13] = sValue;
 						break;
-					case "Variabile15":
+					case "Var15":
 						AG_stPezzoListaInEdit.sVariabile[14] = sValue;
 						break;
-					case "Variabile16":
+					case "Var16":
 						AG_stPezzoListaInEdit.sVariabile[15] = sValue;
 						break;
-					case "Variabile17":
+					case "Var17":
 						AG_stPezzoListaInEdit.sVariabile[16] = sValue;
 						break;
-					case "Variabile18":
+					case "Var18":
 						AG_stPezzoListaInEdit.sVariabile[17] = sValue;
 						break;
-					case "Variabile19":
+					case "Var19":
 						AG_stPezzoListaInEdit.sVariabile[18] = sValue;
 						break;
-					case "Variabile20":
+					case "Var20":
 						AG_stPezzoListaInEdit.sVariabile[19] = sValue;
 						break;
-					case "Variabile21":
+					case "Var21":
 						AG_stPezzoListaInEdit.sVariabile[20] = sValue;
 						break;
-					case "Variabile22":
+					case "Var22":
 						AG_stPezzoListaInEdit.sVariabile[21] = sValue;
 						break;
-					case "Variabile23":
+					case "Var23":
 						AG_stPezzoListaInEdit.sVariabile[22] = sValue;
 						break;
-					case "Variabile24":
+					case "Var24":
 						AG_stPezzoListaInEdit.sVariabile[23] = sValue;
 						break;
-					case "Variabile25":
+					case "Var25":
 						AG_stPezzoListaInEdit.sVariabile[24] = sValue;
 						break;
-					case "Variabile26":
+					case "Var26":
 						AG_stPezzoListaInEdit.sVariabile[25] = sValue;
 						break;
-					case "Variabile27":
+					case "Var27":
 						AG_stPezzoListaInEdit.sVariabile[26] = sValue;
 						break;
-					case "Variabile28":
+					case "Var28":
 						AG_stPezzoListaInEdit.sVariabile[27] = sValue;
 						break;
-					case "Variabile29":
+					case "Var29":
 						AG_stPezzoListaInEdit.sVariabile[28] = sValue;
 						break;
-					case "Variabile30":
+					case "Var30":
 						AG_stPezzoListaInEdit.sVariabile[29] = sValue;
 						break;
-					case "Variabile31":
+					case "Var31":
 						AG_stPezzoListaInEdit.sVariabile[30] = sValue;
 						break;
-					case "Variabile32":
+					case "Var32":
 						AG_stPezzoListaInEdit.sVariabile[31] = sValue;
 						break;
-					case "Variabile33":
+					case "Var33":
 						AG_stPezzoListaInEdit.sVariabile[32] = sValue;
 						break;
-					case "Variabile34":
+					case "Var34":
 						AG_stPezzoListaInEdit.sVariabile[33] = sValue;
 						break;
-					case "Variabile35":
+					case "Var35":
 						AG_stPezzoListaInEdit.sVariabile[34] = sValue;
 						break;
-					case "Variabile36":
+					case "Var36":
 						AG_stPezzoListaInEdit.sVariabile[35] = sValue;
 						break;
-					case "Variabile37":
+					case "Var37":
 						AG_stPezzoListaInEdit.sVariabile[36] = sValue;
 						break;
-					case "Variabile38":
+					case "Var38":
 						AG_stPezzoListaInEdit.sVariabile[37] = sValue;
 						break;
-					case "Variabile39":
+					case "Var39":
 						AG_stPezzoListaInEdit.sVariabile[38] = sValue;
 						break;
-					case "Variabile40":
+					case "Var40":
 						AG_stPezzoListaInEdit.sVariabile[39] = sValue;
 						break;
-					case "Variabile41":
+					case "Var41":
 						AG_stPezzoListaInEdit.sVariabile[40] = sValue;
 						break;
-					case "Variabile42":
+					case "Var42":
 						AG_stPezzoListaInEdit.sVariabile[41] = sValue;
 						break;
-					case "Variabile43":
+					case "Var43":
 						AG_stPezzoListaInEdit.sVariabile[42] = sValue;
 						break;
-					case "Variabile44":
+					case "Var44":
 						AG_stPezzoListaInEdit.sVariabile[43] = sValue;
 						break;
-					case "Variabile45":
+					case "Var45":
 						AG_stPezzoListaInEdit.sVariabile[44] = sValue;
 						break;
-					case "Variabile46":
+					case "Var46":
 						AG_stPezzoListaInEdit.sVariabile[45] = sValue;
 						break;
-					case "Variabile47":
+					case "Var47":
 						AG_stPezzoListaInEdit.sVariabile[46] = sValue;
 						break;
-					case "Variabile48":
+					case "Var48":
 						AG_stPezzoListaInEdit.sVariabile[47] = sValue;
 						break;
-					case "Variabile49":
+					case "Var49":
 						AG_stPezzoListaInEdit.sVariabile[48] = sValue;
 						break;
-					case "Variabile50":
+					case "Var50":
 						AG_stPezzoListaInEdit.sVariabile[49] = sValue;
 						break;
-					case "Accodato":
+					case "DataAccodamento":
 						AG_stPezzoListaInEdit.sDataAccodamento = sValue;
 						break;
 				}

@@ -256,12 +256,12 @@ namespace Barcode
 
 
 			// The row header width comes first, then each column width in order, each followed by
-			// "\r". Reading them back depends on this order.
-			AG_sColumnsWidth= grdLista.RowHeadersWidth.ToString() + "\r";
+			// ";". Reading them back depends on this order.
+			AG_sColumnsWidth= grdLista.RowHeadersWidth.ToString() + ";";
 			
 			for(int i=0;i<grdLista.ColumnCount;i++)
 			{
-				AG_sColumnsWidth= AG_sColumnsWidth +grdLista.Columns[i].Width.ToString() + "\r";
+				AG_sColumnsWidth= AG_sColumnsWidth +grdLista.Columns[i].Width.ToString() + ";";
 			}
 
 			// An open list is saved automatically on close.
@@ -316,11 +316,11 @@ namespace Barcode
 						}
 						
 						string sVar="";
-						// Each variable is written followed by "\r", so the number of fields per
-						// record depends on the size of sVariabile.
+						// Each variable is written followed by the field separator, so the number of
+						// fields per record depends on the size of sVariabile.
 						for(int j=0;j<=stP.sVariabile.GetUpperBound(0);j++)
 						{
-							sVar=sVar+ stP.sVariabile[j]+"\r";
+							sVar=sVar+ stP.sVariabile[j]+AG_sSeparatoreCampiTxt;
 						}
 
 						// For AG_nCliente 4, a piece is written only if its sDataAccodamento
@@ -331,41 +331,42 @@ namespace Barcode
 							DateTime dt;
 							if(DateTime.TryParse(stP.sDataAccodamento,out dt)&&!PuliziaReport(dt))
 							{	
-								// Fields are separated by "\r" and WriteLine adds the line
-								// terminator at the end. This field order is the file layout, so a
-								// change here must match whatever reads these files.
-								sw.WriteLine(stP.sEtichetta + "\r" +
-									stP.sProgramma + "\r" + 
-									stP.sCommento + "\r" + 
-									stP.sRipetizioni + "\r" + 
-									stP.sArea + "\r" +
-									stP.sMirror +"\r" +	
-									stP.sLunghezza + "\r" + 
-									stP.sAltezza + "\r" +	
-									stP.sSpessore + "\r" +
-									stP.sCarico + "\r" + 
-									stP.sScarico + "\r" + 
+								// Fields are separated by AG_sSeparatoreCampiTxt, as LeggeLista
+								// reads them, and WriteLine adds the line terminator at the end.
+								// This field order is the file layout, so a change here must match
+								// whatever reads these files.
+								sw.WriteLine(stP.sEtichetta + AG_sSeparatoreCampiTxt +
+									stP.sProgramma + AG_sSeparatoreCampiTxt + 
+									stP.sCommento + AG_sSeparatoreCampiTxt + 
+									stP.sRipetizioni + AG_sSeparatoreCampiTxt + 
+									stP.sArea + AG_sSeparatoreCampiTxt +
+									stP.sMirror +AG_sSeparatoreCampiTxt +	
+									stP.sLunghezza + AG_sSeparatoreCampiTxt + 
+									stP.sAltezza + AG_sSeparatoreCampiTxt +	
+									stP.sSpessore + AG_sSeparatoreCampiTxt +
+									stP.sCarico + AG_sSeparatoreCampiTxt + 
+									stP.sScarico + AG_sSeparatoreCampiTxt + 
 									sVar + 
-									stP.bAccodato.ToString() + "\r" + 
-									stP.sDataAccodamento + "\r" );
+									stP.bAccodato.ToString() + AG_sSeparatoreCampiTxt + 
+									stP.sDataAccodamento + AG_sSeparatoreCampiTxt );
 							}
 						}
 						else
 						{
-							sw.WriteLine(stP.sEtichetta + "\r" +
-								stP.sProgramma + "\r" + 
-								stP.sCommento + "\r" + 
-								stP.sRipetizioni + "\r" + 
-								stP.sArea + "\r" +	
-								stP.sMirror +"\r" +
-								stP.sLunghezza + "\r" + 
-								stP.sAltezza + "\r" +
-								stP.sSpessore + "\r" +	
-								stP.sCarico + "\r" + 
-								stP.sScarico + "\r" + 
+							sw.WriteLine(stP.sEtichetta + AG_sSeparatoreCampiTxt +
+								stP.sProgramma + AG_sSeparatoreCampiTxt + 
+								stP.sCommento + AG_sSeparatoreCampiTxt + 
+								stP.sRipetizioni + AG_sSeparatoreCampiTxt + 
+								stP.sArea + AG_sSeparatoreCampiTxt +	
+								stP.sMirror +AG_sSeparatoreCampiTxt +
+								stP.sLunghezza + AG_sSeparatoreCampiTxt + 
+								stP.sAltezza + AG_sSeparatoreCampiTxt +
+								stP.sSpessore + AG_sSeparatoreCampiTxt +	
+								stP.sCarico + AG_sSeparatoreCampiTxt + 
+								stP.sScarico + AG_sSeparatoreCampiTxt + 
 								sVar + 
-								stP.bAccodato.ToString() +"\r" + 
-								stP.sDataAccodamento + "\r" );
+								stP.bAccodato.ToString() +AG_sSeparatoreCampiTxt + 
+								stP.sDataAccodamento + AG_sSeparatoreCampiTxt );
 						}
 					}
 
