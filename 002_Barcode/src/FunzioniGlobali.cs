@@ -92,9 +92,10 @@ namespace Barcode
                 System.Data.Odbc.OdbcDataAdapter daAS400;
                 daAS400 = new System.Data.Odbc.OdbcDataAdapter("Select * from " + sTabella + " Where DATAORA=? AND COMMESSA=?;", connAS400);
                 daAS400.SelectCommand.Parameters.AddWithValue("@DATAORA", sData ?? "");
-                // COMMESSA is bound as a decimal. A non-numeric or null sCommessa throws here, and
-                // the catch reports it as a lookup failure and returns false.
-                daAS400.SelectCommand.Parameters.AddWithValue("@COMMESSA", decimal.Parse(sCommessa, System.Globalization.CultureInfo.InvariantCulture));
+                // COMMESSA is parsed as a decimal and bound as a double (the SQLite ODBC driver takes
+                // no decimal parameter). A non-numeric or null sCommessa throws here, and the catch
+                // reports it as a lookup failure and returns false.
+                daAS400.SelectCommand.Parameters.AddWithValue("@COMMESSA", (double)decimal.Parse(sCommessa, System.Globalization.CultureInfo.InvariantCulture));
                 System.Data.DataSet dsAS400 = new System.Data.DataSet();
                 daAS400.Fill(dsAS400, sTabella);
                 if (dsAS400.Tables[sTabella].Rows.Count > 0)
@@ -200,7 +201,7 @@ namespace Barcode
                 System.Data.Odbc.OdbcDataAdapter daAS400;
                 daAS400 = new System.Data.Odbc.OdbcDataAdapter("Select * from " + sTabella + " Where DATAORA=? AND COMMESSA=?;", connAS400);
                 daAS400.SelectCommand.Parameters.AddWithValue("@DATAORA", sData ?? "");
-                daAS400.SelectCommand.Parameters.AddWithValue("@COMMESSA", decimal.Parse(sCommessa, System.Globalization.CultureInfo.InvariantCulture));
+                daAS400.SelectCommand.Parameters.AddWithValue("@COMMESSA", (double)decimal.Parse(sCommessa, System.Globalization.CultureInfo.InvariantCulture));
                 System.Data.DataSet dsAS400 = new System.Data.DataSet();
                 daAS400.Fill(dsAS400, sTabella);
                 if (dsAS400.Tables[sTabella].Rows.Count > 0)
@@ -283,16 +284,17 @@ namespace Barcode
                     // Cancella e Riscrive il Record
                     daAS400.DeleteCommand = new System.Data.Odbc.OdbcCommand("DELETE FROM " + sTabella + " Where DATAORA=? AND COMMESSA=?;", connAS400);
                     daAS400.DeleteCommand.Parameters.AddWithValue("@DATAORA", sData ?? "");
-                    daAS400.DeleteCommand.Parameters.AddWithValue("@COMMESSA", decimal.Parse(sCommessa, System.Globalization.CultureInfo.InvariantCulture));
+                    daAS400.DeleteCommand.Parameters.AddWithValue("@COMMESSA", (double)decimal.Parse(sCommessa, System.Globalization.CultureInfo.InvariantCulture));
                     // Delete marks the row, and the first Update sends only the DELETE through
                     // DeleteCommand. The two steps do not share a transaction, so a failure after
                     // this point can leave the record deleted.
+                    object[] aValori = drAS400.ItemArray;
                     dsAS400.Tables[sTabella].Rows[0].Delete();
                     daAS400.Update(dsAS400, sTabella);
-                    // Re-adding a DataRow that was deleted and accepted needs an InsertCommand on
-                    // the adapter, which is never assigned here. Values written to the row before
-                    // Delete are meant to be inserted through this second Update.
-                    dsAS400.Tables[sTabella].Rows.Add(drAS400);
+                    // The values kept before Delete go back as a new row, written by this second
+                    // Update through the InsertCommand the command builder derives from the select.
+                    daAS400.InsertCommand = new System.Data.Odbc.OdbcCommandBuilder(daAS400).GetInsertCommand();
+                    dsAS400.Tables[sTabella].Rows.Add(aValori);
                     daAS400.Update(dsAS400, sTabella);
                     return true;
                 }

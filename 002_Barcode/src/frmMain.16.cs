@@ -108,6 +108,7 @@ namespace Barcode
             this.accodaToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
             this.cercaToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
             this.resettaToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
+            this.renvalinToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
             this.openFileDialog1 = new System.Windows.Forms.OpenFileDialog();
             this.serialPort1 = new System.IO.Ports.SerialPort(this.components);
             this.statusStrip1 = new System.Windows.Forms.StatusStrip();
@@ -856,10 +857,12 @@ namespace Barcode
             this.opzioniToolStripMenuItem1,
             this.accodaToolStripMenuItem,
             this.cercaToolStripMenuItem,
-            this.resettaToolStripMenuItem});
+            this.resettaToolStripMenuItem,
+            this.renvalinToolStripMenuItem});
             this.opzioniToolStripMenuItem.Name = "opzioniToolStripMenuItem";
             this.opzioniToolStripMenuItem.Size = new System.Drawing.Size(71, 20);
             this.opzioniToolStripMenuItem.Text = "Opzioni...";
+            this.opzioniToolStripMenuItem.DropDownOpening += new System.EventHandler(this.opzioniToolStripMenuItem_DropDownOpening);
             // 
             // reportToolStripMenuItem
             // 
@@ -895,6 +898,14 @@ namespace Barcode
             this.resettaToolStripMenuItem.Size = new System.Drawing.Size(127, 22);
             this.resettaToolStripMenuItem.Text = "Resetta...";
             this.resettaToolStripMenuItem.Click += new System.EventHandler(this.resettaToolStripMenuItem_Click);
+            // 
+            // renvalinToolStripMenuItem
+            // 
+            this.renvalinToolStripMenuItem.Name = "renvalinToolStripMenuItem";
+            this.renvalinToolStripMenuItem.Size = new System.Drawing.Size(127, 22);
+            this.renvalinToolStripMenuItem.Text = "Renvalin AS/400...";
+            this.renvalinToolStripMenuItem.Visible = false;
+            this.renvalinToolStripMenuItem.Click += new System.EventHandler(this.renvalinToolStripMenuItem_Click);
             // 
             // openFileDialog1
             // 
@@ -963,5 +974,7 @@ namespace Barcode
             this.PerformLayout();
 
         }
+
+        private System.Windows.Forms.ToolStripMenuItem renvalinToolStripMenuItem;
     }
 }

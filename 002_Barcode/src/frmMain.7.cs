@@ -124,6 +124,27 @@ namespace Barcode
 		}
 		#endregion
 
+		#region Renvalin AS/400
+		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
+		private void opzioniToolStripMenuItem_DropDownOpening(object sender, System.EventArgs e)
+		{
+			string sTod;
+			// The Renvalin window is offered only when an AS/400 connection is configured.
+			renvalinToolStripMenuItem.Visible = (AG_sConnAS400 != "");
+			Funzioni.RisorsaStringa("Renvalin AS/400...", out sTod);
+			renvalinToolStripMenuItem.Text = sTod;
+		}
+
+		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
+		private void renvalinToolStripMenuItem_Click(object sender, System.EventArgs e)
+		{
+			Barcode.frmRenvalin frmRenvalin1 = new Barcode.frmRenvalin();
+			// The window reads the connection and the table through this form.
+			frmRenvalin1.frmBarcode = this;
+			frmRenvalin1.ShowDialog();
+		}
+		#endregion
+
 		#region serialPort1_DataReceived
 		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private void serialPort1_DataReceived(object sender, System.IO.Ports.SerialDataReceivedEventArgs e)

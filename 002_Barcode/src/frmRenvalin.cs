@@ -54,6 +54,7 @@ namespace Barcode
                     // The connection is passed by reference, so the callee may replace the
                     // connection held by the main form. A row is added only when the call returns
                     // true, so a failed lookup leaves the grid unchanged.
+                    Funzioni.frmMain1 = frmBarcode;
                     if (Funzioni.CercaAS400Renvalin(ref frmBarcode.AG_connAS400, frmBarcode.AG_sTabella, txtData.Text, txtCommessa5.Text, txtPila.Text, txtOrdine.Text, ref dati))
                     {
                         grdAS400.Rows.Add();
@@ -198,312 +199,313 @@ namespace Barcode
 
                     // Cell values are turned into strings with ToString, so a number typed or
                     // stored in the grid is sent as its text form.
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s1 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s1 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s2 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s2 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s3 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s3 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s4 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s4 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s5 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s5 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s6 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s6 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s7 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s7 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s8 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s8 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s9 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s9 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s10 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s11 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s12 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s13 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s14 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s15 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s16 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s17 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s18 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s19 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s20 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s10 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
 
-
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s21 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s11 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s22 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s12 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s23 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s13 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s24 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s14 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s25 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s15 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s26 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s16 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s27 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s17 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s28 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s18 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s29 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s19 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s30 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s31 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s32 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s33 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s34 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s35 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s36 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s37 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s38 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s39 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s40 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s41 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s42 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s43 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s44 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s45 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s46 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s47 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s48 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s49 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s50 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s51 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s52 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s53 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s54 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s55 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s56 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s57 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s58 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s59 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
-                    }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
-                    {
-                        dati.s60 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s20 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
 
 
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s61 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s21 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s62 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s22 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s63 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s23 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s64 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s24 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s65 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s25 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s66 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s26 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s67 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s27 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s68 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s28 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s69 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s29 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s70 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s30 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
 
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s71 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s31 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s72 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s32 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
-                    if (grdAS400.Rows[acnt].Cells[y].Value != null)
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
                     {
-                        dati.s73 = grdAS400.Rows[acnt].Cells[y++].Value.ToString();
+                        dati.s33 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s34 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s35 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s36 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s37 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s38 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s39 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s40 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s41 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s42 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s43 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s44 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s45 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s46 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s47 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s48 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s49 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s50 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s51 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s52 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s53 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s54 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s55 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s56 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s57 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s58 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s59 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s60 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+
+
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s61 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s62 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s63 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s64 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s65 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s66 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s67 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s68 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s69 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s70 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s71 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s72 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
+                    }
+                    if (grdAS400.Rows[acnt].Cells[y++].Value != null)
+                    {
+                        dati.s73 = grdAS400.Rows[acnt].Cells[y - 1].Value.ToString();
                     }
 
                     // The keys are read from the text boxes as they stand now, not from the row.
                     // If the user changes the job number or date after searching, the update
                     // targets those new keys. Only a true result shows the confirmation, and a
                     // false result gives no message.
+                    Funzioni.frmMain1 = frmBarcode;
                     if (Funzioni.AggiornaAS400Renvalin(ref frmBarcode.AG_connAS400, frmBarcode.AG_sTabella, txtData.Text, txtCommessa5.Text, txtPila.Text, txtOrdine.Text, ref dati))
                     {
                         MessageBox.Show("Dati aggiornati");
