@@ -407,9 +407,9 @@ namespace Barcode
 							{
 								break;
 							}
-							// InnerText joins the text of all child nodes, the Russo child
-							// included.
-							AG_sSimulaTastiera = xi.InnerText;
+							// Stored in the first attribute, as ScriveXml writes it; the Russo
+							// child holds the second string.
+							AG_sSimulaTastiera = xi.Attributes[0].Value;
 							// Only the first level of children is searched; on load, the last
 							// child named Russo sets the value.
 							foreach (XmlNode xx in xi)

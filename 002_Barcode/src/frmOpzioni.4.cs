@@ -327,6 +327,7 @@ namespace Barcode
             // cmbStopBits
             // 
             this.cmbStopBits.FormattingEnabled = true;
+            this.cmbStopBits.Items.AddRange(new object[] { "One", "OnePointFive", "Two" });
             this.cmbStopBits.Location = new System.Drawing.Point(147, 124);
             this.cmbStopBits.Name = "cmbStopBits";
             this.cmbStopBits.Size = new System.Drawing.Size(88, 21);
@@ -345,6 +346,7 @@ namespace Barcode
             // cmbDataBits
             // 
             this.cmbDataBits.FormattingEnabled = true;
+            this.cmbDataBits.Items.AddRange(new object[] { "5", "6", "7", "8" });
             this.cmbDataBits.Location = new System.Drawing.Point(147, 97);
             this.cmbDataBits.Name = "cmbDataBits";
             this.cmbDataBits.Size = new System.Drawing.Size(88, 21);
@@ -363,6 +365,7 @@ namespace Barcode
             // cmbParity
             // 
             this.cmbParity.FormattingEnabled = true;
+            this.cmbParity.Items.AddRange(new object[] { "None", "Odd", "Even", "Mark", "Space" });
             this.cmbParity.Location = new System.Drawing.Point(147, 70);
             this.cmbParity.Name = "cmbParity";
             this.cmbParity.Size = new System.Drawing.Size(88, 21);
@@ -381,6 +384,7 @@ namespace Barcode
             // cmbBaudRate
             // 
             this.cmbBaudRate.FormattingEnabled = true;
+            this.cmbBaudRate.Items.AddRange(new object[] { "1200", "2400", "4800", "9600", "19200", "38400", "57600", "115200" });
             this.cmbBaudRate.Location = new System.Drawing.Point(147, 43);
             this.cmbBaudRate.Name = "cmbBaudRate";
             this.cmbBaudRate.Size = new System.Drawing.Size(88, 21);

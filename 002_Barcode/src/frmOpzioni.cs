@@ -625,6 +625,8 @@ namespace Barcode
 				chkTpaEdi32.Checked = (!frmBarcode.AG_bTpaEdi32);
 				chkEstensioneDxf.Checked = frmBarcode.AG_bEstensioneDxf;
 
+				cmbPorta.Items.AddRange(System.IO.Ports.SerialPort.GetPortNames());
+				if (!cmbPorta.Items.Contains(frmBarcode.AG_sPortaSeriale)) cmbPorta.Items.Add(frmBarcode.AG_sPortaSeriale);
 				// The stored port is applied only when it matches an item exactly. Otherwise the
 				// combo keeps its designer text. The same applies to the four serial settings
 				// below.

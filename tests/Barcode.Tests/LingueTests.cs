@@ -1,0 +1,84 @@
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.Globalization;
+using System.IO;
+using System.Resources;
+using System.Threading;
+using System.Windows.Forms;
+using Xunit;
+
+namespace Barcode.Tests
+{
+    public class LingueTests
+    {
+        [Fact]
+        public void Lingua_DaTpaIni_MenuMessaggioECampiInQuellaLingua()
+        {
+            Program.Clean();
+            File.WriteAllText(Program.Dir + "TPA.INI", "[RAC-TPA]\r\nLINGUA=GER\r\n");
+            // Fields saved under the previous language (ITA) are translated on reading.
+            frmMain frm = ImpostazioniTests.FormCon(s => ImpostazioniTests.Campi(ImpostazioniTests.Campi(s
+                .Replace("<LinguaPrec Valore=\"\" />", "<LinguaPrec Valore=\"ITA\" />"),
+                "AG_WsCncCampi", "1", "Programma"), "AG_ColonneListerWscCnc2000", "A", "Var.3"));
+            Assert.Equal("GER", frm.AG_sLingua);
+            Assert.Equal("Programm", frm.AG_aCampiEtichetta[1]);
+            Assert.Equal("Var.3", frm.AG_aColonneListerWscCnc2000[1]);
+
+            // The missing-key message box is closed from inside its modal loop.
+            Modale.Con<Form>(() => Program.Call(frm, "frmMain_Load", frm, EventArgs.Empty), f => { });
+            Assert.Contains(";;1;Schlüssel nicht vorhanden;", File.ReadAllText(Program.Dir + "TpaBarErr.txt"));
+            Assert.Equal("Neue Liste", Program.Get<ToolStripMenuItem>(frm, "nuovaToolStripMenuItem").Text);
+            Assert.Equal("Optionen...", Program.Get<ToolStripMenuItem>(frm, "opzioniToolStripMenuItem1").Text);
+            Assert.Equal("Länge", Program.Get<DataGridViewColumn>(frm, "Lunghezza").HeaderText);
+        }
+
+        [Fact]
+        public void Lingua_DallaCultura_LinguaIniSconosciutaIgnorata()
+        {
+            Program.Clean();
+            File.WriteAllText(Program.Dir + "TPA.INI", "[RAC-TPA]\r\nLINGUA=XYZ\r\n");
+            CultureInfo ci = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("fr-FR");
+            try
+            {
+                Assert.Equal("FRA", ImpostazioniTests.FormCon(s => s).AG_sLingua);
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = ci;
+            }
+        }
+
+        [Fact]
+        public void Lingue_OgniLinguaHaOgniChiave()
+        {
+            Program.Clean();
+            frmMain frm = ImpostazioniTests.FormCon(s => s);
+            FunzioniGlobali fz = Program.Get<FunzioniGlobali>(frm, "Funzioni");
+            fz.frmMain1 = frm;
+            List<string> chiavi = new List<string>();
+            using (ResourceReader rr = new ResourceReader(typeof(frmMain).Assembly.GetManifestResourceStream("Barcode.Resource_ITA.resources")))
+            {
+                foreach (DictionaryEntry d in rr) chiavi.Add((string)d.Key);
+            }
+            Assert.Contains("ErrIO", chiavi);
+            foreach (string sLingua in new[] { "ITA", "ENG", "FRA", "GER", "SPA", "RUS", "CHS" })
+            {
+                frm.AG_sLingua = sLingua;
+                string s;
+                foreach (string k in chiavi)
+                {
+                    Assert.True(fz.RisorsaStringa(k, out s) && s != "", sLingua + ": " + k);
+                }
+                // A label tag, a lister command and the code that translates both: one text.
+                string sTag, sComando, sCodice;
+                fz.RisorsaStringa("{Prog}", out sTag);
+                fz.RisorsaStringa("3078", out sComando);
+                fz.RisorsaStringa("#+COD:E0083", out sCodice);
+                Assert.Equal(sTag, sComando);
+                Assert.Equal(sTag, sCodice);
+            }
+        }
+    }
+}
