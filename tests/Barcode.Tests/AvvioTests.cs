@@ -7,28 +7,6 @@ namespace Barcode.Tests
 {
     public class AvvioTests
     {
-        /// <summary>Closes the missing-key message box from inside its own modal loop.</summary>
-        private static string ChiudeMessaggio()
-        {
-            string sTesto = null;
-            Timer t = new Timer { Interval = 200 };
-            t.Tick += (s, e) =>
-            {
-                foreach (Form f in Application.OpenForms)
-                {
-                    if (f.GetType().Name == "MessageBoxForm")
-                    {
-                        foreach (Control c in f.Controls) sTesto += c.Text;
-                        f.Close();
-                        t.Stop();
-                        return;
-                    }
-                }
-            };
-            t.Start();
-            return sTesto;
-        }
-
         [Fact]
         public void Avvio_LeggeImpostazioni_ChiaveAssente_ScriveErroreEChiude()
         {
@@ -40,8 +18,8 @@ namespace Barcode.Tests
             Assert.Equal("ITA", frm.AG_sLingua);
             Assert.Equal("/tmp/prodotti", frm.AG_sDirProduct);
 
-            ChiudeMessaggio();
-            Program.Call(frm, "frmMain_Load", frm, EventArgs.Empty);
+            // The missing-key message box is closed from inside its modal loop.
+            Assert.True(Modale.Con<Form>(() => Program.Call(frm, "frmMain_Load", frm, EventArgs.Empty), f => { }));
 
             Assert.Contains(";;1;Chiave non presente;", File.ReadAllText(Program.Dir + "TpaBarErr.txt"));
             Assert.Equal("Nuova Lista", Program.Get<ToolStripMenuItem>(frm, "nuovaToolStripMenuItem").Text);

@@ -100,17 +100,11 @@ namespace Barcode.Tests
         }
 
         [Fact]
-        public void Impostazioni_FileMancanteOGuasto_RipristinaIlPredefinito()
+        public void Impostazioni_FileGuasto_RipristinaIlPredefinito()
         {
+            // A missing file: AvvioTests.Avvio_SenzaTpalayout_CopiaIlDefaultEScriveAvviso.
             Program.Clean();
-            frmMain frm = Program.Form();
-            Assert.Equal(File.ReadAllText(Predefinito), File.ReadAllText(Xml));
-            // The constructor runs before a language is attached to Funzioni: the ErrIO text is "".
-            Assert.EndsWith("\t\t1\t\n", File.ReadAllText(Program.Dir + "TpaBarWrn.txt"));
-            Assert.Equal("None", frm.AG_sParitySeriale);
-
-            Program.Clean();
-            frm = FormCon(s => s.Replace("<LogoTPA Valore=\"False\" />", "<LogoTPA Valore=\"forse\" />"));
+            FormCon(s => s.Replace("<LogoTPA Valore=\"False\" />", "<LogoTPA Valore=\"forse\" />"));
             Assert.Equal(File.ReadAllText(Predefinito), File.ReadAllText(Xml));
             Assert.EndsWith("\t\t1\t\t\n", File.ReadAllText(Program.Dir + "TpaBarErr.txt"));
         }

@@ -13,8 +13,9 @@ namespace Barcode.Tests
     public class LingueTests
     {
         [Fact]
-        public void Lingua_DaTpaIni_MenuMessaggioECampiInQuellaLingua()
+        public void Lingua_DaTpaIni_CampiSalvatiInAltraLinguaTradotti()
         {
+            // The menu and the missing-key message in the TPA.INI language: AvvioTests.
             Program.Clean();
             File.WriteAllText(Program.Dir + "TPA.INI", "[RAC-TPA]\r\nLINGUA=GER\r\n");
             // Fields saved under the previous language (ITA) are translated on reading.
@@ -24,13 +25,6 @@ namespace Barcode.Tests
             Assert.Equal("GER", frm.AG_sLingua);
             Assert.Equal("Programm", frm.AG_aCampiEtichetta[1]);
             Assert.Equal("Var.3", frm.AG_aColonneListerWscCnc2000[1]);
-
-            // The missing-key message box is closed from inside its modal loop.
-            Modale.Con<Form>(() => Program.Call(frm, "frmMain_Load", frm, EventArgs.Empty), f => { });
-            Assert.Contains(";;1;Schlüssel nicht vorhanden;", File.ReadAllText(Program.Dir + "TpaBarErr.txt"));
-            Assert.Equal("Neue Liste", Program.Get<ToolStripMenuItem>(frm, "nuovaToolStripMenuItem").Text);
-            Assert.Equal("Optionen...", Program.Get<ToolStripMenuItem>(frm, "opzioniToolStripMenuItem1").Text);
-            Assert.Equal("Länge", Program.Get<DataGridViewColumn>(frm, "Lunghezza").HeaderText);
         }
 
         [Fact]
