@@ -122,7 +122,7 @@ namespace Barcode
 		public const string MAR_sFRA = "FRA";
 		public const string MAR_sDEU = "GER";
 		public const string MAR_sESP = "SPA";
-		public const string MAR_sCHS = "CHS";
+		public const string MAR_sCHS = "zh";
 		public const string MAR_sRUS = "RUS";
 		//nomi delle funzioni matematiche (stessa lunghezza per gruppo)
 		public const string MA_sLOGN = "LOG";

@@ -45,6 +45,32 @@ namespace Barcode.Tests
         }
 
         [Fact]
+        public void Lingua_ProdIniZh_DopoOkOpzioniTestiCinesi()
+        {
+            Program.Clean();
+            string sIni = Program.Dir + "inizh";
+            Directory.CreateDirectory(sIni);
+            File.WriteAllText(sIni + "/Prod.ini", "[Percorsi]\r\nLingua=zh\r\n");
+            frmMain frm = ImpostazioniTests.FormCon(s => s);
+            // frmMain_Load's first step, before the key check: the lookups follow this window's language.
+            Program.Get<FunzioniGlobali>(frm, "Funzioni").frmMain1 = frm;
+            Assert.True(Modale.Con<frmOpzioni>(() => Program.Call(frm, "opzioniToolStripMenuItem1_Click", frm, EventArgs.Empty), dlg =>
+            {
+                Program.Get<TextBox>(dlg, "txtDirTpaini").Text = sIni;
+                Program.Call(dlg, "btnOk_Click", dlg, EventArgs.Empty);
+                dlg.DialogResult = DialogResult.OK;
+            }));
+            Directory.Delete(sIni, true);
+            Assert.Equal("zh", frm.AG_sLingua);
+
+            // A label typed by a USB reader: the warning the timer writes carries Resource_CHS's text.
+            frm.AG_bLettoreUSB = true;
+            Program.Get<TextBox>(frm, "txtEtichetta").Text = "AB123";
+            Program.Call(frm, "timer1_Tick", null, EventArgs.Empty);
+            Assert.Contains(";;1;B0000 代码长度错误: 5: AB123: ", File.ReadAllText(frm.AG_sFileAvvisi));
+        }
+
+        [Fact]
         public void Lingue_OgniLinguaHaOgniChiave()
         {
             Program.Clean();
@@ -57,7 +83,7 @@ namespace Barcode.Tests
                 foreach (DictionaryEntry d in rr) chiavi.Add((string)d.Key);
             }
             Assert.Contains("ErrIO", chiavi);
-            foreach (string sLingua in new[] { "ITA", "ENG", "FRA", "GER", "SPA", "RUS", "CHS" })
+            foreach (string sLingua in new[] { "ITA", "ENG", "FRA", "GER", "SPA", "RUS", "zh" })
             {
                 frm.AG_sLingua = sLingua;
                 string s;
