@@ -13,14 +13,12 @@ Partial Public Class AlbatrosApp
         Dim ris As Boolean = False
 
         ' The loop is left only through Exit While, after an attempt with no exception. Every
-        ' exception from the slot write or from the success-path log leads back here through
-        ' Continue While. The only other way out is an exception thrown inside the catch block
-        ' itself.
+        ' exception from the slot write leads back here through Continue While. The only other
+        ' way out is an exception thrown inside the catch block itself.
         While True
             Try
                 ' The flag is cleared at the start of every attempt, so the returned value
-                ' reflects only the last attempt. Without this, an attempt whose write returned
-                ' but whose debug log then threw would leave True behind going into the retry.
+                ' reflects only the last attempt.
                 ris = False
                 ' Slots are numbered from 1 to 399, and each number maps to its own field
                 ' DispositivoN. There is no Case Else. Zero, negative numbers and anything above
@@ -1234,9 +1232,8 @@ Partial Public Class AlbatrosApp
                         ris = True
                 End Select
 
-                ' This log write sits inside the Try, so an exception from it is handled like a
-                ' failed device write. The catch pauses, loops, and writes the same value to the
-                ' same slot again, even though the first write had already returned.
+                ' A log file that can't be written is passed over: the write to the slot has
+                ' already completed and is not repeated.
                 If AG_bDebug2 Then
                     ' The text is identical to the failure-path entry. If both AG_bDebug and
                     ' AG_bDebug2 are on, a single line cannot tell a completed write from a failed
@@ -1247,7 +1244,10 @@ Partial Public Class AlbatrosApp
                     ' date-time text, and can even belong to the following second. A write to slot
                     ' 57 appends "<local date-time>;317;OLE SettaDispositivoStringa 57 - " plus CR
                     ' LF, with the date-time formatted by the current culture.
-                    My.Computer.FileSystem.WriteAllText(AG_sFileDebug, System.DateTime.Now.ToString & ";" & System.DateTime.Now.Millisecond.ToString & ";" & "OLE " & "SettaDispositivoStringa " & nDispositivo.ToString & " - " & vbCrLf, True)
+                    Try
+                        My.Computer.FileSystem.WriteAllText(AG_sFileDebug, System.DateTime.Now.ToString & ";" & System.DateTime.Now.Millisecond.ToString & ";" & "OLE " & "SettaDispositivoStringa " & nDispositivo.ToString & " - " & vbCrLf, True)
+                    Catch
+                    End Try
                 End If
 
             Catch exc As Exception
@@ -1271,9 +1271,8 @@ Partial Public Class AlbatrosApp
                 ' write, only for an unknown slot number.
                 Continue While
             End Try
-            ' This line is reached only when the whole Try body ran without an exception,
-            ' including the optional log write. Continue While in the catch skips it, so a failed
-            ' attempt never falls through to here.
+            ' This line is reached only when the whole Try body ran without an exception.
+            ' Continue While in the catch skips it, so a failed attempt never falls through to here.
             Exit While
         End While
         ' After a normal exit, True means one of slots 1 to 399 was assigned during the last

@@ -111,7 +111,12 @@ Partial Public Class AlbatrosApp
         Do
             Try
                 If Not Campo Is Nothing Then CType(Campo.GetValue(Me), CncDevice).Value = dValore
-                If AG_bDebug2 = True Then My.Computer.FileSystem.WriteAllText(AG_sFileDebug, Now.ToString & ";" & Now.Millisecond.ToString & ";OLE SettaDispositivoDouble " & nDispositivo.ToString & " - " & vbCrLf, True)
+                If AG_bDebug2 = True Then
+                    Try
+                        My.Computer.FileSystem.WriteAllText(AG_sFileDebug, Now.ToString & ";" & Now.Millisecond.ToString & ";OLE SettaDispositivoDouble " & nDispositivo.ToString & " - " & vbCrLf, True)
+                    Catch
+                    End Try
+                End If
                 Exit Do
             Catch ex As System.Exception
                 If AG_bDebug = True Then My.Computer.FileSystem.WriteAllText(AG_sFileDebug, Now.ToString & ";" & Now.Millisecond.ToString & ";OLE SettaDispositivoDouble " & nDispositivo.ToString & " - " & vbCrLf, True)

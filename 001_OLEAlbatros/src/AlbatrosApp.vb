@@ -26,8 +26,7 @@ Partial Public Class AlbatrosApp
       ' so a device that keeps failing keeps the caller waiting indefinitely.
       Do
          ' Everything from the Select to Exit Do is inside the Try. An exception from the device
-         ' write or from the success log line both send control to the Catch block and then to
-         ' another pass.
+         ' write sends control to the Catch block and then to another pass.
          Try
             ' Reset on every pass so that a number with no matching Case reports False, even
             ' though that pass still leaves the loop normally.
@@ -1249,10 +1248,14 @@ Partial Public Class AlbatrosApp
             ' and not the exception message. Now is read twice, so the milliseconds can come from
             ' a slightly later moment than the date and time before them. For output 12, the
             ' appended text is the date and time, a semicolon, the milliseconds, then ";OLE
-            ' SettaDispositivo 12 - " and a line break. This write is inside the Try, so if
-            ' appending to AG_sFileDebug throws, the Catch block runs. After the pause, the same
-            ' value is then written to the device a second time.
-            If AG_bDebug2 = True Then My.Computer.FileSystem.WriteAllText(AG_sFileDebug, Now.ToString & ";" & Now.Millisecond.ToString & ";OLE SettaDispositivo " & nDispositivo.ToString & " - " & vbCrLf, True)
+            ' SettaDispositivo 12 - " and a line break. A log file that can't be written is
+            ' passed over: the device write has already completed and is not repeated.
+            If AG_bDebug2 = True Then
+               Try
+                  My.Computer.FileSystem.WriteAllText(AG_sFileDebug, Now.ToString & ";" & Now.Millisecond.ToString & ";OLE SettaDispositivo " & nDispositivo.ToString & " - " & vbCrLf, True)
+               Catch
+               End Try
+            End If
             ' Reached both after a successful write and for a number with no matching Case. It is
             ' the only exit from the loop, and it is skipped whenever anything above it throws.
             Exit Do

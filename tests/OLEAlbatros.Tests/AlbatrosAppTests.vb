@@ -109,6 +109,20 @@ Public Class AlbatrosAppTests
         Assert.Equal(1, nEventi)
     End Sub
 
+    ' Un file di debug che non si puo' scrivere (qui una cartella) non fa ripetere una scrittura riuscita
+    <Fact>
+    Public Sub DebugNonScrivibile_ScritturaRiuscitaNonRipetuta()
+        Dim Albatros As AlbatrosApp = Avvia(0)
+        Albatros.SettaDebug(False)
+        Albatros.AG_bDebug2 = True
+        Albatros.AG_sFileDebug = AG_sDir
+        Assert.True(Albatros.ImpostaDispositivo(5, "M1", "G1", "S1", "D5"))
+        Dim Scritture As Task(Of Boolean) = Task.Run(Function() Albatros.SettaDispositivo(5, 1) And Albatros.SettaDispositivoStringa(5, "AB") And Albatros.SettaDispositivoDouble(5, 2.5))
+        Assert.True(Scritture.Wait(5000), "la scrittura riuscita viene ripetuta senza fine")
+        Assert.True(Scritture.Result)
+        Assert.Equal(3, Journal().Count(Function(r) r.StartsWith("Value ")))
+    End Sub
+
     <Fact>
     Public Sub DispositivoNonImpostato_NonArrivaEdEsce()
         Dim Albatros As AlbatrosApp = Avvia(0)
