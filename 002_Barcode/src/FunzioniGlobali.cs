@@ -432,9 +432,8 @@ namespace Barcode
             {
                 string sOperat = sValore.Substring(nIndice - frmMain.MA_sSQRT.Length, frmMain.MA_sSQRT.Length);
                 if (sOperat == frmMain.MA_sSQRT) { dRisultatoMath = System.Math.Sqrt(dRisultato); bRisTrov = true; };
-                // IEEERemainder divided by the truncated value, so a value between -1 and 1 gives
-                // a divisor of 0 and NaN.
-                if (sOperat == frmMain.MA_sFRAC) { dRisultatoMath = System.Math.IEEERemainder(dRisultato, System.Math.Truncate(dRisultato)); bRisTrov = true; };
+                // The fractional part keeps the sign of the value: -1.25 gives -0.25.
+                if (sOperat == frmMain.MA_sFRAC) { dRisultatoMath = dRisultato - System.Math.Truncate(dRisultato); bRisTrov = true; };
                 nLunFunzMath = frmMain.MA_sSQRT.Length;
             }
 
@@ -930,7 +929,7 @@ namespace Barcode
 
         /// <summary>
         /// Removes only one trailing separator: "C:\dir\\" becomes "C:\dir\". An empty string is
-        /// left unchanged because both LastIndexOf results are -1, which is not nLen - 1.
+        /// left unchanged.
         /// </summary>
         public void RimuoveSep(ref string strPathName)
         {
@@ -939,7 +938,7 @@ namespace Barcode
             int nLen = strPathName.Length;
             int nLastSep = strPathName.LastIndexOf('\\');
             int nLastSep2 = strPathName.LastIndexOf('/');
-            if (nLastSep == nLen - 1 || nLastSep2 == nLen - 1)
+            if (nLen > 0 && (nLastSep == nLen - 1 || nLastSep2 == nLen - 1))
             {
                 strPathName = strPathName.Substring(0, nLen - 1);
             }

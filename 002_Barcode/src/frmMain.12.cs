@@ -245,10 +245,8 @@ namespace Barcode
                 {
                     // Row headers show 1-based numbers, so row index 0 is labelled "1".
                     grdLista.Rows[e.RowIndex].HeaderCell.Value = Convert.ToString(e.RowIndex + 1);
-                    // The colour is only ever set, never cleared, so a row keeps its highlight
-                    // after its item stops being queued or when another item comes to occupy that
-                    // index.
-                    if (stPezzoCorrente.bAccodato) grdLista.Rows[e.RowIndex].DefaultCellStyle.BackColor = Color.LightSkyBlue;
+                    // Queued items are highlighted; any other item gets the grid's own colour back.
+                    grdLista.Rows[e.RowIndex].DefaultCellStyle.BackColor = stPezzoCorrente.bAccodato ? Color.LightSkyBlue : Color.Empty;
                 }
             }
 

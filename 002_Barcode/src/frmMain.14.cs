@@ -567,7 +567,7 @@ namespace Barcode
 
 				// Example with Iniziale 3, Finale 7 and "ABCDEFGHIJ": Substring(2) gives
 				// "CDEFGHIJ", then the first 5 characters give "CDEFG".
-				if(sEtichetta.Length>=(AG_nCarattereFinale-AG_nCarattereIniziale))
+				if(sEtichetta.Length>=(AG_nCarattereFinale-AG_nCarattereIniziale) && sEtichetta.Length>=AG_nCarattereIniziale-1)
 				{
 					if(AG_nCarattereIniziale >1)
 					{

@@ -306,8 +306,9 @@ namespace Barcode
 				{
 					// Trimming uses 1-based inclusive positions. With start 3 and end 10, a
 					// reading must be at least 7 characters long. It then loses its first 2
-					// characters and keeps the next 8.
-					if (sReadString.Length >= (AG_nCarattereFinale - AG_nCarattereIniziale))
+					// characters and keeps the next 8. A reading that ends before the start
+					// position is not queued.
+					if (sReadString.Length >= (AG_nCarattereFinale - AG_nCarattereIniziale) && sReadString.Length >= AG_nCarattereIniziale - 1)
 					{
 
 

@@ -95,9 +95,10 @@ namespace Barcode
 				string sLastSalvato = "";
 				// Positions are 1-based and inclusive. With start 3 and end 6, "AB1234XY" gives
 				// "1234". A negative end drops that many characters from the tail instead: with
-				// start 1 and end -2, "1234XY" gives "1234". When start is 0, nothing is extracted
-				// and sLastSalvato stays empty, which selects the branches below that test for "".
-				if (AG_nCarattereInizialeTxt>0 && sDataCodice.Length>=AG_nCarattereFinaleTxt-AG_nCarattereInizialeTxt)
+				// start 1 and end -2, "1234XY" gives "1234". When start is 0, or the label ends
+				// before the start, nothing is extracted and sLastSalvato stays empty, which
+				// selects the branches below that test for "".
+				if (AG_nCarattereInizialeTxt>0 && sDataCodice.Length>=AG_nCarattereFinaleTxt-AG_nCarattereInizialeTxt && sDataCodice.Length>=AG_nCarattereInizialeTxt-1)
 				{
 					sLastSalvato = sDataCodice;
 					if (AG_nCarattereInizialeTxt>=1)
@@ -374,7 +375,7 @@ namespace Barcode
 						string sEtikNoFormat = sDataCodice;
 						// Same position extraction as above, but using the other pair of settings.
 						// Here the start position is applied only when it is greater than 1.
-						if (sDataCodice.Length>=AG_nCarattereFinale-AG_nCarattereIniziale)
+						if (sDataCodice.Length>=AG_nCarattereFinale-AG_nCarattereIniziale && sDataCodice.Length>=AG_nCarattereIniziale-1)
 						{
 							if (AG_nCarattereIniziale>1)
 							{

@@ -502,7 +502,7 @@ namespace Barcode
 			AG_sFileBarcodeTxt = "_Barcode.txt";   //file richiesta Wscavi/Cnc2000
 			AG_sFileExcel = "Tpabar.xls"; //default, poi letto da xml
 			// Default Excel macro file name, which the XML can replace.
-			AG_sFileExcelMacro = " Excel\"" + "TpaMacro.xlam"; //default, poi letto da xml
+			AG_sFileExcelMacro = "Excel\\" + "TpaMacro.xlam"; //default, poi letto da xml
 			//****************** excel -> solo oletpaauto***********************
 			AG_nFileExcelUpdateLinks = 0; //setta a xlUpdateLinksNever
 			AG_bFileExcelReadOnly = false; //true in sola lettura

@@ -190,5 +190,21 @@ namespace Barcode.Tests
             Assert.False(porta.IsOpen);
             Assert.EndsWith("Disconnect\n", Letto(Diario));
         }
+
+        // FunzioniGlobali's formula function FRAC (fractions above one half, values between -1 and 1) and RimuoveSep on "".
+        [Fact]
+        public void Funzioni_FracDaLaParteDecimale_RimuoveSepLasciaVuoto()
+        {
+            FunzioniGlobali f = Program.Get<FunzioniGlobali>(frm, "Funzioni");
+            double d;
+            int n;
+            Assert.True(f.CercaFunzioneMatematica("FRAC", 4, 1.75, out d, out n));
+            Assert.Equal(0.75, d);
+            f.CercaFunzioneMatematica("FRAC", 4, -0.5, out d, out n);
+            Assert.Equal(-0.5, d);
+            string s = "";
+            f.RimuoveSep(ref s);
+            Assert.Equal("", s);
+        }
     }
 }

@@ -57,6 +57,24 @@ namespace Barcode.Tests
             Assert.Contains(";;1;", Letto(frm.AG_sFileErrori));
         }
 
+        // An end of 0 cuts nothing: a label that ends before the start position is left out, with no error.
+        [Fact]
+        public void EtichettaPiuCortaDelPrimoCarattere_NonAccodataSenzaErrore()
+        {
+            frm.AG_nCarattereFinale = 0;
+            SerialPort porta = Porta();
+            string sErrori = Letto(frm.AG_sFileErrori);
+            Scrive("X");
+            Program.Call(frm, "serialPort1_DataReceived", porta, null);
+            txt.Text = "X";
+            Program.Call(frm, "accodaToolStripMenuItem_Click", null, EventArgs.Empty);
+            frm.AG_nCarattereInizialeTxt = 3;
+            Program.Call(frm, "accodaToolStripMenuItem_Click", null, EventArgs.Empty);
+
+            Assert.DoesNotContain("Enqueue", Letto(Diario));
+            Assert.Equal(sErrori, Letto(frm.AG_sFileErrori));
+        }
+
         [Fact]
         public void Usb_TestoDigitato_IlTimerLoAccodaEPulisceLaCasella()
         {
