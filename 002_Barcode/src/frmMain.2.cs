@@ -81,6 +81,8 @@ namespace Barcode
 				// Starts true and is cleared only by a DirTpaini element, so a file without
 				// DirTpaini counts as out of date.
 				bDeveRileggereXmlAssoluto = true;
+				// Each read starts the device list anew, so a second read does not add to it.
+				if (strVariabile == null) AG_aDispositivi.Clear();
 				// Only direct children of the root are visited; their order does not matter, and
 				// elements with other names are skipped. A name that appears twice is handled both
 				// times, so on load the later one wins.
@@ -844,11 +846,10 @@ namespace Barcode
 							break;
 					}////switch (xi.Name)
 					// Device elements are named Dispositivo0 up to Dispositivo99; higher numbers
-					// are never matched. This check runs in both modes, so each pass adds to
-					// AG_aDispositivi.
+					// are never matched. Only the read mode adds them to AG_aDispositivi.
 					for (int i = 0 ; i < 100 ; i++)
 					{
-						if (xi.Name == "Dispositivo" + i.ToString())
+						if (strVariabile == null && xi.Name == "Dispositivo" + i.ToString())
 						{
 						   stDispositivo st;
 						   st = new stDispositivo();
@@ -908,8 +909,9 @@ namespace Barcode
 					VisualizzaAvviso(strErrIO);
 				}
 				// Only the write mode saves, and only after the whole loop, so one call changes at
-				// most one element. If no element has that name, the file is saved unchanged.
-				if (strVariabile != null)
+				// most one element. If no element has that name, the file is saved unchanged. A
+				// file just replaced by the default is not saved over.
+				if (strVariabile != null && bDeveRileggereXmlAssoluto == false)
 				{
 					// Save rewrites the entire document, including elements that were only read.
 					xd.Save(AG_strFileXml);

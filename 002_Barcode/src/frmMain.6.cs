@@ -194,9 +194,6 @@ namespace Barcode
                     }
                 }
                 //------------------                
-                AG_aPezziLista.Clear();
-                AG_stPezzoListaInEdit.Resetta();
-                AG_nRigaInEdit = -1;
                 nRigaLetta = 0;
                 dValore = 0;
                 //----------------------------
@@ -301,8 +298,7 @@ namespace Barcode
 
         /// <summary>
         /// Decides whether an entry dated dtCollo is older than AG_nGiorniPulizia days, working on
-        /// day-of-year numbers. Entries older than the previous calendar year fall through and
-        /// return false.
+        /// day-of-year numbers. Entries older than the previous calendar year are always due.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool PuliziaReport(DateTime dtCollo)
@@ -330,6 +326,7 @@ namespace Barcode
 
                     if (dtCollo.DayOfYear < (365 - nGiorniDaScrostare)) return true;
                 }
+                else if (dtCollo.Year < (DateTime.Now.Year - 1)) return true;
             }
             catch (Exception error)
             {
@@ -374,6 +371,7 @@ namespace Barcode
 
                     if (dtCollo.DayOfYear < (365 - nGiorniDaScrostare)) return true;
                 }
+                else if (dtCollo.Year < (DateTime.Now.Year - 1)) return true;
             }
             catch (Exception error)
             {

@@ -97,6 +97,28 @@ namespace Barcode.Tests
             string sXml = File.ReadAllText(Xml);
             Assert.Contains("<DirProgrammi Valore=\"/tmp/nuova\" />", sXml);
             Assert.Contains("<BaudRate Valore=\"19200\" />", sXml);
+            Assert.Single(frm.AG_aDispositivi);
+        }
+
+        [Fact]
+        public void Impostazioni_SenzaDirTpaini_RipristinaIlPredefinitoSenzaDoppioni()
+        {
+            Program.Clean();
+            string sPredefinito = File.ReadAllText(Predefinito);
+            string sConDispositivo = sPredefinito.Replace("</TPALAYOUT>", "<Dispositivo0 Valore=\"3;M1;G2;S4;D7;Clamp\" /></TPALAYOUT>");
+            string sVecchio = sConDispositivo.Replace("<DirTpaini Valore=\"\" />", "");
+            File.WriteAllText(Predefinito, sConDispositivo);
+            try
+            {
+                // At start the old file is read, the default copied over it and read again.
+                frmMain frm = FormCon(s => sVecchio);
+                Assert.Single(frm.AG_aDispositivi);
+                // Saving one setting into an old file: the default copied over it stays.
+                File.WriteAllText(Xml, sVecchio);
+                Program.Call(frm, "LeggeXml", "DirProgrammi", false);
+                Assert.Equal(sConDispositivo, File.ReadAllText(Xml));
+            }
+            finally { File.WriteAllText(Predefinito, sPredefinito); }
         }
 
         [Fact]

@@ -107,5 +107,28 @@ namespace Barcode.Tests
             Assert.StartsWith("E1;P1;", righe[0]);
             Assert.Contains(";True;", righe[0]);
         }
+
+        [Fact]
+        public void Lista_EtichettaCercataInUnFileLista_LaListaApertaResta()
+        {
+            File.WriteAllLines(Cartella + "LISTA.BRC", new[] { "E1;P1", "E2;P2" });
+            frm.AG_sListaAperta = Cartella + "LISTA.BRC";
+            Program.Call(frm, "LeggeLista", Pezzo());
+            // Characters 1-3 of the label name the list file, from 4 on the piece searched in it.
+            frm.AG_nCarattereInizialeTxt = 1;
+            frm.AG_nCarattereFinaleTxt = 3;
+            frm.AG_nCarattereIniziale = 4;
+            frm.AG_nCarattereFinale = 0;
+            // With label fields set, the label is searched in that list file.
+            frm.AG_aCampiEtichetta[1] = "x";
+            File.WriteAllText(Cartella + "LST", "AB1;PRG1\n");
+            Controllo();
+            Program.Call(frm, "AccodaEtichetta", "LSTAB1");
+
+            string[] righe = File.ReadAllLines(Cartella + "LISTA.BRC");
+            Assert.Equal(3, righe.Length);
+            Assert.StartsWith("E1;P1;", righe[0]);
+            Assert.StartsWith("AB1;PRG1;", righe[2]);
+        }
     }
 }
