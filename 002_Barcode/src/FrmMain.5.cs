@@ -579,10 +579,11 @@ namespace Barcode
 				chkAccodaLista.Checked=AG_bAccodaListe;
 
 				// The timer starts only with a positive timeout when using a USB reader, or always
-				// for client 3, whatever the value of AG_nTimeoutStart.
+				// for client 3, which keeps the timer's own interval without a positive timeout.
 				if (AG_nCliente==3 || (AG_bLettoreUSB && AG_nTimeoutStart>0)) // Cliente 3 o qualsiasi altro cliente che usa lettore USB con timeout
 				{
-					timer1.Interval=AG_nTimeoutStart;
+					if (AG_nTimeoutStart>0)
+						timer1.Interval=AG_nTimeoutStart;
 					timer1.Enabled=true;
 				}
 

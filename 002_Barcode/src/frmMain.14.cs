@@ -95,12 +95,13 @@ namespace Barcode
 					AssegnaBarcode();
 
 					// The timer runs only for AG_nCliente 3, or for a USB reader with a positive
-					// start timeout. Disabling the timer before setting Interval restarts the
-					// countdown with the new value.
+					// start timeout; without one, client 3 keeps the timer's interval. Disabling the
+					// timer before setting Interval restarts the countdown with the new value.
 					if(AG_nCliente==3 || (AG_bLettoreUSB && AG_nTimeoutStart>0))
 					{
 						timer1.Enabled=false;
-						timer1.Interval= AG_nTimeoutStart;
+						if(AG_nTimeoutStart>0)
+							timer1.Interval= AG_nTimeoutStart;
 						timer1.Enabled=true;
 					}
 					else

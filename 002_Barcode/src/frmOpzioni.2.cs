@@ -63,15 +63,15 @@ namespace Barcode
             frmBarcode.AG_sDataBitsSeriale = cmbDataBits.Text;
             frmBarcode.AG_sStopBitsSeriale = cmbStopBits.Text;
 
-            // Convert.ToInt32 parses with the current culture and throws on text that is not a
-            // whole number.
-            frmBarcode.AG_nCarattereIniziale=Convert.ToInt32(txtCarattereIniziale.Text);
-            frmBarcode.AG_nCarattereFinale=Convert.ToInt32(txtCarattereFinale.Text);
+            // A blank box, which the validating handlers let through, is stored as 0. Convert.ToInt32
+            // parses with the current culture and throws on other text that is not a whole number.
+            frmBarcode.AG_nCarattereIniziale=txtCarattereIniziale.Text.Trim() == "" ? 0 : Convert.ToInt32(txtCarattereIniziale.Text);
+            frmBarcode.AG_nCarattereFinale=txtCarattereFinale.Text.Trim() == "" ? 0 : Convert.ToInt32(txtCarattereFinale.Text);
 
-            frmBarcode.AG_nCarattereInizialeTxt = Convert.ToInt32(txtCarattereInizialeTxt.Text);
-            frmBarcode.AG_nCarattereFinaleTxt = Convert.ToInt32(txtCarattereFinaleTxt.Text);
+            frmBarcode.AG_nCarattereInizialeTxt = txtCarattereInizialeTxt.Text.Trim() == "" ? 0 : Convert.ToInt32(txtCarattereInizialeTxt.Text);
+            frmBarcode.AG_nCarattereFinaleTxt = txtCarattereFinaleTxt.Text.Trim() == "" ? 0 : Convert.ToInt32(txtCarattereFinaleTxt.Text);
 
-            frmBarcode.AG_nTimeoutStart = Convert.ToInt32(txtTimeoutStart.Text);
+            frmBarcode.AG_nTimeoutStart = txtTimeoutStart.Text.Trim() == "" ? 0 : Convert.ToInt32(txtTimeoutStart.Text);
             frmBarcode.AG_sTerminatoreEtichetta = txtTerminatore.Text;
 
             // The device table is rebuilt from the grid each time, so rows removed in the grid
@@ -84,9 +84,10 @@ namespace Barcode
                 frmMain.stDispositivo stDispositivo = new frmMain.stDispositivo();
                 stDispositivo.Resetta();
                 
-                // Only indices 1 to 99 are kept. A row with any other number is dropped, so the
-                // device table can end up shorter than the grid.
-                int nIndice = Convert.ToInt32(grdDispositivi.Rows[n].Cells[0].Value.ToString());
+                // Only indices 1 to 99 are kept. A row with any other number, or with no number, is
+                // dropped, so the device table can end up shorter than the grid.
+                int nIndice;
+                Int32.TryParse(Convert.ToString(grdDispositivi.Rows[n].Cells[0].Value), out nIndice);
                 if (nIndice > 0 && nIndice <= 99)
                 {
                     if (grdDispositivi.Rows[n].Cells[0].Value != null)
@@ -134,7 +135,7 @@ namespace Barcode
                 }
             }
 
-            frmBarcode.AG_nCliente=Convert.ToInt32(txtCustom.Text);
+            frmBarcode.AG_nCliente=txtCustom.Text.Trim() == "" ? 0 : Convert.ToInt32(txtCustom.Text);
             frmBarcode.AG_sSeparatoreCampiEtichetta=txtSeparatore.Text;
             frmBarcode.AG_sSeparatoreCampiTxt = txtSeparatoreTxt.Text;
         }

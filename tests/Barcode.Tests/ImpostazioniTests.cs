@@ -193,5 +193,31 @@ namespace Barcode.Tests
             Assert.Equal("", frm.AG_sDirProgrammi);
             Assert.Equal(1, frm.AG_nCarattereIniziale);
         }
+
+        [Fact]
+        public void Opzioni_CaselleVuoteERigaSenzaIndice_OkSalvaIlRestoEAvviaIlTimer()
+        {
+            Program.Clean();
+            frmMain frm = FormCon(s => s);
+            Assert.True(Modale.Con<frmOpzioni>(() => Program.Call(frm, "opzioniToolStripMenuItem1_Click", frm, EventArgs.Empty), dlg =>
+            {
+                DataGridView grd = Program.Get<DataGridView>(dlg, "grdDispositivi");
+                grd.Rows.Add(null, "M1");
+                grd.Rows.Add("x", "M2");
+                grd.Rows.Add("4", "M4");
+                Program.Get<TextBox>(dlg, "txtCarattereIniziale").Text = "";
+                Program.Get<TextBox>(dlg, "txtTimeoutStart").Text = "";
+                Program.Get<TextBox>(dlg, "txtCustom").Text = "3";
+                Program.Call(dlg, "btnOk_Click", dlg, EventArgs.Empty);
+                dlg.DialogResult = DialogResult.OK;
+            }));
+            Assert.Equal(0, frm.AG_nCarattereIniziale);
+            Assert.Equal("M4", ((frmMain.stDispositivo)Assert.Single(frm.AG_aDispositivi)).sMacchina);
+            // Client 3 without a start timeout polls its drop file at the timer's own interval.
+            Timer timer1 = Program.Get<Timer>(frm, "timer1");
+            Assert.True(timer1.Enabled);
+            Assert.Equal(2500, timer1.Interval);
+            frm.Dispose();
+        }
     }
 }
