@@ -63,10 +63,10 @@ namespace Barcode
                                     // slots at 1, 4, 7 and so on (ncont % 3 == 1) are treated as
                                     // titles to translate. The other slots fall through to the
                                     // plain copy below. A title slot that matches none of the
-                                    // known strings is left unwritten, so it keeps whatever the
-                                    // array already held.
+                                    // known strings keeps the stored text.
                                     if (AG_sLinguaPrec != AG_sLingua && AG_sLinguaPrec != "" && ncont % 3 == 1)
                                     {
+                                        AG_aCampiEtichetta[ncont] = nodo.InnerText;
                                         // Effettua conversione lingua per stringa #+COD:E0083,#+COD:E0110
                                         Funzioni.AG_sLingua = AG_sLinguaPrec;
                                         // Each known string is looked up twice. The first lookup
@@ -186,6 +186,8 @@ namespace Barcode
                                             Funzioni.RisorsaStringa("#+COD:E0038", out sTmp);
                                             AG_aCampiEtichetta[ncont] = sTmp + sPost;
                                         }
+                                        // The shared setting is left on the current language.
+                                        Funzioni.AG_sLingua = AG_sLingua;
                                         // ncont advances whether or not a match was found, so slot
                                         // positions stay aligned with the order of the FIELD
                                         // nodes.
@@ -234,6 +236,7 @@ namespace Barcode
 										// AG_aCampiEtichetta.
 										if (AG_sLinguaPrec != AG_sLingua && AG_sLinguaPrec != "" && ncont % 3 == 1)
 										{
+											AG_aColonneListerWscCnc2000[ncont] = nodo.InnerText;
 											// Effettua conversione lingua per stringa #+COD:E0083,#+COD:E0110
 											Funzioni.AG_sLingua = AG_sLinguaPrec;
 											Funzioni.RisorsaStringa("#+COD:E0083", out sTmp);
@@ -333,6 +336,7 @@ namespace Barcode
 												Funzioni.RisorsaStringa("#+COD:E0038", out sTmp);
 												AG_aColonneListerWscCnc2000[ncont] = sTmp + sPost;
 											}
+											Funzioni.AG_sLingua = AG_sLingua;
 											ncont++;
 										}
 										else

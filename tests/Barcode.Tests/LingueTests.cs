@@ -18,13 +18,16 @@ namespace Barcode.Tests
             // The menu and the missing-key message in the TPA.INI language: AvvioTests.
             Program.Clean();
             File.WriteAllText(Program.Dir + "TPA.INI", "[RAC-TPA]\r\nLINGUA=GER\r\n");
-            // Fields saved under the previous language (ITA) are translated on reading.
+            // Fields saved under the previous language (ITA) are translated on reading; a title
+            // that matches no known text (custom, or empty as saved unused) is kept as stored.
             frmMain frm = ImpostazioniTests.FormCon(s => ImpostazioniTests.Campi(ImpostazioniTests.Campi(s
                 .Replace("<LinguaPrec Valore=\"\" />", "<LinguaPrec Valore=\"ITA\" />"),
-                "AG_WsCncCampi", "1", "Programma"), "AG_ColonneListerWscCnc2000", "A", "Var.3"));
+                "AG_WsCncCampi", "1", "Programma", "2", "3", "Cliente"), "AG_ColonneListerWscCnc2000", "A", "Var.3", "B", "C", ""));
             Assert.Equal("GER", frm.AG_sLingua);
             Assert.Equal("Programm", frm.AG_aCampiEtichetta[1]);
+            Assert.Equal("Cliente", frm.AG_aCampiEtichetta[4]);
             Assert.Equal("Var.3", frm.AG_aColonneListerWscCnc2000[1]);
+            Assert.Equal("", frm.AG_aColonneListerWscCnc2000[4]);
         }
 
         [Fact]
