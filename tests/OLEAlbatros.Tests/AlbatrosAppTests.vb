@@ -1,4 +1,4 @@
-' Ogni test guida AlbatrosApp come Barcode (FrmMain.5.cs, frmMain.8.cs, frmMain.14.cs) e legge il
+' Ogni test guida AlbatrosApp come Barcode (frmMain.Avvio.cs, frmMain.AccodaEtichetta.cs, frmMain.Comandi.cs) e legge il
 ' journal dello stand-in TpaSpa.CncBoardNet (file indicato da CNCBOARD_JOURNAL).
 ' Una sola classe: i test cambiano una variabile d'ambiente e non girano in parallelo.
 Public Class AlbatrosAppTests
@@ -17,7 +17,7 @@ Public Class AlbatrosAppTests
         System.IO.Directory.Delete(AG_sDir, True)
     End Sub
 
-    ' La sequenza di FrmMain.5.cs fino ad Applicazione
+    ' La sequenza di frmMain.Avvio.cs fino ad Applicazione
     Private Function Avvia(ByVal nModo As Integer) As AlbatrosApp
         Dim Albatros As New AlbatrosApp()
         Albatros.SettaDebug(True)
@@ -156,7 +156,7 @@ Public Class AlbatrosAppTests
                                    "Start 0 -> False"}, Journal().Skip(3).ToArray())
     End Sub
 
-    ' CNC2000 (1) e BKeeper (3): 2 = accodato, -1 = occupato per un momento dopo un comando (frmMain.8.cs riprova)
+    ' CNC2000 (1) e BKeeper (3): 2 = accodato, -1 = occupato per un momento dopo un comando (frmMain.AccodaEtichetta.cs riprova)
     <Theory>
     <InlineData(1)>
     <InlineData(3)>
