@@ -1,7 +1,7 @@
 namespace Raldenia.Traduzioni
 {
     /// <summary>
-    /// Stringhe fisse usate da frmMain.7.cs: separatori dei campi di log e di lista (come
+    /// Stringhe fisse usate da frmMain.Seriale.cs: separatori dei campi di log e di lista (come
     /// C_SEP_EDP), nome del file dati spessori letto da LeggeSpessori e chiavi degli avvisi della
     /// seriale, tradotte da RisorsaStringa.
     /// </summary>
