@@ -5,7 +5,6 @@ using System.Diagnostics;
 using System.Globalization;
 using System.Reflection;
 using System.Resources;
-using System.Runtime.CompilerServices;
 
 namespace Barcode
 {
@@ -26,7 +25,6 @@ namespace Barcode
 		[EditorBrowsable(EditorBrowsableState.Advanced)]
 		internal static ResourceManager ResourceManager
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				if (resourceMan == null)
@@ -44,12 +42,10 @@ namespace Barcode
 		[EditorBrowsable(EditorBrowsableState.Advanced)]
 		internal static CultureInfo Culture
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return resourceCulture;
 			}
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			set
 			{
 				resourceCulture = value;
@@ -58,7 +54,6 @@ namespace Barcode
 
 		internal static string String00001
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(10920), resourceCulture);
@@ -67,7 +62,6 @@ namespace Barcode
 
 		internal static string String00002
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3582), resourceCulture);
@@ -76,7 +70,6 @@ namespace Barcode
 
 		internal static string String00003
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3608), resourceCulture);
@@ -85,7 +78,6 @@ namespace Barcode
 
 		internal static string String00004
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3634), resourceCulture);
@@ -94,7 +86,6 @@ namespace Barcode
 
 		internal static string String00005
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3660), resourceCulture);
@@ -103,7 +94,6 @@ namespace Barcode
 
 		internal static string String00006
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3686), resourceCulture);
@@ -112,7 +102,6 @@ namespace Barcode
 
 		internal static string String00007
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3712), resourceCulture);
@@ -121,7 +110,6 @@ namespace Barcode
 
 		internal static string String00008
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3738), resourceCulture);
@@ -130,7 +118,6 @@ namespace Barcode
 
 		internal static string String00009
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3764), resourceCulture);
@@ -139,7 +126,6 @@ namespace Barcode
 
 		internal static string String00010
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3790), resourceCulture);
@@ -148,7 +134,6 @@ namespace Barcode
 
 		internal static string String00011
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3816), resourceCulture);
@@ -157,7 +142,6 @@ namespace Barcode
 
 		internal static string String00012
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3842), resourceCulture);
@@ -166,7 +150,6 @@ namespace Barcode
 
 		internal static string String00013
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3868), resourceCulture);
@@ -175,7 +158,6 @@ namespace Barcode
 
 		internal static string String00014
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(10946), resourceCulture);
@@ -184,7 +166,6 @@ namespace Barcode
 
 		internal static string String00015
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(10972), resourceCulture);
@@ -193,7 +174,6 @@ namespace Barcode
 
 		internal static string String00016
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(10998), resourceCulture);
@@ -202,7 +182,6 @@ namespace Barcode
 
 		internal static string String00017
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11024), resourceCulture);
@@ -211,7 +190,6 @@ namespace Barcode
 
 		internal static string String00018
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11050), resourceCulture);
@@ -220,7 +198,6 @@ namespace Barcode
 
 		internal static string String00019
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11076), resourceCulture);
@@ -229,7 +206,6 @@ namespace Barcode
 
 		internal static string String00020
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11102), resourceCulture);
@@ -238,7 +214,6 @@ namespace Barcode
 
 		internal static string String00021
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11128), resourceCulture);
@@ -247,7 +222,6 @@ namespace Barcode
 
 		internal static string String00022
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11154), resourceCulture);
@@ -256,7 +230,6 @@ namespace Barcode
 
 		internal static string String00023
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11180), resourceCulture);
@@ -265,7 +238,6 @@ namespace Barcode
 
 		internal static string String00024
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11206), resourceCulture);
@@ -274,7 +246,6 @@ namespace Barcode
 
 		internal static string String00025
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11232), resourceCulture);
@@ -283,7 +254,6 @@ namespace Barcode
 
 		internal static string String00026
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11258), resourceCulture);
@@ -292,7 +262,6 @@ namespace Barcode
 
 		internal static string String00027
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11284), resourceCulture);
@@ -301,7 +270,6 @@ namespace Barcode
 
 		internal static string String00028
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11310), resourceCulture);
@@ -310,7 +278,6 @@ namespace Barcode
 
 		internal static string String00029
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11336), resourceCulture);
@@ -319,7 +286,6 @@ namespace Barcode
 
 		internal static string String00030
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11362), resourceCulture);
@@ -328,7 +294,6 @@ namespace Barcode
 
 		internal static string String00031
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11388), resourceCulture);
@@ -337,7 +302,6 @@ namespace Barcode
 
 		internal static string String00032
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11414), resourceCulture);
@@ -346,7 +310,6 @@ namespace Barcode
 
 		internal static string String00033
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11440), resourceCulture);
@@ -355,7 +318,6 @@ namespace Barcode
 
 		internal static string String00034
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11466), resourceCulture);
@@ -364,7 +326,6 @@ namespace Barcode
 
 		internal static string String00035
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11492), resourceCulture);
@@ -373,7 +334,6 @@ namespace Barcode
 
 		internal static string String00036
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11518), resourceCulture);
@@ -382,7 +342,6 @@ namespace Barcode
 
 		internal static string String00037
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11544), resourceCulture);
@@ -391,7 +350,6 @@ namespace Barcode
 
 		internal static string String00038
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11570), resourceCulture);
@@ -400,7 +358,6 @@ namespace Barcode
 
 		internal static string String00039
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11596), resourceCulture);
@@ -409,7 +366,6 @@ namespace Barcode
 
 		internal static string String00040
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11622), resourceCulture);
@@ -418,7 +374,6 @@ namespace Barcode
 
 		internal static string String00041
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11648), resourceCulture);
@@ -427,7 +382,6 @@ namespace Barcode
 
 		internal static string String00042
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11674), resourceCulture);
@@ -436,7 +390,6 @@ namespace Barcode
 
 		internal static string String00043
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11700), resourceCulture);
@@ -445,7 +398,6 @@ namespace Barcode
 
 		internal static string String00044
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11726), resourceCulture);
@@ -454,7 +406,6 @@ namespace Barcode
 
 		internal static string String00045
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4974), resourceCulture);
@@ -463,7 +414,6 @@ namespace Barcode
 
 		internal static string String00046
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4922), resourceCulture);
@@ -472,7 +422,6 @@ namespace Barcode
 
 		internal static string String00047
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3920), resourceCulture);
@@ -481,7 +430,6 @@ namespace Barcode
 
 		internal static string String00048
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3946), resourceCulture);
@@ -490,7 +438,6 @@ namespace Barcode
 
 		internal static string String00049
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3972), resourceCulture);
@@ -499,7 +446,6 @@ namespace Barcode
 
 		internal static string String00050
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3998), resourceCulture);
@@ -508,7 +454,6 @@ namespace Barcode
 
 		internal static string String00051
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4354), resourceCulture);
@@ -517,7 +462,6 @@ namespace Barcode
 
 		internal static string String00052
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4668), resourceCulture);
@@ -526,7 +470,6 @@ namespace Barcode
 
 		internal static string String00053
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11752), resourceCulture);
@@ -535,7 +478,6 @@ namespace Barcode
 
 		internal static string String00054
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11778), resourceCulture);
@@ -544,7 +486,6 @@ namespace Barcode
 
 		internal static string String00055
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11804), resourceCulture);
@@ -553,7 +494,6 @@ namespace Barcode
 
 		internal static string String00056
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4822), resourceCulture);
@@ -562,7 +502,6 @@ namespace Barcode
 
 		internal static string String00057
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4896), resourceCulture);
@@ -571,7 +510,6 @@ namespace Barcode
 
 		internal static string String00058
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11830), resourceCulture);
@@ -580,7 +518,6 @@ namespace Barcode
 
 		internal static string String00059
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11856), resourceCulture);
@@ -589,7 +526,6 @@ namespace Barcode
 
 		internal static string String00060
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11882), resourceCulture);
@@ -598,7 +534,6 @@ namespace Barcode
 
 		internal static string String00061
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(7908), resourceCulture);
@@ -607,7 +542,6 @@ namespace Barcode
 
 		internal static string String00062
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11908), resourceCulture);
@@ -616,7 +550,6 @@ namespace Barcode
 
 		internal static string String00063
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11934), resourceCulture);
@@ -625,7 +558,6 @@ namespace Barcode
 
 		internal static string String00064
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4076), resourceCulture);
@@ -634,7 +566,6 @@ namespace Barcode
 
 		internal static string String00065
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4128), resourceCulture);
@@ -643,7 +574,6 @@ namespace Barcode
 
 		internal static string String00066
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3078), resourceCulture);
@@ -652,7 +582,6 @@ namespace Barcode
 
 		internal static string String00067
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3104), resourceCulture);
@@ -661,7 +590,6 @@ namespace Barcode
 
 		internal static string String00068
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3130), resourceCulture);
@@ -670,7 +598,6 @@ namespace Barcode
 
 		internal static string String00069
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3182), resourceCulture);
@@ -679,7 +606,6 @@ namespace Barcode
 
 		internal static string String00070
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3208), resourceCulture);
@@ -688,7 +614,6 @@ namespace Barcode
 
 		internal static string String00071
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3234), resourceCulture);
@@ -697,7 +622,6 @@ namespace Barcode
 
 		internal static string String00072
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3260), resourceCulture);
@@ -706,7 +630,6 @@ namespace Barcode
 
 		internal static string String00073
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3286), resourceCulture);
@@ -715,7 +638,6 @@ namespace Barcode
 
 		internal static string String00074
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3312), resourceCulture);
@@ -724,7 +646,6 @@ namespace Barcode
 
 		internal static string String00075
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3338), resourceCulture);
@@ -733,7 +654,6 @@ namespace Barcode
 
 		internal static string String00076
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4182), resourceCulture);
@@ -742,7 +662,6 @@ namespace Barcode
 
 		internal static string String00077
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4050), resourceCulture);
@@ -751,7 +670,6 @@ namespace Barcode
 
 		internal static string String00078
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11960), resourceCulture);
@@ -760,7 +678,6 @@ namespace Barcode
 
 		internal static string String00079
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(11986), resourceCulture);
@@ -769,7 +686,6 @@ namespace Barcode
 
 		internal static string String00080
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3156), resourceCulture);
@@ -778,7 +694,6 @@ namespace Barcode
 
 		internal static string String00081
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12012), resourceCulture);
@@ -787,7 +702,6 @@ namespace Barcode
 
 		internal static string String00082
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4948), resourceCulture);
@@ -796,7 +710,6 @@ namespace Barcode
 
 		internal static string String00083
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12038), resourceCulture);
@@ -805,7 +718,6 @@ namespace Barcode
 
 		internal static string String00084
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12064), resourceCulture);
@@ -814,7 +726,6 @@ namespace Barcode
 
 		internal static string String00085
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3556), resourceCulture);
@@ -823,7 +734,6 @@ namespace Barcode
 
 		internal static string String00086
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12090), resourceCulture);
@@ -832,7 +742,6 @@ namespace Barcode
 
 		internal static string String00087
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12116), resourceCulture);
@@ -841,7 +750,6 @@ namespace Barcode
 
 		internal static string String00088
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4024), resourceCulture);
@@ -850,7 +758,6 @@ namespace Barcode
 
 		internal static string String00089
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4380), resourceCulture);
@@ -859,7 +766,6 @@ namespace Barcode
 
 		internal static string String00090
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12142), resourceCulture);
@@ -868,7 +774,6 @@ namespace Barcode
 
 		internal static string String00091
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12168), resourceCulture);
@@ -877,7 +782,6 @@ namespace Barcode
 
 		internal static string String00092
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4102), resourceCulture);
@@ -886,7 +790,6 @@ namespace Barcode
 
 		internal static string String00093
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12194), resourceCulture);
@@ -895,7 +798,6 @@ namespace Barcode
 
 		internal static string String00094
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(3894), resourceCulture);
@@ -904,7 +806,6 @@ namespace Barcode
 
 		internal static string String00095
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12220), resourceCulture);
@@ -913,7 +814,6 @@ namespace Barcode
 
 		internal static string String00096
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12246), resourceCulture);
@@ -922,7 +822,6 @@ namespace Barcode
 
 		internal static string String00097
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12272), resourceCulture);
@@ -931,7 +830,6 @@ namespace Barcode
 
 		internal static string String00098
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12298), resourceCulture);
@@ -940,7 +838,6 @@ namespace Barcode
 
 		internal static string String00099
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12324), resourceCulture);
@@ -949,7 +846,6 @@ namespace Barcode
 
 		internal static string String00100
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12350), resourceCulture);
@@ -958,7 +854,6 @@ namespace Barcode
 
 		internal static string String00101
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(12376), resourceCulture);
@@ -967,14 +862,12 @@ namespace Barcode
 
 		internal static string String00102
 		{
-			[MethodImpl(MethodImplOptions.NoInlining)]
 			get
 			{
 				return ResourceManager.GetString(StringDecryptor.Decrypt(4848), resourceCulture);
 			}
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		internal Resource_DEU()
 		{
 			ModuleInitializer.Initialize();

@@ -15,7 +15,6 @@ namespace Barcode {
         private static global::System.Globalization.CultureInfo resourceCulture;
         
         [global::System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")]
-        [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         internal Resource_ENG() {
             ModuleInitializer.Initialize();
         }
@@ -25,7 +24,6 @@ namespace Barcode {
         /// </summary>
         [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
         internal static global::System.Resources.ResourceManager ResourceManager {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 if ((resourceMan == null)) {
                     global::System.Resources.ResourceManager temp = new global::System.Resources.ResourceManager("Barcode.Resource_ENG", typeof(Resource_ENG).Assembly);
@@ -41,11 +39,9 @@ namespace Barcode {
         /// </summary>
         [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
         internal static global::System.Globalization.CultureInfo Culture {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return resourceCulture;
             }
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             set {
                 resourceCulture = value;
             }
@@ -55,7 +51,6 @@ namespace Barcode {
         ///   查找类似 [选用方式区]: 的本地化字符串。
         /// </summary>
         internal static string String00001 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(10920), resourceCulture);
             }
@@ -65,7 +60,6 @@ namespace Barcode {
         ///   查找类似 语言 的本地化字符串。
         /// </summary>
         internal static string String00002 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3582), resourceCulture);
             }
@@ -75,7 +69,6 @@ namespace Barcode {
         ///   查找类似 中文繁體 的本地化字符串。
         /// </summary>
         internal static string String00003 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3608), resourceCulture);
             }
@@ -85,7 +78,6 @@ namespace Barcode {
         ///   查找类似 中文简体 的本地化字符串。
         /// </summary>
         internal static string String00004 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3634), resourceCulture);
             }
@@ -95,7 +87,6 @@ namespace Barcode {
         ///   查找类似 印尼文 的本地化字符串。
         /// </summary>
         internal static string String00005 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3660), resourceCulture);
             }
@@ -105,7 +96,6 @@ namespace Barcode {
         ///   查找类似 马来文 的本地化字符串。
         /// </summary>
         internal static string String00006 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3686), resourceCulture);
             }
@@ -115,7 +105,6 @@ namespace Barcode {
         ///   查找类似 泰文 的本地化字符串。
         /// </summary>
         internal static string String00007 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3712), resourceCulture);
             }
@@ -125,7 +114,6 @@ namespace Barcode {
         ///   查找类似 越南文 的本地化字符串。
         /// </summary>
         internal static string String00008 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3738), resourceCulture);
             }
@@ -135,7 +123,6 @@ namespace Barcode {
         ///   查找类似 日文 的本地化字符串。
         /// </summary>
         internal static string String00009 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3764), resourceCulture);
             }
@@ -145,7 +132,6 @@ namespace Barcode {
         ///   查找类似 韩文 的本地化字符串。
         /// </summary>
         internal static string String00010 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3790), resourceCulture);
             }
@@ -155,7 +141,6 @@ namespace Barcode {
         ///   查找类似 印地文 的本地化字符串。
         /// </summary>
         internal static string String00011 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3816), resourceCulture);
             }
@@ -165,7 +150,6 @@ namespace Barcode {
         ///   查找类似 尼泊尔文 的本地化字符串。
         /// </summary>
         internal static string String00012 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3842), resourceCulture);
             }
@@ -175,7 +159,6 @@ namespace Barcode {
         ///   查找类似 孟加拉文 的本地化字符串。
         /// </summary>
         internal static string String00013 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3868), resourceCulture);
             }
@@ -185,7 +168,6 @@ namespace Barcode {
         ///   查找类似 英语 的本地化字符串。
         /// </summary>
         internal static string String00014 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(10946), resourceCulture);
             }
@@ -195,7 +177,6 @@ namespace Barcode {
         ///   查找类似 机种代号 的本地化字符串。
         /// </summary>
         internal static string String00015 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(10972), resourceCulture);
             }
@@ -205,7 +186,6 @@ namespace Barcode {
         ///   查找类似 条码类别 的本地化字符串。
         /// </summary>
         internal static string String00016 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(10998), resourceCulture);
             }
@@ -215,7 +195,6 @@ namespace Barcode {
         ///   查找类似 大概念 的本地化字符串。
         /// </summary>
         internal static string String00017 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11024), resourceCulture);
             }
@@ -225,7 +204,6 @@ namespace Barcode {
         ///   查找类似 小概念 的本地化字符串。
         /// </summary>
         internal static string String00018 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11050), resourceCulture);
             }
@@ -235,7 +213,6 @@ namespace Barcode {
         ///   查找类似 产品型号 的本地化字符串。
         /// </summary>
         internal static string String00019 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11076), resourceCulture);
             }
@@ -245,7 +222,6 @@ namespace Barcode {
         ///   查找类似 零件编号 的本地化字符串。
         /// </summary>
         internal static string String00020 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11102), resourceCulture);
             }
@@ -255,7 +231,6 @@ namespace Barcode {
         ///   查找类似 零件名 的本地化字符串。
         /// </summary>
         internal static string String00021 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11128), resourceCulture);
             }
@@ -265,7 +240,6 @@ namespace Barcode {
         ///   查找类似 前缀 的本地化字符串。
         /// </summary>
         internal static string String00022 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11154), resourceCulture);
             }
@@ -275,7 +249,6 @@ namespace Barcode {
         ///   查找类似 Lot 号 的本地化字符串。
         /// </summary>
         internal static string String00023 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11180), resourceCulture);
             }
@@ -285,7 +258,6 @@ namespace Barcode {
         ///   查找类似 后缀 的本地化字符串。
         /// </summary>
         internal static string String00024 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11206), resourceCulture);
             }
@@ -295,7 +267,6 @@ namespace Barcode {
         ///   查找类似 匹配 的本地化字符串。
         /// </summary>
         internal static string String00025 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11232), resourceCulture);
             }
@@ -305,7 +276,6 @@ namespace Barcode {
         ///   查找类似 比对字符串的第N码 的本地化字符串。
         /// </summary>
         internal static string String00026 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11258), resourceCulture);
             }
@@ -315,7 +285,6 @@ namespace Barcode {
         ///   查找类似 合并符 的本地化字符串。
         /// </summary>
         internal static string String00027 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11284), resourceCulture);
             }
@@ -325,7 +294,6 @@ namespace Barcode {
         ///   查找类似 File Path 的本地化字符串。
         /// </summary>
         internal static string String00028 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11310), resourceCulture);
             }
@@ -335,7 +303,6 @@ namespace Barcode {
         ///   查找类似 面板 的本地化字符串。
         /// </summary>
         internal static string String00029 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11336), resourceCulture);
             }
@@ -345,7 +312,6 @@ namespace Barcode {
         ///   查找类似 IQC参数 的本地化字符串。
         /// </summary>
         internal static string String00030 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11362), resourceCulture);
             }
@@ -355,7 +321,6 @@ namespace Barcode {
         ///   查找类似 烧录设备 的本地化字符串。
         /// </summary>
         internal static string String00031 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11388), resourceCulture);
             }
@@ -365,7 +330,6 @@ namespace Barcode {
         ///   查找类似 产品厂商 的本地化字符串。
         /// </summary>
         internal static string String00032 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11414), resourceCulture);
             }
@@ -375,7 +339,6 @@ namespace Barcode {
         ///   查找类似 产品名称 的本地化字符串。
         /// </summary>
         internal static string String00033 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11440), resourceCulture);
             }
@@ -385,7 +348,6 @@ namespace Barcode {
         ///   查找类似 附加字符 的本地化字符串。
         /// </summary>
         internal static string String00034 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11466), resourceCulture);
             }
@@ -395,7 +357,6 @@ namespace Barcode {
         ///   查找类似 最大流水號 的本地化字符串。
         /// </summary>
         internal static string String00035 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11492), resourceCulture);
             }
@@ -405,7 +366,6 @@ namespace Barcode {
         ///   查找类似 料号 的本地化字符串。
         /// </summary>
         internal static string String00036 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11518), resourceCulture);
             }
@@ -415,7 +375,6 @@ namespace Barcode {
         ///   查找类似 才操作 的本地化字符串。
         /// </summary>
         internal static string String00037 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11544), resourceCulture);
             }
@@ -425,7 +384,6 @@ namespace Barcode {
         ///   查找类似 已维护有效路径 的本地化字符串。
         /// </summary>
         internal static string String00038 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11570), resourceCulture);
             }
@@ -435,7 +393,6 @@ namespace Barcode {
         ///   查找类似 中包号 的本地化字符串。
         /// </summary>
         internal static string String00039 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11596), resourceCulture);
             }
@@ -445,7 +402,6 @@ namespace Barcode {
         ///   查找类似 当前站别正常 的本地化字符串。
         /// </summary>
         internal static string String00040 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11622), resourceCulture);
             }
@@ -455,7 +411,6 @@ namespace Barcode {
         ///   查找类似 盒子号 的本地化字符串。
         /// </summary>
         internal static string String00041 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11648), resourceCulture);
             }
@@ -465,7 +420,6 @@ namespace Barcode {
         ///   查找类似 C码检查 的本地化字符串。
         /// </summary>
         internal static string String00042 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11674), resourceCulture);
             }
@@ -475,7 +429,6 @@ namespace Barcode {
         ///   查找类似 条码比对 的本地化字符串。
         /// </summary>
         internal static string String00043 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11700), resourceCulture);
             }
@@ -485,7 +438,6 @@ namespace Barcode {
         ///   查找类似 包覆箱 的本地化字符串。
         /// </summary>
         internal static string String00044 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11726), resourceCulture);
             }
@@ -495,7 +447,6 @@ namespace Barcode {
         ///   查找类似 包覆大箱 的本地化字符串。
         /// </summary>
         internal static string String00045 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4974), resourceCulture);
             }
@@ -505,7 +456,6 @@ namespace Barcode {
         ///   查找类似 包覆小箱 的本地化字符串。
         /// </summary>
         internal static string String00046 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4922), resourceCulture);
             }
@@ -515,7 +465,6 @@ namespace Barcode {
         ///   查找类似 返回第一個查到的記錄 的本地化字符串。
         /// </summary>
         internal static string String00047 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3920), resourceCulture);
             }
@@ -525,7 +474,6 @@ namespace Barcode {
         ///   查找类似 组柜 的本地化字符串。
         /// </summary>
         internal static string String00048 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3946), resourceCulture);
             }
@@ -535,7 +483,6 @@ namespace Barcode {
         ///   查找类似 检查起始位置 的本地化字符串。
         /// </summary>
         internal static string String00049 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3972), resourceCulture);
             }
@@ -545,7 +492,6 @@ namespace Barcode {
         ///   查找类似 检查长度 的本地化字符串。
         /// </summary>
         internal static string String00050 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3998), resourceCulture);
             }
@@ -555,7 +501,6 @@ namespace Barcode {
         ///   查找类似 消息 的本地化字符串。
         /// </summary>
         internal static string String00051 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4354), resourceCulture);
             }
@@ -565,7 +510,6 @@ namespace Barcode {
         ///   查找类似 标准流水号 的本地化字符串。
         /// </summary>
         internal static string String00052 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4668), resourceCulture);
             }
@@ -575,7 +519,6 @@ namespace Barcode {
         ///   查找类似 供应商型号 的本地化字符串。
         /// </summary>
         internal static string String00053 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11752), resourceCulture);
             }
@@ -585,7 +528,6 @@ namespace Barcode {
         ///   查找类似 等于条码 的本地化字符串。
         /// </summary>
         internal static string String00054 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11778), resourceCulture);
             }
@@ -595,7 +537,6 @@ namespace Barcode {
         ///   查找类似 第N位 的本地化字符串。
         /// </summary>
         internal static string String00055 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11804), resourceCulture);
             }
@@ -605,7 +546,6 @@ namespace Barcode {
         ///   查找类似 客户端和服务器端断开连接 的本地化字符串。
         /// </summary>
         internal static string String00056 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4822), resourceCulture);
             }
@@ -615,7 +555,6 @@ namespace Barcode {
         ///   查找类似 文件夹扫描 的本地化字符串。
         /// </summary>
         internal static string String00057 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4896), resourceCulture);
             }
@@ -625,7 +564,6 @@ namespace Barcode {
         ///   查找类似 管制功能 的本地化字符串。
         /// </summary>
         internal static string String00058 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11830), resourceCulture);
             }
@@ -635,7 +573,6 @@ namespace Barcode {
         ///   查找类似 項目名稱 的本地化字符串。
         /// </summary>
         internal static string String00059 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11856), resourceCulture);
             }
@@ -645,7 +582,6 @@ namespace Barcode {
         ///   查找类似 客戶端認證碼 的本地化字符串。
         /// </summary>
         internal static string String00060 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11882), resourceCulture);
             }
@@ -655,7 +591,6 @@ namespace Barcode {
         ///   查找类似 客戶端認證碼長度 的本地化字符串。
         /// </summary>
         internal static string String00061 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(7908), resourceCulture);
             }
@@ -665,7 +600,6 @@ namespace Barcode {
         ///   查找类似 小箱码 的本地化字符串。
         /// </summary>
         internal static string String00062 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11908), resourceCulture);
             }
@@ -675,7 +609,6 @@ namespace Barcode {
         ///   查找类似 小箱号 的本地化字符串。
         /// </summary>
         internal static string String00063 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11934), resourceCulture);
             }
@@ -685,7 +618,6 @@ namespace Barcode {
         ///   查找类似 文件夹 的本地化字符串。
         /// </summary>
         internal static string String00064 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4076), resourceCulture);
             }
@@ -695,7 +627,6 @@ namespace Barcode {
         ///   查找类似 大箱码 的本地化字符串。
         /// </summary>
         internal static string String00065 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4128), resourceCulture);
             }
@@ -705,7 +636,6 @@ namespace Barcode {
         ///   查找类似 大箱号 的本地化字符串。
         /// </summary>
         internal static string String00066 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3078), resourceCulture);
             }
@@ -715,7 +645,6 @@ namespace Barcode {
         ///   查找类似 客户端启用 的本地化字符串。
         /// </summary>
         internal static string String00067 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3104), resourceCulture);
             }
@@ -725,7 +654,6 @@ namespace Barcode {
         ///   查找类似 对话框 的本地化字符串。
         /// </summary>
         internal static string String00068 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3130), resourceCulture);
             }
@@ -735,7 +663,6 @@ namespace Barcode {
         ///   查找类似 返回此記錄 的本地化字符串。
         /// </summary>
         internal static string String00069 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3182), resourceCulture);
             }
@@ -745,7 +672,6 @@ namespace Barcode {
         ///   查找类似 设备启用 的本地化字符串。
         /// </summary>
         internal static string String00070 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3208), resourceCulture);
             }
@@ -755,7 +681,6 @@ namespace Barcode {
         ///   查找类似 关联存盘 的本地化字符串。
         /// </summary>
         internal static string String00071 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3234), resourceCulture);
             }
@@ -765,7 +690,6 @@ namespace Barcode {
         ///   查找类似 关键条码 最大LOT 的本地化字符串。
         /// </summary>
         internal static string String00072 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3260), resourceCulture);
             }
@@ -775,7 +699,6 @@ namespace Barcode {
         ///   查找类似 關鍵條碼管理(用于检查条形码是在来料管控内) 的本地化字符串。
         /// </summary>
         internal static string String00073 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3286), resourceCulture);
             }
@@ -785,7 +708,6 @@ namespace Barcode {
         ///   查找类似 关键物料 的本地化字符串。
         /// </summary>
         internal static string String00074 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3312), resourceCulture);
             }
@@ -795,7 +717,6 @@ namespace Barcode {
         ///   查找类似 关联条码 的本地化字符串。
         /// </summary>
         internal static string String00075 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3338), resourceCulture);
             }
@@ -805,7 +726,6 @@ namespace Barcode {
         ///   查找类似 單項解析 的本地化字符串。
         /// </summary>
         internal static string String00076 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4182), resourceCulture);
             }
@@ -815,7 +735,6 @@ namespace Barcode {
         ///   查找类似 功能说明 的本地化字符串。
         /// </summary>
         internal static string String00077 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4050), resourceCulture);
             }
@@ -825,7 +744,6 @@ namespace Barcode {
         ///   查找类似 包过期条码 的本地化字符串。
         /// </summary>
         internal static string String00078 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11960), resourceCulture);
             }
@@ -835,7 +753,6 @@ namespace Barcode {
         ///   查找类似 包过期时间 的本地化字符串。
         /// </summary>
         internal static string String00079 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(11986), resourceCulture);
             }
@@ -845,7 +762,6 @@ namespace Barcode {
         ///   查找类似 包过期天数 的本地化字符串。
         /// </summary>
         internal static string String00080 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3156), resourceCulture);
             }
@@ -855,7 +771,6 @@ namespace Barcode {
         ///   查找类似 报表名称 的本地化字符串。
         /// </summary>
         internal static string String00081 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12012), resourceCulture);
             }
@@ -865,7 +780,6 @@ namespace Barcode {
         ///   查找类似 物料料号 的本地化字符串。
         /// </summary>
         internal static string String00082 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4948), resourceCulture);
             }
@@ -875,7 +789,6 @@ namespace Barcode {
         ///   查找类似 物料描述 的本地化字符串。
         /// </summary>
         internal static string String00083 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12038), resourceCulture);
             }
@@ -885,7 +798,6 @@ namespace Barcode {
         ///   查找类似 物料测试名称 的本地化字符串。
         /// </summary>
         internal static string String00084 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12064), resourceCulture);
             }
@@ -895,7 +807,6 @@ namespace Barcode {
         ///   查找类似 物料类别 的本地化字符串。
         /// </summary>
         internal static string String00085 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3556), resourceCulture);
             }
@@ -905,7 +816,6 @@ namespace Barcode {
         ///   查找类似 物料编号 的本地化字符串。
         /// </summary>
         internal static string String00086 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12090), resourceCulture);
             }
@@ -915,7 +825,6 @@ namespace Barcode {
         ///   查找类似 物料条码 的本地化字符串。
         /// </summary>
         internal static string String00087 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12116), resourceCulture);
             }
@@ -925,7 +834,6 @@ namespace Barcode {
         ///   查找类似 物料厂商 的本地化字符串。
         /// </summary>
         internal static string String00088 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4024), resourceCulture);
             }
@@ -935,7 +843,6 @@ namespace Barcode {
         ///   查找类似 物控编码 的本地化字符串。
         /// </summary>
         internal static string String00089 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4380), resourceCulture);
             }
@@ -945,7 +852,6 @@ namespace Barcode {
         ///   查找类似 条码位置[第N开始] 的本地化字符串。
         /// </summary>
         internal static string String00090 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12142), resourceCulture);
             }
@@ -955,7 +861,6 @@ namespace Barcode {
         ///   查找类似 条码启动 的本地化字符串。
         /// </summary>
         internal static string String00091 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12168), resourceCulture);
             }
@@ -965,7 +870,6 @@ namespace Barcode {
         ///   查找类似 条码数字[可用逗号隔开] 的本地化字符串。
         /// </summary>
         internal static string String00092 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4102), resourceCulture);
             }
@@ -975,7 +879,6 @@ namespace Barcode {
         ///   查找类似 条码数字 的本地化字符串。
         /// </summary>
         internal static string String00093 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12194), resourceCulture);
             }
@@ -985,7 +888,6 @@ namespace Barcode {
         ///   查找类似 条码数字缺失字符 的本地化字符串。
         /// </summary>
         internal static string String00094 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(3894), resourceCulture);
             }
@@ -995,7 +897,6 @@ namespace Barcode {
         ///   查找类似 条码比较检查 的本地化字符串。
         /// </summary>
         internal static string String00095 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12220), resourceCulture);
             }
@@ -1005,7 +906,6 @@ namespace Barcode {
         ///   查找类似 条码解析 的本地化字符串。
         /// </summary>
         internal static string String00096 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12246), resourceCulture);
             }
@@ -1015,7 +915,6 @@ namespace Barcode {
         ///   查找类似 All Files (*.cfg)|*.* 的本地化字符串。
         /// </summary>
         internal static string String00097 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12272), resourceCulture);
             }
@@ -1025,7 +924,6 @@ namespace Barcode {
         ///   查找类似 Cancel 的本地化字符串。
         /// </summary>
         internal static string String00098 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12298), resourceCulture);
             }
@@ -1035,7 +933,6 @@ namespace Barcode {
         ///   查找类似 OK 的本地化字符串。
         /// </summary>
         internal static string String00099 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12324), resourceCulture);
             }
@@ -1045,7 +942,6 @@ namespace Barcode {
         ///   查找类似 参数(*.XML)|*.XML 的本地化字符串。
         /// </summary>
         internal static string String00100 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12350), resourceCulture);
             }
@@ -1055,7 +951,6 @@ namespace Barcode {
         ///   查找类似 ［當無輸入條碼檢查，查無資料系統路徑維護檔也會ＰＡＳＳ］ 的本地化字符串。
         /// </summary>
         internal static string String00101 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(12376), resourceCulture);
             }
@@ -1065,7 +960,6 @@ namespace Barcode {
         ///   查找类似 ［客戶代號 訂單號碼 通路別 管理條碼 業面代碼 工單號碼 工程號碼］ 的本地化字符串。
         /// </summary>
         internal static string String00102 {
-            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
             get {
                 return ResourceManager.GetString(StringDecryptor.GetString(4848), resourceCulture);
             }

@@ -3,7 +3,6 @@ using System.ComponentModel;
 using System.Diagnostics;
 using System.Globalization;
 using System.Resources;
-using System.Runtime.CompilerServices;
 using LOES243EbYKmKmg9PG;
 
 namespace Barcode
@@ -16,7 +15,6 @@ namespace Barcode
 
         private static CultureInfo resourceCulture;
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         internal Resource_ESP()
         {
             GnrIWmdSCJyrvlrpKd.taO9Tswzqwfcx();
@@ -25,7 +23,6 @@ namespace Barcode
         [EditorBrowsable(EditorBrowsableState.Advanced)]
         internal static ResourceManager ResourceManager
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 if (object.ReferenceEquals(resourceMan, null))
@@ -39,12 +36,10 @@ namespace Barcode
         [EditorBrowsable(EditorBrowsableState.Advanced)]
         internal static CultureInfo Culture
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return resourceCulture;
             }
-            [MethodImpl(MethodImplOptions.NoInlining)]
             set
             {
                 resourceCulture = value;
@@ -53,7 +48,6 @@ namespace Barcode
 
         internal static string String00001
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(10920), resourceCulture);
@@ -62,7 +56,6 @@ namespace Barcode
 
         internal static string String00002
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3582), resourceCulture);
@@ -71,7 +64,6 @@ namespace Barcode
 
         internal static string String00003
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3608), resourceCulture);
@@ -80,7 +72,6 @@ namespace Barcode
 
         internal static string String00004
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3634), resourceCulture);
@@ -89,7 +80,6 @@ namespace Barcode
 
         internal static string String00005
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3660), resourceCulture);
@@ -98,7 +88,6 @@ namespace Barcode
 
         internal static string String00006
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3686), resourceCulture);
@@ -107,7 +96,6 @@ namespace Barcode
 
         internal static string String00007
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3712), resourceCulture);
@@ -116,7 +104,6 @@ namespace Barcode
 
         internal static string String00008
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3738), resourceCulture);
@@ -125,7 +112,6 @@ namespace Barcode
 
         internal static string String00009
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3764), resourceCulture);
@@ -134,7 +120,6 @@ namespace Barcode
 
         internal static string String00010
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3790), resourceCulture);
@@ -143,7 +128,6 @@ namespace Barcode
 
         internal static string String00011
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3816), resourceCulture);
@@ -152,7 +136,6 @@ namespace Barcode
 
         internal static string String00012
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3842), resourceCulture);
@@ -161,7 +144,6 @@ namespace Barcode
 
         internal static string String00013
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3868), resourceCulture);
@@ -170,7 +152,6 @@ namespace Barcode
 
         internal static string String00014
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(10946), resourceCulture);
@@ -179,7 +160,6 @@ namespace Barcode
 
         internal static string String00015
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(10972), resourceCulture);
@@ -188,7 +168,6 @@ namespace Barcode
 
         internal static string String00016
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(10998), resourceCulture);
@@ -197,7 +176,6 @@ namespace Barcode
 
         internal static string String00017
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11024), resourceCulture);
@@ -206,7 +184,6 @@ namespace Barcode
 
         internal static string String00018
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11050), resourceCulture);
@@ -215,7 +192,6 @@ namespace Barcode
 
         internal static string String00019
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11076), resourceCulture);
@@ -224,7 +200,6 @@ namespace Barcode
 
         internal static string String00020
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11102), resourceCulture);
@@ -233,7 +208,6 @@ namespace Barcode
 
         internal static string String00021
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11128), resourceCulture);
@@ -242,7 +216,6 @@ namespace Barcode
 
         internal static string String00022
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11154), resourceCulture);
@@ -251,7 +224,6 @@ namespace Barcode
 
         internal static string String00023
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11180), resourceCulture);
@@ -260,7 +232,6 @@ namespace Barcode
 
         internal static string String00024
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11206), resourceCulture);
@@ -269,7 +240,6 @@ namespace Barcode
 
         internal static string String00025
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11232), resourceCulture);
@@ -278,7 +248,6 @@ namespace Barcode
 
         internal static string String00026
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11258), resourceCulture);
@@ -287,7 +256,6 @@ namespace Barcode
 
         internal static string String00027
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11284), resourceCulture);
@@ -296,7 +264,6 @@ namespace Barcode
 
         internal static string String00028
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11310), resourceCulture);
@@ -305,7 +272,6 @@ namespace Barcode
 
         internal static string String00029
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11336), resourceCulture);
@@ -314,7 +280,6 @@ namespace Barcode
 
         internal static string String00030
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11362), resourceCulture);
@@ -323,7 +288,6 @@ namespace Barcode
 
         internal static string String00031
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11388), resourceCulture);
@@ -332,7 +296,6 @@ namespace Barcode
 
         internal static string String00032
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11414), resourceCulture);
@@ -341,7 +304,6 @@ namespace Barcode
 
         internal static string String00033
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11440), resourceCulture);
@@ -350,7 +312,6 @@ namespace Barcode
 
         internal static string String00034
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11466), resourceCulture);
@@ -359,7 +320,6 @@ namespace Barcode
 
         internal static string String00035
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11492), resourceCulture);
@@ -368,7 +328,6 @@ namespace Barcode
 
         internal static string String00036
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11518), resourceCulture);
@@ -377,7 +336,6 @@ namespace Barcode
 
         internal static string String00037
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11544), resourceCulture);
@@ -386,7 +344,6 @@ namespace Barcode
 
         internal static string String00038
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11570), resourceCulture);
@@ -395,7 +352,6 @@ namespace Barcode
 
         internal static string String00039
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11596), resourceCulture);
@@ -404,7 +360,6 @@ namespace Barcode
 
         internal static string String00040
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11622), resourceCulture);
@@ -413,7 +368,6 @@ namespace Barcode
 
         internal static string String00041
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11648), resourceCulture);
@@ -422,7 +376,6 @@ namespace Barcode
 
         internal static string String00042
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11674), resourceCulture);
@@ -431,7 +384,6 @@ namespace Barcode
 
         internal static string String00043
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11700), resourceCulture);
@@ -440,7 +392,6 @@ namespace Barcode
 
         internal static string String00044
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11726), resourceCulture);
@@ -449,7 +400,6 @@ namespace Barcode
 
         internal static string String00045
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4974), resourceCulture);
@@ -458,7 +408,6 @@ namespace Barcode
 
         internal static string String00046
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4922), resourceCulture);
@@ -467,7 +416,6 @@ namespace Barcode
 
         internal static string String00047
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3920), resourceCulture);
@@ -476,7 +424,6 @@ namespace Barcode
 
         internal static string String00048
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3946), resourceCulture);
@@ -485,7 +432,6 @@ namespace Barcode
 
         internal static string String00049
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3972), resourceCulture);
@@ -494,7 +440,6 @@ namespace Barcode
 
         internal static string String00050
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3998), resourceCulture);
@@ -503,7 +448,6 @@ namespace Barcode
 
         internal static string String00051
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4354), resourceCulture);
@@ -512,7 +456,6 @@ namespace Barcode
 
         internal static string String00052
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4668), resourceCulture);
@@ -521,7 +464,6 @@ namespace Barcode
 
         internal static string String00053
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11752), resourceCulture);
@@ -530,7 +472,6 @@ namespace Barcode
 
         internal static string String00054
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11778), resourceCulture);
@@ -539,7 +480,6 @@ namespace Barcode
 
         internal static string String00055
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11804), resourceCulture);
@@ -548,7 +488,6 @@ namespace Barcode
 
         internal static string String00056
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4822), resourceCulture);
@@ -557,7 +496,6 @@ namespace Barcode
 
         internal static string String00057
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4896), resourceCulture);
@@ -566,7 +504,6 @@ namespace Barcode
 
         internal static string String00058
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11830), resourceCulture);
@@ -575,7 +512,6 @@ namespace Barcode
 
         internal static string String00059
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11856), resourceCulture);
@@ -584,7 +520,6 @@ namespace Barcode
 
         internal static string String00060
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11882), resourceCulture);
@@ -593,7 +528,6 @@ namespace Barcode
 
         internal static string String00061
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(7908), resourceCulture);
@@ -602,7 +536,6 @@ namespace Barcode
 
         internal static string String00062
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11908), resourceCulture);
@@ -611,7 +544,6 @@ namespace Barcode
 
         internal static string String00063
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11934), resourceCulture);
@@ -620,7 +552,6 @@ namespace Barcode
 
         internal static string String00064
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4076), resourceCulture);
@@ -629,7 +560,6 @@ namespace Barcode
 
         internal static string String00065
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4128), resourceCulture);
@@ -638,7 +568,6 @@ namespace Barcode
 
         internal static string String00066
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3078), resourceCulture);
@@ -647,7 +576,6 @@ namespace Barcode
 
         internal static string String00067
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3104), resourceCulture);
@@ -656,7 +584,6 @@ namespace Barcode
 
         internal static string String00068
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3130), resourceCulture);
@@ -665,7 +592,6 @@ namespace Barcode
 
         internal static string String00069
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3182), resourceCulture);
@@ -674,7 +600,6 @@ namespace Barcode
 
         internal static string String00070
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3208), resourceCulture);
@@ -683,7 +608,6 @@ namespace Barcode
 
         internal static string String00071
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3234), resourceCulture);
@@ -692,7 +616,6 @@ namespace Barcode
 
         internal static string String00072
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3260), resourceCulture);
@@ -701,7 +624,6 @@ namespace Barcode
 
         internal static string String00073
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3286), resourceCulture);
@@ -710,7 +632,6 @@ namespace Barcode
 
         internal static string String00074
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3312), resourceCulture);
@@ -719,7 +640,6 @@ namespace Barcode
 
         internal static string String00075
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3338), resourceCulture);
@@ -728,7 +648,6 @@ namespace Barcode
 
         internal static string String00076
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4182), resourceCulture);
@@ -737,7 +656,6 @@ namespace Barcode
 
         internal static string String00077
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4050), resourceCulture);
@@ -746,7 +664,6 @@ namespace Barcode
 
         internal static string String00078
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11960), resourceCulture);
@@ -755,7 +672,6 @@ namespace Barcode
 
         internal static string String00079
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(11986), resourceCulture);
@@ -764,7 +680,6 @@ namespace Barcode
 
         internal static string String00080
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3156), resourceCulture);
@@ -773,7 +688,6 @@ namespace Barcode
 
         internal static string String00081
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12012), resourceCulture);
@@ -782,7 +696,6 @@ namespace Barcode
 
         internal static string String00082
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4948), resourceCulture);
@@ -791,7 +704,6 @@ namespace Barcode
 
         internal static string String00083
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12038), resourceCulture);
@@ -800,7 +712,6 @@ namespace Barcode
 
         internal static string String00084
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12064), resourceCulture);
@@ -809,7 +720,6 @@ namespace Barcode
 
         internal static string String00085
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3556), resourceCulture);
@@ -818,7 +728,6 @@ namespace Barcode
 
         internal static string String00086
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12090), resourceCulture);
@@ -827,7 +736,6 @@ namespace Barcode
 
         internal static string String00087
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12116), resourceCulture);
@@ -836,7 +744,6 @@ namespace Barcode
 
         internal static string String00088
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4024), resourceCulture);
@@ -845,7 +752,6 @@ namespace Barcode
 
         internal static string String00089
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4380), resourceCulture);
@@ -854,7 +760,6 @@ namespace Barcode
 
         internal static string String00090
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12142), resourceCulture);
@@ -863,7 +768,6 @@ namespace Barcode
 
         internal static string String00091
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12168), resourceCulture);
@@ -872,7 +776,6 @@ namespace Barcode
 
         internal static string String00092
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4102), resourceCulture);
@@ -881,7 +784,6 @@ namespace Barcode
 
         internal static string String00093
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12194), resourceCulture);
@@ -890,7 +792,6 @@ namespace Barcode
 
         internal static string String00094
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3894), resourceCulture);
@@ -899,7 +800,6 @@ namespace Barcode
 
         internal static string String00095
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12220), resourceCulture);
@@ -908,7 +808,6 @@ namespace Barcode
 
         internal static string String00096
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12246), resourceCulture);
@@ -917,7 +816,6 @@ namespace Barcode
 
         internal static string String00097
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12272), resourceCulture);
@@ -926,7 +824,6 @@ namespace Barcode
 
         internal static string String00098
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12298), resourceCulture);
@@ -935,7 +832,6 @@ namespace Barcode
 
         internal static string String00099
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12324), resourceCulture);
@@ -944,7 +840,6 @@ namespace Barcode
 
         internal static string String00100
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12350), resourceCulture);
@@ -953,7 +848,6 @@ namespace Barcode
 
         internal static string String00101
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(12376), resourceCulture);
@@ -962,7 +856,6 @@ namespace Barcode
 
         internal static string String00102
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 return ResourceManager.GetString(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(4848), resourceCulture);

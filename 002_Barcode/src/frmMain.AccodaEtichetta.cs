@@ -11,11 +11,6 @@ namespace Barcode
 {
     public partial class frmMain : System.Windows.Forms.Form
     {
-		/// <summary>
-		/// NoInlining keeps this method as its own stack frame, so the stack trace written by the
-		/// catch block below names it.
-		/// </summary>
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private void AccodaEtichetta(string sEtichetta)
 		{
 			try

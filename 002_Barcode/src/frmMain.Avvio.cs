@@ -10,7 +10,6 @@ namespace Barcode
 {
 	public partial class frmMain : System.Windows.Forms.Form
 	{
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private void apreToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			openFileDialog1.InitialDirectory = AG_sDirFileLista;
@@ -23,7 +22,6 @@ namespace Barcode
 			// which runs only when a file is confirmed.
 			openFileDialog1.ShowDialog();
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private void frmMain_Load(object sender, System.EventArgs e)
 		{
 			try
@@ -714,7 +712,6 @@ namespace Barcode
 				VisualizzaErrore(exp.Message);
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private bool AperturaBarcode()
 		{
 			try
@@ -753,7 +750,6 @@ namespace Barcode
 			
 			return true;
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private bool TestaChiave()
 		{
 			int nAccessCode=66;
@@ -779,7 +775,6 @@ namespace Barcode
 		//////////FUNZIONI PER LETTURA CHIAVE SENTINEL NET/////////
 		///////////////////////////////////////////////////////////
 
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		public int ReadKeyHW(int nHardestSentinel, bool onlyIs, int nAddr, ref int valRead)
 		{
 			try 
@@ -860,7 +855,6 @@ namespace Barcode
 			}			
 		}
 
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private void openFileDialog1_FileOk(object sender, System.ComponentModel.CancelEventArgs e)
 		{
 			// Only the first selected file is used, and it becomes the current open list before it

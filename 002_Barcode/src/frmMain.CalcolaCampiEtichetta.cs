@@ -1,7 +1,6 @@
 using System;
 using System.Diagnostics;
 using System.IO;
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
 namespace Barcode
@@ -12,7 +11,6 @@ namespace Barcode
 		/// Keeps this method as its own frame, so the stack trace written to the error file names
 		/// it.
 		/// </summary>
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void CalcolaCampiEtichetta(string sEtichetta, ref frmMain.stPezzoLista stPezzoLista)
 		{
 			// Any failure while reading a field ends processing of all remaining triples. The

@@ -12,7 +12,7 @@ namespace Barcode
 {
 	public partial class frmMain : System.Windows.Forms.Form
 	{	
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void grdLista_UserDeletingRow(object sender,System.Windows.Forms.DataGridViewRowCancelEventArgs e)
+		private void grdLista_UserDeletingRow(object sender,System.Windows.Forms.DataGridViewRowCancelEventArgs e)
 		{
 			Cursor.Current=Cursors.WaitCursor;
 
@@ -32,7 +32,7 @@ namespace Barcode
 			}
 			Cursor.Current=Cursors.Default;
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void opzioniToolStripMenuItem1_Click(object sender, System.EventArgs e)
+		private void opzioniToolStripMenuItem1_Click(object sender, System.EventArgs e)
 		{
 			try
 			{
@@ -173,7 +173,7 @@ namespace Barcode
 			}	
 
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void frmMain_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e)
+		private void frmMain_FormClosed(object sender, System.Windows.Forms.FormClosedEventArgs e)
 		{
 			try
 			{
@@ -222,7 +222,7 @@ namespace Barcode
 
 			} 
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void frmMain_FormClosing(object sender, System.Windows.Forms.FormClosingEventArgs e)
+		private void frmMain_FormClosing(object sender, System.Windows.Forms.FormClosingEventArgs e)
 		{
 			string sMsg="";
 			string sTit="";
@@ -279,11 +279,11 @@ namespace Barcode
 				txtEtichetta_Click(null,null);
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void reportToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void reportToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			GestioneErroriAvvisi();			
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void salvaToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void salvaToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			if(AG_sListaAperta!="")
 			{
@@ -292,7 +292,7 @@ namespace Barcode
 		}
 
 
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void SalvaLista()
+		private void SalvaLista()
 		{
 			try
 			{
@@ -401,7 +401,7 @@ namespace Barcode
 				return;
 			}	
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void buttonInizia_Click(object sender, System.EventArgs e)
+		private void buttonInizia_Click(object sender, System.EventArgs e)
 		{	
 			// Controller commands are sent only when one of the controller types is enabled. The
 			// result is kept in AG_bOkAlbatrosDisp.
@@ -410,21 +410,21 @@ namespace Barcode
 				AG_bOkAlbatrosDisp=AG_Albatros.Inizia();	
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void buttonHold_Click(object sender, System.EventArgs e)
+		private void buttonHold_Click(object sender, System.EventArgs e)
 		{	
 			if (AG_bAlbatros || AG_bWsc || AG_bCNC2000 || AG_bBKeeper)
 			{	
 				AG_bOkAlbatrosDisp=AG_Albatros.Interrompe();	
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void buttonFerma_Click(object sender, System.EventArgs e)
+		private void buttonFerma_Click(object sender, System.EventArgs e)
 		{	
 			if (AG_bAlbatros || AG_bWsc || AG_bCNC2000 || AG_bBKeeper)
 			{	
 				AG_bOkAlbatrosDisp=AG_Albatros.Ferma();	
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void buttonResetta_Click(object sender, System.EventArgs e)
+		private void buttonResetta_Click(object sender, System.EventArgs e)
 		{  		
 			if (AG_bAlbatros || AG_bWsc || AG_bCNC2000 || AG_bBKeeper)
 			{	
@@ -448,7 +448,7 @@ namespace Barcode
 			}
 
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void salvaConNomeToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void salvaConNomeToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			if(AG_sListaAperta!="")
 			{
@@ -457,14 +457,14 @@ namespace Barcode
 				saveFileDialog1.ShowDialog();
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void saveFileDialog1_FileOk(object sender, System.ComponentModel.CancelEventArgs e)
+		private void saveFileDialog1_FileOk(object sender, System.ComponentModel.CancelEventArgs e)
 		{
 			// The chosen name becomes the open list before saving, so later saves go to the new
 			// file.
 			AG_sListaAperta= (string) saveFileDialog1.FileNames.GetValue(0);
 			SalvaLista();
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void nuovaToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void nuovaToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			string sFile=AG_sDirFileLista;
 			Funzioni.AggiungeSep(ref sFile);
@@ -483,7 +483,7 @@ namespace Barcode
 
 			AG_nProgressivo=1;
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void cmdCerca_Click(object sender, System.EventArgs e)
+		private void cmdCerca_Click(object sender, System.EventArgs e)
 		{	
 			// Lunga elaborazione serata via Seriale o File
 			if(AG_bElaboraBarcode) return;
@@ -496,7 +496,6 @@ namespace Barcode
 				CercaEtichetta(txtEtichetta.Text, ref stPezCanc, true,false);
 			}	
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		public void AssegnaBarcode()
 		{
 
@@ -542,11 +541,11 @@ namespace Barcode
 			}
 			
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void grdLista_CellBeginEdit(object sender, System.Windows.Forms.DataGridViewCellCancelEventArgs e)
+		private void grdLista_CellBeginEdit(object sender, System.Windows.Forms.DataGridViewCellCancelEventArgs e)
 		{
 		
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void accodaToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void accodaToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			// Lunga elaborazione serata via Seriale o File
 			if(AG_bElaboraBarcode) return;
@@ -589,7 +588,7 @@ namespace Barcode
 				}
 			}
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void cercaToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void cercaToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			// Lunga elaborazione serata via Seriale o File
 			if(AG_bElaboraBarcode) return;
@@ -602,7 +601,7 @@ namespace Barcode
 				CercaEtichetta(txtEtichetta.Text, ref stPezCanc, true,false);
 			}	
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void resettaToolStripMenuItem_Click(object sender, System.EventArgs e)
+		private void resettaToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			
 			// se il file è vecchio di 5 giorni lo cancello
@@ -638,7 +637,7 @@ namespace Barcode
 			
 
 		}
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]private void btnResetta_Click(object sender, System.EventArgs e)
+		private void btnResetta_Click(object sender, System.EventArgs e)
 		{
 			// se il file è vecchio di 5 giorni lo cancello
 			if(File.Exists(AG_sFileErrori))

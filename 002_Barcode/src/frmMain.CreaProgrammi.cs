@@ -1,13 +1,11 @@
 using System;
 using System.IO;
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
 namespace Barcode
 {
 	public partial class frmMain : Form
 	{
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		private void CreaProgrammaTpaEdi32(string sLunghezza, string sAltezza, string sSpessore, string sDescrizione, string sForatura, string sCerniere, string sLuci1, string sLuci2)
 		{
 			try
@@ -208,7 +206,6 @@ namespace Barcode
 		/// it also marks that entry as queued; the match is copied into stPezzoLista1 and the grid
 		/// selects its row.
 		/// </summary>
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		private bool CercaEtichetta(string sEtichetta, ref frmMain.stPezzoLista stPezzoLista1, bool bErrore, bool bAccodato)
 		{
 			try
@@ -297,7 +294,6 @@ namespace Barcode
 			}
 			return false;
 		}
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void VisualizzaAvviso(string strAvviso)
 		{
 			this.statusStrip1.Invoke(new frmMain.delStatusStrip1(this.SetStatusStrip1), new object[]
@@ -305,7 +301,6 @@ namespace Barcode
 				strAvviso
 			});
 		}
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void VisualizzaErrore(string strErrore)
 		{
 			this.statusStrip2.Invoke(new frmMain.delStatusStrip2(this.SetStatusStrip2), new object[]
@@ -313,7 +308,6 @@ namespace Barcode
 				strErrore
 			});
 		}
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void PulisceErrore()
 		{
 			if (this.statusStrip1.Items.Count > 0)

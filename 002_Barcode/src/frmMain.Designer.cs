@@ -7,7 +7,6 @@ using System.Xml.Serialization;
 using System.IO;
 using System.Media;
 using System.IO.Ports;
-using System.Runtime.CompilerServices;
 namespace Barcode
 {
     public partial class frmMain : Form
@@ -16,7 +15,6 @@ namespace Barcode
         /// Grid runs in VirtualMode, so cell values come from CellValueNeeded and CellValuePushed;
         /// the control and bar buttons start hidden.
         /// </summary>
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void InitializeComponent()
         {
             this.components = new System.ComponentModel.Container();

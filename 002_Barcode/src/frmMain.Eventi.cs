@@ -1,7 +1,6 @@
 using System;
 using System.IO;
 using System.IO.Ports;
-using System.Runtime.CompilerServices;
 using System.Threading;
 using System.Windows.Forms;
 
@@ -9,7 +8,6 @@ namespace Barcode
 {
   public partial class frmMain : Form
   {
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void timer1_Tick(object sender, EventArgs e)
     {
       frmMain.stAvviso stAvviso = new frmMain.stAvviso();
@@ -123,7 +121,6 @@ namespace Barcode
       }
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void btnAccoda_Click(object sender, EventArgs e)
     {
       // Nothing is queued while a barcode is being processed or when the box is empty.
@@ -149,7 +146,6 @@ namespace Barcode
       }
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void txtEtichetta_DoubleClick(object sender, EventArgs e)
     {
       try
@@ -185,7 +181,6 @@ namespace Barcode
       }
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void SalvaAvviso(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
     {
       frmMain.stAvviso stAvviso;
@@ -209,7 +204,6 @@ namespace Barcode
       this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) str);
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void SalvaAvviso5(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
     {
       frmMain.stAvviso stAvviso;
@@ -230,7 +224,6 @@ namespace Barcode
       this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) str);
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     public void SalvaErrore(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
     {
       frmMain.stErrore stErrore;
@@ -248,17 +241,14 @@ namespace Barcode
       this.statusStrip2.Invoke((Delegate) new frmMain.delStatusStrip2(this.SetStatusStrip2), (object) sMsg);
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void btnExcel_Click(object sender, EventArgs e)
     {
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void pictureBox2_Click(object sender, EventArgs e)
     {
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void serialPort1_ErrorReceived(object sender, SerialErrorReceivedEventArgs e)
     {
       frmMain.stAvviso stAvviso;
@@ -299,7 +289,6 @@ namespace Barcode
       }
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void txtEtichetta_TextChanged(object sender, EventArgs e)
     {
       // Only a USB reader arms the queuing flag, and only for non-empty text while no barcode is
@@ -309,7 +298,6 @@ namespace Barcode
       this.AG_bAccodaUSB = true;
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     protected override void Dispose(bool disposing)
     {
       if (disposing && this.components != null)

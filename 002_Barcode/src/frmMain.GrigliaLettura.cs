@@ -5,7 +5,6 @@ using System.Drawing;
 using OLEAlbatros;
 using System.Diagnostics;
 using System.Security;
-using System.Runtime.CompilerServices;
 using System.Security.Cryptography;
 
 namespace Barcode
@@ -17,7 +16,7 @@ namespace Barcode
         /// value, so this runs once per cell on every repaint or scroll and must stay cheap and
         /// never throw out to the grid.
         /// </summary>
-        [MethodImpl(MethodImplOptions.NoInlining)] private void grdLista_CellValueNeeded(Object sender, DataGridViewCellValueEventArgs e)
+        private void grdLista_CellValueNeeded(Object sender, DataGridViewCellValueEventArgs e)
         {
             try
             {

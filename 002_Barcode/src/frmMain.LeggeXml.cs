@@ -15,7 +15,6 @@ namespace Barcode
        /// Keeps the JIT from inlining this method into its callers, so it always runs as its own
        /// call frame.
        /// </summary>
-       [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 		private void LeggeXml(string strVariabile, out bool bRilegge)////LEGGE E/O SCRIVE I PARAMETRI SU file.xml
 		{
 			stAvviso stAv;

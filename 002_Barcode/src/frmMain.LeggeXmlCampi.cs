@@ -2,7 +2,6 @@ using System;
 using System.IO;
 using System.Xml;
 using System.Windows.Forms;
-using System.Runtime.CompilerServices;
 
 namespace Barcode
 {
@@ -12,7 +11,6 @@ namespace Barcode
         /// Legge dal file attivo xml le informazioni del tipo desiderato.
         /// </summary>
         /// <param name="strVariabile">Nome della variabile tipo di informazione che si deve leggere dal file xml.</param>
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void LeggeXml5(string strVariabile)
         {
             // Se il file xml non esiste esce subito

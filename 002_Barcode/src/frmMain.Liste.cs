@@ -9,7 +9,6 @@ namespace Barcode
 {
     public partial class frmMain : System.Windows.Forms.Form
     {
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool LeggeLista(ref stPezzoLista stPezzoLista2)
         {
             string     sRigaFile;
@@ -168,7 +167,6 @@ namespace Barcode
         /// Scans a list file for a line whose first field, trimmed, equals sProgramma, and fills
         /// stPezzoLista1 with the same field layout as LeggeLista.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool CercaProgrammaLista(string sListaAperta, string sProgramma, ref stPezzoLista stPezzoLista1)
         {
             bool        bTrovato = false;
@@ -300,7 +298,6 @@ namespace Barcode
         /// Decides whether an entry dated dtCollo is older than AG_nGiorniPulizia days, working on
         /// day-of-year numbers. Entries older than the previous calendar year are always due.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool PuliziaReport(DateTime dtCollo)
         {
             try
@@ -351,7 +348,6 @@ namespace Barcode
         /// Same rule as PuliziaReport, but with the period passed in, so errors and warnings can
         /// use their own retention.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool PuliziaReportErroriAvvisi(DateTime dtCollo, int nGiorniPulizia)
         {
             try
@@ -395,7 +391,6 @@ namespace Barcode
         /// Parses a scanned label line with a fixed ';' separator, not the configured one. The
         /// fields are laid out as in LeggeLista, but the queued date is not read.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool CampiEtichetta(string sRigaFile, ref stPezzoLista stPezzoLista2)
         {
             string[] sSplits;
@@ -493,7 +488,6 @@ namespace Barcode
         /// The label holds the program in field 0. The first non-empty later field is taken as the
         /// thickness, and the rest are ignored.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool CampiEtichettaWELRABEX(string sRigaFile, ref stPezzoLista stPezzoLista2)
         {
             string[] sSplits;
@@ -556,7 +550,6 @@ namespace Barcode
         /// The label holds the program in field 0. The first character of the first non-empty later
         /// field selects area and mirror.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool CampiEtichettaElnerio(string sRigaFile, ref stPezzoLista stPezzoLista2)
         {
             string[] sSplits;
@@ -648,7 +641,6 @@ namespace Barcode
         /// The scanned text is the program name. The label is accepted only if the file directory +
         /// name + extension exists, so the directories must end with a path separator.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private bool CampiEtichettaGenesis(string sRigaFile, ref string sDirProgrammi, ref string sDirFileLista, ref string sEstensione, ref stPezzoLista stPezzoLista2)
         {
             try
@@ -742,7 +734,6 @@ namespace Barcode
         /// encoded. This happens only when the culture flag is set, the layout was not changed
         /// already and en-US is installed; otherwise the saved layout AG_langCurrent is restored.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void txtEtichetta_Click(object sender, EventArgs e)
         {
             if (AG_bLettoreUSB == true)
@@ -760,7 +751,6 @@ namespace Barcode
             }
         }
 
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void txtEtichetta_Enter(object sender, EventArgs e)
         {
             // Focus gained by keyboard applies the same layout switch as a click.

@@ -14,7 +14,6 @@ namespace Barcode
 		/// <summary>
 		/// Inlining is turned off for this method, so it always keeps its own stack frame.
 		/// </summary>
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 
 		private void ScriveXml()
 		{

@@ -14,7 +14,6 @@ namespace Barcode
 	public partial class frmMain : System.Windows.Forms.Form
 	{
 		#region LeggeSpessori
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private bool LeggeSpessori(ref frmMain.stPezzoLista stPezzoLista1)
 		{
 			try
@@ -95,7 +94,6 @@ namespace Barcode
 		#endregion
 
 		#region GestioneErroriAvvisi
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private void GestioneErroriAvvisi()
 		{
 			FileInfo file1 = new FileInfo(AG_sFileErrori);
@@ -125,7 +123,6 @@ namespace Barcode
 		#endregion
 
 		#region Renvalin AS/400
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private void opzioniToolStripMenuItem_DropDownOpening(object sender, System.EventArgs e)
 		{
 			string sTod;
@@ -135,7 +132,6 @@ namespace Barcode
 			renvalinToolStripMenuItem.Text = sTod;
 		}
 
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private void renvalinToolStripMenuItem_Click(object sender, System.EventArgs e)
 		{
 			Barcode.frmRenvalin frmRenvalin1 = new Barcode.frmRenvalin();
@@ -146,7 +142,6 @@ namespace Barcode
 		#endregion
 
 		#region serialPort1_DataReceived
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private void serialPort1_DataReceived(object sender, System.IO.Ports.SerialDataReceivedEventArgs e)
 		{
 			try
@@ -369,7 +364,6 @@ namespace Barcode
 		#endregion 
         
 		#region StringaTastiera
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)] 
 		private bool StringaTastiera(string sReadString, out string sReadStringOk)
 		{
 			sReadStringOk = "";

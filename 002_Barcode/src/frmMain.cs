@@ -5,7 +5,6 @@ using System.IO;
 using System.Collections;
 using System.Globalization;
 using System.Drawing;
-using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using System.Threading; //Sleep
@@ -275,20 +274,17 @@ namespace Barcode
 		private System.Windows.Forms.DataGridViewTextBoxColumn Var50;
 		private System.Windows.Forms.DataGridViewTextBoxColumn DataAccodamento;
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void SetTxtEtichetta(string value) 
 		{
 			txtEtichetta.Text = value;
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void SetGrdLista(int nRighe)
 		{
 			// Setting RowCount adds or removes rows at the end to reach nRighe.
 			this.grdLista.RowCount = nRighe;
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void SetGrdListaCurCell(int nRiga)
 		{
 			// nRiga must be a valid row index, or Rows[] throws. The current cell is always placed
@@ -296,13 +292,11 @@ namespace Barcode
 			this.grdLista.CurrentCell = this.grdLista.Rows[nRiga].Cells[0]; 
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		public void SetGrdListaSelected(int nRiga)
 		{
 			this.grdLista.Rows[nRiga].Selected = true; 
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		// scrive nella status strip il nome del file programma corrente
 		public void SetStatusStrip1(string sRisorsa)
 		{
@@ -321,7 +315,6 @@ namespace Barcode
             
 		}
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		// scrive nella status strip il nome del file programma corrente
 		public void SetStatusStrip2(string sRisorsa)
 		{
@@ -357,7 +350,6 @@ namespace Barcode
 		[DllImport("User32.dll")]
 		private static extern bool CloseWindow(IntPtr hWnd);
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		// clear the grid 
 		public void SetGrdListaClear()
 		{
@@ -365,7 +357,6 @@ namespace Barcode
 		}
 
 
-		[MethodImpl(MethodImplOptions.NoInlining)]
 		//costruttore della form frmMain
 		public frmMain()
 		{

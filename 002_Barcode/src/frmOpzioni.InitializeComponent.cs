@@ -4,7 +4,6 @@ namespace Barcode
     using System;
     using System.ComponentModel;
     using System.Drawing;
-    using System.Runtime.CompilerServices;
     using System.Windows.Forms;
 
     /// <summary>
@@ -15,7 +14,6 @@ namespace Barcode
         /// <summary>
         /// Creates every control before configuring any; setup continues in the Part2–Part5 calls.
         /// </summary>
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void InitializeComponent()
         {
             this.lblDirFileLista = new Label();

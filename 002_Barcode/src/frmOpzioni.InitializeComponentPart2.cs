@@ -14,7 +14,6 @@ namespace Barcode
         /// <summary>
         /// Only sets properties, so every control and column must already exist before this runs.
         /// </summary>
-        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         void InitializeComponentPart2()
         {
             this.txtCarattereInizialeTxt.TabIndex = 32;

@@ -3,7 +3,6 @@ namespace Barcode
     using System.Data.SqlClient;
     using System.IO.Ports;
     using System.Net.Sockets;
-    using System.Runtime.CompilerServices;
     using System.Windows.Forms;
 
     public partial class frmOpzioni : Form
@@ -11,7 +10,6 @@ namespace Barcode
         /// <summary>
         /// Names each check-point column; every width is 0x7d (125 px), minimum 6.
         /// </summary>
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void InitializeComponentPart3()
         {
             this.dataGridViewComboBoxColumn8.Name = "ControlloRapporto_A";

@@ -12,7 +12,6 @@ namespace Barcode
 		/// Sets up grid columns. The AddRange order fixes the display layout as repeated
 		/// three-column groups.
 		/// </summary>
-		[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         private void InitializeComponentPart4()
         {
             //
