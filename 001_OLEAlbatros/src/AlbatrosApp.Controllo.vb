@@ -122,7 +122,7 @@ Partial Public Class AlbatrosApp
                 If AG_bDebug = True Then My.Computer.FileSystem.WriteAllText(AG_sFileDebug, Now.ToString & ";" & Now.Millisecond.ToString & ";OLE SettaDispositivoDouble " & nDispositivo.ToString & " - " & vbCrLf, True)
                 Ritardo(AG_nRitardo)
             End Try
-        Loop While 1 = 1
+        Loop
         Return Not Campo Is Nothing
     End Function
 

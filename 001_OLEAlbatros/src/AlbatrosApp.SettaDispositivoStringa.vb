@@ -1,5 +1,5 @@
 Partial Public Class AlbatrosApp
-#Region " EMBEDDED CODE "
+#Region "Routine Albatros OLE"
 
     ''' <summary>
     ''' This writes sValore to the device slot numbered nDispositivo and retries after a pause
@@ -1245,7 +1245,7 @@ Partial Public Class AlbatrosApp
                     ' 57 appends "<local date-time>;317;OLE SettaDispositivoStringa 57 - " plus CR
                     ' LF, with the date-time formatted by the current culture.
                     Try
-                        My.Computer.FileSystem.WriteAllText(AG_sFileDebug, System.DateTime.Now.ToString & ";" & System.DateTime.Now.Millisecond.ToString & ";" & "OLE " & "SettaDispositivoStringa " & nDispositivo.ToString & " - " & vbCrLf, True)
+                        My.Computer.FileSystem.WriteAllText(AG_sFileDebug, System.DateTime.Now.ToString & ";" & System.DateTime.Now.Millisecond.ToString & ";OLE SettaDispositivoStringa " & nDispositivo.ToString & " - " & vbCrLf, True)
                     Catch
                     End Try
                 End If
@@ -1259,7 +1259,7 @@ Partial Public Class AlbatrosApp
                     ' function instead of being retried. The pause and the next attempt are then
                     ' skipped. With AG_bDebug on, the file grows by one line per failed attempt
                     ' for as long as the retries last.
-                    My.Computer.FileSystem.WriteAllText(AG_sFileDebug, System.DateTime.Now.ToString & ";" & System.DateTime.Now.Millisecond.ToString & ";" & "OLE " & "SettaDispositivoStringa " & nDispositivo.ToString & " - " & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(AG_sFileDebug, System.DateTime.Now.ToString & ";" & System.DateTime.Now.Millisecond.ToString & ";OLE SettaDispositivoStringa " & nDispositivo.ToString & " - " & vbCrLf, True)
                 End If
                 ' The pause length is read from AG_nRitardo at each failure, so the current value
                 ' of that field applies to every retry. The pause comes before the next attempt

@@ -1,5 +1,4 @@
 Imports System
-Imports Microsoft.Win32
 Imports TpaSpa.CncBoardNet
 
 Partial Public Class AlbatrosApp
@@ -21,7 +20,7 @@ Partial Public Class AlbatrosApp
       ' Holds the result of the last pass only, and that is what Return hands back once Exit Do
       ' leaves the loop.
       Dim bRitorno As Boolean
-      ' The loop condition at the bottom is always true, so Exit Do is the only way out. It runs
+      ' The loop has no exit condition, so Exit Do is the only way out. It runs
       ' only after a pass that threw nothing. Every exception caught below leads to another pass,
       ' so a device that keeps failing keeps the caller waiting indefinitely.
       Do
@@ -1270,7 +1269,7 @@ Partial Public Class AlbatrosApp
             ' have failed.
             Ritardo(AG_nRitardo)
          End Try
-      Loop While 1 = 1
+      Loop
       ' Only reached through Exit Do. False here always means the number had no matching Case,
       ' never that the device rejected the value, because a rejected write never reaches this
       ' line.
