@@ -39,14 +39,14 @@ Public Class AlbatrosAppTests
     End Function
 
     <Fact>
-    Public Sub Job1_ApplicazioneConnetteEChiude()
+    Public Sub ApplicazioneConnetteEChiude()
         Dim Albatros As AlbatrosApp = Avvia(2)
         Assert.True(Albatros.ChiudeApplicazione())
         Assert.Equal(New String() {"Connect -> True", "OpenWscLists -> 1", "Disconnect"}, Journal())
     End Sub
 
     <Fact>
-    Public Sub Job2_DispositiviArrivanoAlControllo()
+    Public Sub DispositiviArrivanoAlControllo()
         Dim Albatros As AlbatrosApp = Avvia(0)
         Albatros.AG_bDebug2 = True ' Barcode non lo attiva: senza guasti e' l'unico modo di avere righe di debug
         Assert.True(Albatros.ImpostaDispositivo(5, "M1", "G1", "S1", "D5"))
@@ -61,7 +61,7 @@ Public Class AlbatrosAppTests
     End Sub
 
     <Fact>
-    Public Sub Job3_AccodaStandard()
+    Public Sub AccodaStandard()
         Dim Albatros As AlbatrosApp = Avvia(0)
         Assert.Equal(1, Albatros.Accoda("P1.pgm?pezzo?600?400?18?0?", 0))
         Assert.Equal(1, Albatros.AccodaLista("L1.lst", 0))
@@ -70,7 +70,7 @@ Public Class AlbatrosAppTests
     End Sub
 
     <Fact>
-    Public Sub Job4_ComandiMacchina()
+    Public Sub ComandiMacchina()
         Dim Albatros As AlbatrosApp = Avvia(0)
         Assert.True(Albatros.Inizia())
         Assert.True(Albatros.Interrompe())
@@ -80,7 +80,7 @@ Public Class AlbatrosAppTests
     End Sub
 
     <Fact>
-    Public Sub Job4_ListeWSC()
+    Public Sub ListeWSC()
         Dim Albatros As AlbatrosApp = Avvia(2)
         Dim nLista As Integer = Albatros.GetWSCExeList()
         Assert.Equal(1, Albatros.Accoda("P1.pgm?", nLista))
@@ -94,7 +94,7 @@ Public Class AlbatrosAppTests
     End Sub
 
     <Fact>
-    Public Sub Job5_NotificaBlocco()
+    Public Sub NotificaBlocco()
         Dim Notifica As New NotifyAlbatros()
         Dim nEventi As Integer
         AddHandler Notifica.Sincronize, Sub() nEventi += 1
