@@ -9,7 +9,7 @@ namespace Barcode.Tests
     /// <summary>
     /// AccodaEtichetta and the machine control (through OLEAlbatros and the control's stand-in, whose
     /// journal shows what was sent), the control buttons, and closing the window. Programs and lists
-    /// sit in the product folder named as the code: their extensions are hidden strings (DEVELOPERS.md)
+    /// sit in the product folder named as the code: their extensions are hidden strings
     /// and come back empty here, as do the row separators the WSC and CNC2000 rows put between fields.
     /// </summary>
     public class ComandiTests : Postazione

@@ -10,7 +10,7 @@ namespace Barcode.Tests
     /// <summary>
     /// A label from the serial reader, from a USB reader typing into the label box, Cerca/Resetta,
     /// and the list picker. The labels' programs sit in the product folder, named as the label:
-    /// their extension is a hidden string (DEVELOPERS.md) and comes back empty here.
+    /// their extension is a hidden string and comes back empty here.
     /// The serial tests need stubs/serial preloaded: LD_PRELOAD=$PWD/libSerialPty.so for the mono run.
     /// </summary>
     public class EtichetteTests : Postazione

@@ -46,7 +46,7 @@ namespace Barcode.Tests
         }
 
         /// <summary>
-        /// The reader on a serial line (GAPS §1.5): a socat pty pair; the program's port is one end,
+        /// The reader on a serial line: a socat pty pair; the program's port is one end,
         /// returned; Scrive writes into the other. Opening needs stubs/serial preloaded
         /// (LD_PRELOAD=libSerialPty.so, built beside the tests).
         /// </summary>
