@@ -4,7 +4,6 @@ namespace Barcode
 	using System.ComponentModel;
 	using System.Windows.Forms;
 	using System.IO;
-	using System.Data.OleDb;
 	using System.Globalization;
 
 	public partial class frmOpzioni : System.Windows.Forms.Form

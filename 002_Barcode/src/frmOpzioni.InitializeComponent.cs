@@ -1,6 +1,5 @@
 namespace Barcode
 {
-    using Microsoft.Win32;
     using System;
     using System.ComponentModel;
     using System.Drawing;

@@ -1,11 +1,7 @@
 using System;
 using System.ComponentModel;
-using System.Collections.Generic;
 using System.Drawing;
-using System.IO;
-using System.IO.Ports;
 using System.Windows.Forms;
-using System.Xml.Serialization;
 
 namespace Barcode
 {

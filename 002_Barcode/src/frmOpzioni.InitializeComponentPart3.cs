@@ -1,8 +1,5 @@
 namespace Barcode
 {
-    using System.Data.SqlClient;
-    using System.IO.Ports;
-    using System.Net.Sockets;
     using System.Windows.Forms;
 
     public partial class frmOpzioni : Form

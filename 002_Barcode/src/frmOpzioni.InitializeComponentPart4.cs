@@ -1,8 +1,5 @@
-using System.Collections.Generic;
 using System.Windows.Forms;
-using System.Data.SqlClient;
 using System.Drawing;
-using System.IO.Ports;
 
 namespace Barcode
 {
