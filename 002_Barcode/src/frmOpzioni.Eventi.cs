@@ -139,7 +139,7 @@ namespace Barcode
             frmBarcode.AG_sSeparatoreCampiTxt = txtSeparatoreTxt.Text;
         }
 
-        private void btnDirSorgenti_Click(object sender, System.EventArgs e)
+        private void btnDirFileLista_Click(object sender, System.EventArgs e)
         {
             // The picker opens on the current path, and the text box changes only when the user
             // confirms with OK.

@@ -494,7 +494,7 @@ namespace Barcode
             this.btnDirFileLista.Tag = "";
             this.btnDirFileLista.Text = "Cerca...";
             this.btnDirFileLista.UseVisualStyleBackColor = true;
-            this.btnDirFileLista.Click += new EventHandler(this.btnDirSorgenti_Click);
+            this.btnDirFileLista.Click += new EventHandler(this.btnDirFileLista_Click);
             this.btnOk.Anchor = AnchorStyles.Bottom | AnchorStyles.Right;
             this.btnOk.DialogResult = DialogResult.OK;
             this.btnOk.Location = new Point(367, 638);
