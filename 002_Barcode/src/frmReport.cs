@@ -42,10 +42,10 @@ namespace Barcode
             Funzioni.RisorsaStringa(3738, out sRitStringa);
             // Keeps only the text before the first hyphen, so "A-B" becomes "A". A hyphen at
             // position 0 or no hyphen leaves the text whole.
-            int index = sRitStringa.IndexOf("-");
-            if (index > 0)
+            int nIndice = sRitStringa.IndexOf("-");
+            if (nIndice > 0)
             {
-                sRitStringa = sRitStringa.Substring(0, index);
+                sRitStringa = sRitStringa.Substring(0, nIndice);
             }
             this.Text = sRitStringa;
 
@@ -67,23 +67,23 @@ namespace Barcode
             {
                 using (StreamReader sr = new StreamReader(frmBarcode.AG_sFileErrori))
                 {
-                    String line;
-                    while ((line = sr.ReadLine()) != null)
+                    String sRiga;
+                    while ((sRiga = sr.ReadLine()) != null)
                     {
                         // Fields are joined with three spaces, and only the first five are used.
                         // "a;b;c" shows as "a   b   c". Lines with fewer than three fields are
                         // skipped.
-                        String[] sCampo = line.Split(';');
-                        int iLen = sCampo.GetLength(0);
-                        if (iLen >= 5)
+                        String[] sCampo = sRiga.Split(';');
+                        int nCampi = sCampo.GetLength(0);
+                        if (nCampi >= 5)
                         {
                             rtbErrori.AppendText(sCampo[0] + "   " + sCampo[1] + "   " + sCampo[2] + "   " + sCampo[3] + "   " + sCampo[4] + "\r\n");
                         }
-                        else if (iLen >= 4)
+                        else if (nCampi >= 4)
                         {
                             rtbErrori.AppendText(sCampo[0] + "   " + sCampo[1] + "   " + sCampo[2] + "   " + sCampo[3] + "\r\n");
                         }
-                        else if (iLen >= 3)
+                        else if (nCampi >= 3)
                         {
                             rtbErrori.AppendText(sCampo[0] + "   " + sCampo[1] + "   " + sCampo[2] + "\r\n");
                         }
@@ -94,14 +94,14 @@ namespace Barcode
             {
                 using (StreamReader sr = new StreamReader(frmBarcode.AG_sFileAvvisi))
                 {
-                    String line;
-                    while ((line = sr.ReadLine()) != null)
+                    String sRiga;
+                    while ((sRiga = sr.ReadLine()) != null)
                     {
-                        String[] sCampo = line.Split(';');
-                        int iLen = sCampo.GetLength(0);
+                        String[] sCampo = sRiga.Split(';');
+                        int nCampi = sCampo.GetLength(0);
                         // Warning lines need at least four fields; shorter lines are skipped and
                         // fields after the fourth are dropped.
-                        if (iLen >= 4)
+                        if (nCampi >= 4)
                         {
                             rtbAvvisi.AppendText(sCampo[0] + "   " + sCampo[1] + "   " + sCampo[2] + "   " + sCampo[3] + "\r\n");
                         }
