@@ -67,7 +67,6 @@ namespace Barcode
                 daAS400.Fill(dsAS400, sTabella);
                 if (dsAS400.Tables[sTabella].Rows.Count > 0)
                 {
-                    System.Data.DataRow drAS400 = dsAS400.Tables[sTabella].Rows[0];
                     return true;
                 }
                 else
