@@ -448,7 +448,7 @@ namespace Barcode
 					AG_Albatros = new OLEAlbatros.AlbatrosApp();
 					AG_Albatros.SettaDebug(true);
 					AG_Albatros.SettaDirDebug(sDirAlbatros);
-					AG_Albatros.SettaRitardo(AG_cMaxVariabili);
+					AG_Albatros.SettaRitardo(50);
 					AG_Albatros.SettaAlbatrosLister(true);
 					AG_Albatros.SettaAlbatros(AG_bAlbatros);
 					AG_Albatros.SettaAlbatrosWindows7(AG_bWindows7);

@@ -258,11 +258,11 @@ namespace Barcode
 				serialPort3.DiscardInBuffer();
 
 				// For AG_nCliente 4, or when the reopen option is set, the port is closed, left
-				// closed for AG_cMaxVariabili ms and reopened after each scan.
+				// closed for 50 ms and reopened after each scan.
 				if (AG_nCliente == 4 || AG_bApreChiudeSeriale == true)
 				{
 					serialPort1.Close();
-					System.Threading.Thread.Sleep(AG_cMaxVariabili);
+					System.Threading.Thread.Sleep(50);
 					AperturaBarcode();
 				}                
            
@@ -690,9 +690,9 @@ namespace Barcode
 							}
 							break;
 						case 'y':
-							if (AG_sSimulaTastiera.Length > AG_cMaxVariabili)
+							if (AG_sSimulaTastiera.Length > 50)
 							{
-								sReadStringOk = sReadStringOk + AG_sSimulaTastiera[AG_cMaxVariabili].ToString();
+								sReadStringOk = sReadStringOk + AG_sSimulaTastiera[50].ToString();
 							}
 							break;
 						case 'z':
