@@ -11,7 +11,7 @@ namespace Barcode
         /// Legge dal file attivo xml le informazioni del tipo desiderato.
         /// </summary>
         /// <param name="strVariabile">Nome della variabile tipo di informazione che si deve leggere dal file xml.</param>
-        private void LeggeXml5(string strVariabile)
+        private void LeggeXmlCampi(string strVariabile)
         {
             // Se il file xml non esiste esce subito
             if (!File.Exists(AG_strFileXml)) return;

@@ -600,7 +600,7 @@ namespace Barcode
 				}
 			}
 			//Controlla config.xml TpaLayout
-			LeggeXml5(null);
+			LeggeXmlCampi(null);
 
 			//************** CANCELLA I FILE LOG DI TPABAR DATATI PRIMA DI 5 GG ***************************
 			//************** AG_sFileErrori E AG_sFileAvvisi verranno impattati
