@@ -11,10 +11,6 @@ namespace Barcode
 {
 	public partial class frmMain : System.Windows.Forms.Form
 	{
-       /// <summary>
-       /// Keeps the JIT from inlining this method into its callers, so it always runs as its own
-       /// call frame.
-       /// </summary>
 		private void LeggeXml(string strVariabile, out bool bRilegge)////LEGGE E/O SCRIVE I PARAMETRI SU file.xml
 		{
 			stAvviso stAv;

@@ -11,10 +11,6 @@ namespace Barcode
 {
     public partial class frmMain : System.Windows.Forms.Form
     {
-		/// <summary>
-		/// Inlining is turned off for this method, so it always keeps its own stack frame.
-		/// </summary>
-
 		private void ScriveXml()
 		{
 			// The previous-language field is overwritten with the current language before saving,
