@@ -61,7 +61,7 @@ namespace Barcode
 
 				return true;
 			}
-			catch (Exception Exc1)
+			catch (Exception exp)
 			{
 				// Any failure, including a missing data file, is appended to the error log and
 				// shown to the user, and the method returns false.
@@ -70,7 +70,7 @@ namespace Barcode
 				stErrore stErrore1;
 				stErrore1.nErrore = 1;
 				stErrore1.sNomeFile = "";
-				stErrore1.sErrore = Exc1.Message;
+				stErrore1.sErrore = exp.Message;
 
 				// The log file is created on first use and appended to after that. The same
 				// pattern is used for every log write in this class.
@@ -83,10 +83,10 @@ namespace Barcode
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				}
 
-				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + Exc1.StackTrace.ToString());
+				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + exp.StackTrace.ToString());
 				swFileErrori.Close();
 
-				VisualizzaErrore(Exc1.Message);
+				VisualizzaErrore(exp.Message);
 			}
 
 			return false;
@@ -96,18 +96,18 @@ namespace Barcode
 		#region GestioneErroriAvvisi
 		private void GestioneErroriAvvisi()
 		{
-			FileInfo file1 = new FileInfo(AG_sFileErrori);
-			FileInfo file2 = new FileInfo(AG_sFileAvvisi);
+			FileInfo fiErrori = new FileInfo(AG_sFileErrori);
+			FileInfo fiAvvisi = new FileInfo(AG_sFileAvvisi);
 
 			bool bVisualizzaReport = false;
 
 			// The report opens if either the error log or the notice log holds data. Empty or
 			// missing files count as nothing to show.
-			if (file1.Exists == true && file1.Length > 0)
+			if (fiErrori.Exists == true && fiErrori.Length > 0)
 			{
 				bVisualizzaReport = true;
 			}
-			if (file2.Exists == true && file2.Length > 0)
+			if (fiAvvisi.Exists == true && fiAvvisi.Length > 0)
 			{
 				bVisualizzaReport = true;
 			}
@@ -154,17 +154,17 @@ namespace Barcode
 				// its length is logged as a notice, so it is never forwarded.
 				if (AG_bElaboraBarcode == true)
 				{
-					SerialPort serialPort2 = (SerialPort)sender;
+					SerialPort spScarto = (SerialPort)sender;
 
 					// These pauses let the rest of the burst reach the input buffer, so the read
 					// and discard take the whole burst rather than part of it.
 					System.Threading.Thread.Sleep(150);
 
-					sReadString = serialPort2.ReadExisting();
+					sReadString = spScarto.ReadExisting();
 
 					System.Threading.Thread.Sleep(100);                
                
-					serialPort2.DiscardInBuffer();
+					spScarto.DiscardInBuffer();
 
 					frmMain.stAvviso stAvviso2 = new frmMain.stAvviso();
 					stAvviso2.nAvviso = 1;
@@ -225,14 +225,14 @@ namespace Barcode
 				swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stAvviso1.sNomeFile + Stringhe.PunteggiatriLista + stAvviso1.nAvviso.ToString() + Stringhe.PunteggiatriLista + stAvviso1.sAvviso);
 				swFileAvvisi.Close();
 
-				SerialPort serialPort3 = (SerialPort)sender;
+				SerialPort spLettura = (SerialPort)sender;
 
                 // This pause gives the reader time to send the full label before it is read.
                 System.Threading.Thread.Sleep(100);
 
 				if (AG_bRS232 == true)
 				{
-                    sReadString = sReadString + serialPort3.ReadExisting();
+                    sReadString = sReadString + spLettura.ReadExisting();
 				}
 				else
 				{
@@ -240,7 +240,7 @@ namespace Barcode
 					// characters. Copying stops at the first NUL, so only the characters actually
 					// received are kept.
 					char[] cBuffer = new char[AG_nReadBufferSize];
-					serialPort3.Read(cBuffer, 0, cBuffer.Length);
+					spLettura.Read(cBuffer, 0, cBuffer.Length);
 					for (int i = 0; i < cBuffer.Length; i++)
 					{
 						if (cBuffer[i] == 0)
@@ -255,7 +255,7 @@ namespace Barcode
                
 				// Clears anything left over, such as trailing terminators or a second burst, so it
 				// does not start the next event.
-				serialPort3.DiscardInBuffer();
+				spLettura.DiscardInBuffer();
 
 				// For AG_nCliente 4, or when the reopen option is set, the port is closed, left
 				// closed for 50 ms and reopened after each scan.
@@ -335,14 +335,14 @@ namespace Barcode
 
 				AG_bElaboraBarcode = false;
 			}
-			catch (Exception Exc1)
+			catch (Exception exp)
 			{
 				Cursor.Current = Cursors.Default;
 
 				stErrore stErrore1;
 				stErrore1.nErrore = 1;
 				stErrore1.sNomeFile = "";
-				stErrore1.sErrore = Exc1.Message;
+				stErrore1.sErrore = exp.Message;
 
 				if (File.Exists(AG_sFileErrori) == true)
 				{
@@ -353,10 +353,10 @@ namespace Barcode
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				}
 
-				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + Exc1.StackTrace.ToString());
+				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + exp.StackTrace.ToString());
 				swFileErrori.Close();
 
-				VisualizzaErrore(Exc1.Message);
+				VisualizzaErrore(exp.Message);
 
 				AG_bElaboraBarcode = false;
 			}
@@ -769,7 +769,7 @@ namespace Barcode
 					}
 				}
 			}
-			catch (Exception Exc1)
+			catch (Exception exp)
 			{
 				// On failure the partial result built so far is left in sReadStringOk, and the
 				// method returns false.
@@ -778,7 +778,7 @@ namespace Barcode
 				stErrore stErrore1;
 				stErrore1.nErrore = 1;
 				stErrore1.sNomeFile = "";
-				stErrore1.sErrore = Exc1.Message;
+				stErrore1.sErrore = exp.Message;
 
 				if (File.Exists(AG_sFileErrori) == true)
 				{
@@ -789,10 +789,10 @@ namespace Barcode
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				}
 
-				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + Exc1.StackTrace.ToString());
+				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + exp.StackTrace.ToString());
 				swFileErrori.Close();
 
-				VisualizzaErrore(Exc1.Message);
+				VisualizzaErrore(exp.Message);
 
 				return false;
 			}
