@@ -34,16 +34,16 @@ namespace Barcode
 				int x; // Contatore
 				stErrore sErrore = new stErrore();
 				string sDirAlbatros; // Directory di debug di Albatros Control
-				stAvviso stAvviso_1= new stAvviso(); // Struttura avvisi e relativa stringa, girata ai file e visualizzata all'utente
+				stAvviso stAvvisoAS400= new stAvviso(); // Struttura avvisi e relativa stringa, girata ai file e visualizzata all'utente
 				int nCont; // Contatore
 				bool bErrorAvviso; // Se trovo errore di comunicazione Albatros Control
 				int nCont2; // Contatore
-				stDispositivo stDispositivo_1 = new stDispositivo(); // Struttura dispositivo letta dalla lista dei dispositivi
-				stAvviso stAvviso_2= new stAvviso(); // Struttura avvisi e relativa stringa, girata ai file e visualizzata all'utente
+				stDispositivo stDispositivoLetto = new stDispositivo(); // Struttura dispositivo letta dalla lista dei dispositivi
+				stAvviso stAvvisoAlbatros= new stAvviso(); // Struttura avvisi e relativa stringa, girata ai file e visualizzata all'utente
 				string sDir; // Stringa da completare per i path
-				stAvviso stAvviso_3= new stAvviso(); // Struttura avvisi e relativa stringa, girata ai file e visualizzata all'utente
+				stAvviso stAvvisoDispositivo= new stAvviso(); // Struttura avvisi e relativa stringa, girata ai file e visualizzata all'utente
 				stDispositivo stDispositivoTmp = new stDispositivo();
-				stPezzoLista stPezzoLista_1 = new stPezzoLista(); // Struttura pezzo di lista passata in riferimento
+				stPezzoLista stPezzoLetto = new stPezzoLista(); // Struttura pezzo di lista passata in riferimento
 
 				// Imposto i language
 				this.Text="Barcode";
@@ -414,12 +414,12 @@ namespace Barcode
 				{
 					if (Funzioni.ApreConnessioneAS400(AG_sConnAS400,AG_sTabella,ref AG_connAS400,false)==false)
 					{
-						stAvviso_1.nAvviso=1;
-						stAvviso_1.sNomeFile="";
+						stAvvisoAS400.nAvviso=1;
+						stAvvisoAS400.sNomeFile="";
 						
 						Funzioni.RisorsaStringa("Non sono riuscito a connettermi a AS/400 utilizzando ",out sTod);
 						sTod=sTod+AG_sConnAS400;
-						stAvviso_1.sAvviso=sTod;
+						stAvvisoAS400.sAvviso=sTod;
 
 						// Riporto avviso nel file già aperto
 						if(System.IO.File.Exists(AG_sFileAvvisi))
@@ -431,7 +431,7 @@ namespace Barcode
 							swFileAvvisi = System.IO.File.CreateText(AG_sFileAvvisi);
 						}
 						// Warning lines have no trailing separator, unlike error lines.
-						swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvviso_1.sNomeFile+Funzioni.C_SEP_EDP+stAvviso_1.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvviso_1.sAvviso);
+						swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvvisoAS400.sNomeFile+Funzioni.C_SEP_EDP+stAvvisoAS400.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvvisoAS400.sAvviso);
 						swFileAvvisi.Close();
 						// A failed AS/400 connection only warns; startup continues without it.
 						VisualizzaAvviso(sTod);
@@ -487,11 +487,11 @@ namespace Barcode
 					AG_bOkAlbatrosDisp=AG_Albatros.Applicazione();
 					if (AG_bOkAlbatrosDisp==false) 
 					{
-						stAvviso_2.nAvviso=2;
-						stAvviso_2.sNomeFile="";
+						stAvvisoAlbatros.nAvviso=2;
+						stAvvisoAlbatros.sNomeFile="";
 						
 						Funzioni.RisorsaStringa("Non sono riuscito a connettermi a Albatros Control (tools.dll). Controlla che esso sia installato e/o configurato correttamente",out sTod);
-						stAvviso_2.sAvviso=sTod;
+						stAvvisoAlbatros.sAvviso=sTod;
 
 						// Riporto avviso nel file già aperto
 						if(System.IO.File.Exists(AG_sFileAvvisi))
@@ -502,7 +502,7 @@ namespace Barcode
 						{
 							swFileAvvisi = System.IO.File.CreateText(AG_sFileAvvisi);
 						}
-						swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvviso_2.sNomeFile+Funzioni.C_SEP_EDP+stAvviso_2.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvviso_2.sAvviso);
+						swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvvisoAlbatros.sNomeFile+Funzioni.C_SEP_EDP+stAvvisoAlbatros.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvvisoAlbatros.sAvviso);
 						swFileAvvisi.Close();
 						VisualizzaAvviso(sTod);
 					}
@@ -593,19 +593,19 @@ namespace Barcode
 					// adds its own warning line.
 					for (nCont2=0; nCont2<AG_aDispositivi.Count; nCont2++)
 					{
-						stDispositivo_1=(stDispositivo) AG_aDispositivi[nCont2];
+						stDispositivoLetto=(stDispositivo) AG_aDispositivi[nCont2];
 						// sIndice must be numeric text; otherwise Convert.ToInt32 throws and the
 						// outer catch ends the load.
-						AG_bOkAlbatrosDisp=AG_Albatros.ImpostaDispositivo(Convert.ToInt32(stDispositivo_1.sIndice),stDispositivo_1.sMacchina,stDispositivo_1.sGruppo,stDispositivo_1.sSottoGruppo,stDispositivo_1.sDispositivo);
+						AG_bOkAlbatrosDisp=AG_Albatros.ImpostaDispositivo(Convert.ToInt32(stDispositivoLetto.sIndice),stDispositivoLetto.sMacchina,stDispositivoLetto.sGruppo,stDispositivoLetto.sSottoGruppo,stDispositivoLetto.sDispositivo);
 
 						if (AG_bOkAlbatrosDisp==false) 
 						{
-							stAvviso_3.nAvviso=3;
-							stAvviso_3.sNomeFile="";
+							stAvvisoDispositivo.nAvviso=3;
+							stAvvisoDispositivo.sNomeFile="";
 							
 							Funzioni.RisorsaStringa("Non sono riuscito a connettermi a Albatros Control (tools.dll) per l'indice ",out sTod);
-							sTod=sTod+stDispositivo_1.sIndice;
-							stAvviso_3.sAvviso=sTod;
+							sTod=sTod+stDispositivoLetto.sIndice;
+							stAvvisoDispositivo.sAvviso=sTod;
 
 							// Riporto avviso nel file già aperto
 							if(System.IO.File.Exists(AG_sFileAvvisi))
@@ -616,7 +616,7 @@ namespace Barcode
 							{
 								swFileAvvisi = System.IO.File.CreateText(AG_sFileAvvisi);
 							}
-							swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvviso_3.sNomeFile+Funzioni.C_SEP_EDP+stAvviso_3.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvviso_3.sAvviso);
+							swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvvisoDispositivo.sNomeFile+Funzioni.C_SEP_EDP+stAvvisoDispositivo.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvvisoDispositivo.sAvviso);
 							swFileAvvisi.Close();
 							VisualizzaAvviso(sTod);
 							bErrorAvviso=true;
@@ -635,12 +635,12 @@ namespace Barcode
 
 							if (AG_bOkAlbatrosDisp==false) 
 							{
-								stAvviso_3.nAvviso=3;
-								stAvviso_3.sNomeFile="";
+								stAvvisoDispositivo.nAvviso=3;
+								stAvvisoDispositivo.sNomeFile="";
 								
 								Funzioni.RisorsaStringa("Non sono riuscito a connettermi a Albatros Control (tools.dll) per l'indice ",out sTod);
 								sTod=sTod+stDispositivoTmp.sIndice;
-								stAvviso_3.sAvviso=sTod;
+								stAvvisoDispositivo.sAvviso=sTod;
 
 								// Riporto avviso nel file già aperto
 								if(System.IO.File.Exists(AG_sFileAvvisi))
@@ -651,7 +651,7 @@ namespace Barcode
 								{
 									swFileAvvisi = System.IO.File.CreateText(AG_sFileAvvisi);
 								}
-								swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvviso_3.sNomeFile+Funzioni.C_SEP_EDP+stAvviso_3.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvviso_3.sAvviso);
+								swFileAvvisi.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stAvvisoDispositivo.sNomeFile+Funzioni.C_SEP_EDP+stAvvisoDispositivo.nAvviso.ToString()+Funzioni.C_SEP_EDP+stAvvisoDispositivo.sAvviso);
 								swFileAvvisi.Close();
 								VisualizzaAvviso(sTod);
 								bErrorAvviso=true;
@@ -670,8 +670,8 @@ namespace Barcode
 					// At startup the list is always loaded from the fixed file LISTA.BRC in the
 					// list directory, not from the last one opened.
 					AG_sListaAperta = sDir +"LISTA.BRC";
-					stPezzoLista_1.Resetta();
-					LeggeLista(ref stPezzoLista_1);		
+					stPezzoLetto.Resetta();
+					LeggeLista(ref stPezzoLetto);		
 				}
 
 				// Exactly one input path is prepared. The USB reader types into txtEtichetta,
@@ -691,10 +691,10 @@ namespace Barcode
 			}
 			catch(Exception exp)
 			{
-				stErrore stErrore_1 = new stErrore();
-				stErrore_1.nErrore=1;
-				stErrore_1.sNomeFile="";
-				stErrore_1.sErrore=exp.Message;
+				stErrore stErr = new stErrore();
+				stErr.nErrore=1;
+				stErr.sNomeFile="";
+				stErr.sErrore=exp.Message;
 
 				// Riporto errore nel file già aperto
 				if(System.IO.File.Exists(AG_sFileErrori))
@@ -707,7 +707,7 @@ namespace Barcode
 				}
 				// Unlike the other error lines, this one adds the stack trace as a final extra
 				// field.
-				swFileErrori.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stErrore_1.sNomeFile+Funzioni.C_SEP_EDP+stErrore_1.nErrore.ToString()+Funzioni.C_SEP_EDP+stErrore_1.sErrore+Funzioni.C_SEP_EDP+exp.StackTrace.ToString());
+				swFileErrori.WriteLine(System.DateTime.Now.ToString()+Funzioni.C_SEP_EDP+stErr.sNomeFile+Funzioni.C_SEP_EDP+stErr.nErrore.ToString()+Funzioni.C_SEP_EDP+stErr.sErrore+Funzioni.C_SEP_EDP+exp.StackTrace.ToString());
 				swFileErrori.Close();
 				VisualizzaErrore(exp.Message);
 			}
@@ -860,11 +860,11 @@ namespace Barcode
 			// Only the first selected file is used, and it becomes the current open list before it
 			// is read.
 			AG_sListaAperta = openFileDialog1.FileNames.GetValue(0).ToString();
-			stPezzoLista stPezzoLista_1 = new stPezzoLista(); // Struttura pezzo di lista passata in riferimento
+			stPezzoLista stPezzoLetto = new stPezzoLista(); // Struttura pezzo di lista passata in riferimento
 			// The part structure is reset before each read so no values carry over from a previous
 			// list.
-			stPezzoLista_1.Resetta();
-			LeggeLista(ref stPezzoLista_1);
+			stPezzoLetto.Resetta();
+			LeggeLista(ref stPezzoLetto);
 		}
 	}
 }
