@@ -220,11 +220,11 @@ namespace Barcode
             // The second keyboard-simulation string is stored as element text under the
             // keyboard-simulation element rather than in an attribute, so its reader must check
             // the child element, not the attribute.
-            System.Xml.XmlNode xmlCdat = xmlDoc.CreateNode(System.Xml.XmlNodeType.Element, PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(2942), "");
+            System.Xml.XmlNode xmlFiglio = xmlDoc.CreateNode(System.Xml.XmlNodeType.Element, PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(2942), "");
             // Assigning InnerText lets XmlDocument escape markup characters, so any characters in
             // this string are saved as text.
-            xmlCdat.InnerText = AG_sSimulaTastieraRusso;
-            xmlEl.AppendChild(xmlCdat);
+            xmlFiglio.InnerText = AG_sSimulaTastieraRusso;
+            xmlEl.AppendChild(xmlFiglio);
 
             xmlEl = xmlDoc.CreateElement(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(1624));
             xmlAttr = xmlDoc.CreateAttribute(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3484));
@@ -486,14 +486,14 @@ namespace Barcode
             // produces an element, just with no text.
             for (int ii = 0; ii <= AG_aCampiEtichetta.GetUpperBound(0); ii++)
             {
-                xmlCdat = xmlDoc.CreateNode(System.Xml.XmlNodeType.Element, PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3542) + ii.ToString(), "");
+                xmlFiglio = xmlDoc.CreateNode(System.Xml.XmlNodeType.Element, PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3542) + ii.ToString(), "");
                 // The non-short-circuit & evaluates both comparisons; comparing a null string with
                 // "" does not throw, so a null entry simply gets no text.
                 if (AG_aCampiEtichetta[ii] != "" & AG_aCampiEtichetta[ii] != null)
                 {
-                    xmlCdat.InnerText = AG_aCampiEtichetta[ii];
+                    xmlFiglio.InnerText = AG_aCampiEtichetta[ii];
                 }
-                xmlEl.AppendChild(xmlCdat);
+                xmlEl.AppendChild(xmlFiglio);
             }
 
 
@@ -509,12 +509,12 @@ namespace Barcode
             // when empty so the array length survives a round trip.
             for (int ii = 0; ii <= AG_aColonneListerWscCnc2000.GetUpperBound(0); ii++)
             {
-                xmlCdat = xmlDoc.CreateNode(System.Xml.XmlNodeType.Element, PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3542) + ii.ToString(), "");
+                xmlFiglio = xmlDoc.CreateNode(System.Xml.XmlNodeType.Element, PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3542) + ii.ToString(), "");
                 if (AG_aColonneListerWscCnc2000[ii] != "" & AG_aColonneListerWscCnc2000[ii] != null)
                 {
-                    xmlCdat.InnerText = AG_aColonneListerWscCnc2000[ii];
+                    xmlFiglio.InnerText = AG_aColonneListerWscCnc2000[ii];
                 }
-                xmlEl.AppendChild(xmlCdat);
+                xmlEl.AppendChild(xmlFiglio);
             }
 
             // Only devices whose index lies between 1 and 99 inclusive are written; others are
@@ -527,8 +527,8 @@ namespace Barcode
                 // Convert.ToInt32 throws on an index string that is not a number, which aborts the
                 // save before anything is written to disk; a null index converts to 0 and the
                 // device is skipped.
-                int index = Convert.ToInt32(st.sIndice);
-                if (index > 0 & index <= 99)
+                int nIndice = Convert.ToInt32(st.sIndice);
+                if (nIndice > 0 & nIndice <= 99)
                 {
                     xmlEl = xmlDoc.CreateElement(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(2956) + ii.ToString());
                     xmlAttr = xmlDoc.CreateAttribute(PRyNfW6mjuaTGj2S0j.x2e4SAFyXo7xT4t2H1.x18ZyIKtY(3484));
