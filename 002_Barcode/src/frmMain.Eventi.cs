@@ -21,24 +21,24 @@ namespace Barcode
             // The pause gives the program writing the drop file time to finish before it is
             // opened; reading too early can find it empty or locked.
             Thread.Sleep(250);
-            string str1 = "";
+            string sEtichetta = "";
             using (StreamReader streamReader = new StreamReader(this.AG_sFileBarcodeTxt))
             {
-              string str2;
+              string sRiga;
               // Only the first non-blank line is used; every other line is lost when the file is
               // deleted below.
-              while ((str2 = streamReader.ReadLine()) != null)
+              while ((sRiga = streamReader.ReadLine()) != null)
               {
-                str1 = str2.Trim();
-                if (str1 != "")
+                sEtichetta = sRiga.Trim();
+                if (sEtichetta != "")
                   break;
               }
             }
-            if (str1.Trim() != "")
+            if (sEtichetta.Trim() != "")
             {
               // Invoke marshals the text onto the UI thread before the code is queued.
-              this.txtEtichetta.Invoke((Delegate) new frmMain.delTxtEtichetta(this.SetTxtEtichetta), (object) str1);
-              this.AccodaEtichetta(str1);
+              this.txtEtichetta.Invoke((Delegate) new frmMain.delTxtEtichetta(this.SetTxtEtichetta), (object) sEtichetta);
+              this.AccodaEtichetta(sEtichetta);
             }
             // The file is deleted even when it held no code, so an empty drop file is consumed
             // without queuing anything.
@@ -52,16 +52,16 @@ namespace Barcode
           // have arrived rather than per character.
           if (!(this.txtEtichetta.Text == ""))
           {
-            string text = this.txtEtichetta.Text;
+            string sEtichetta = this.txtEtichetta.Text;
             // When either Txt bound is set and the code is long enough, the code is queued
             // untrimmed and the fixed warning text is still written to the warnings file.
-            if ((this.AG_nCarattereInizialeTxt != 0 || this.AG_nCarattereFinaleTxt != 0) && text.Length >= this.AG_nCarattereFinaleTxt - this.AG_nCarattereInizialeTxt)
+            if ((this.AG_nCarattereInizialeTxt != 0 || this.AG_nCarattereFinaleTxt != 0) && sEtichetta.Length >= this.AG_nCarattereFinaleTxt - this.AG_nCarattereInizialeTxt)
             {
               stAvviso1.nAvviso = 1;
               stAvviso1.sNomeFile = "";
-              string str;
-              this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out str);
-              string sAvviso = str + text.Length.ToString() + ": " + text + ": ";
+              string sMsg;
+              this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out sMsg);
+              string sAvviso = sMsg + sEtichetta.Length.ToString() + ": " + sEtichetta + ": ";
               stAvviso1.sAvviso = sAvviso;
               if (File.Exists(this.AG_sFileAvvisi))
                 this.swFileAvvisi = File.AppendText(this.AG_sFileAvvisi);
@@ -69,28 +69,28 @@ namespace Barcode
                 this.swFileAvvisi = File.CreateText(this.AG_sFileAvvisi);
               this.swFileAvvisi.WriteLine(DateTime.Now.ToString() + ";" + stAvviso1.sNomeFile + ";" + stAvviso1.nAvviso.ToString() + ";" + stAvviso1.sAvviso);
               this.swFileAvvisi.Close();
-              this.AccodaEtichetta(text);
+              this.AccodaEtichetta(sEtichetta);
               // Clearing the box fires TextChanged, but the empty text leaves the flag alone, and
               // the next line lowers it.
               this.txtEtichetta.Text = "";
               this.AG_bAccodaUSB = false;
             }
-            else if (text.Length >= this.AG_nCarattereFinale - this.AG_nCarattereIniziale)
+            else if (sEtichetta.Length >= this.AG_nCarattereFinale - this.AG_nCarattereIniziale)
             {
               if (this.AG_nCarattereIniziale > 1)
-                text = text.Substring(this.AG_nCarattereIniziale - 1);
+                sEtichetta = sEtichetta.Substring(this.AG_nCarattereIniziale - 1);
               // The positions are 1-based and inclusive. Example: Iniziale 3, Finale 10 on a
               // 15-character code drops the first 2 characters, leaving 13, then keeps 10 - 3 + 1
               // = 8 of them. A negative Finale instead removes that many characters from the end.
-              if (this.AG_nCarattereFinale > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 < text.Length)
-                text = text.Substring(0, this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1);
+              if (this.AG_nCarattereFinale > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 < sEtichetta.Length)
+                sEtichetta = sEtichetta.Substring(0, this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1);
               else if (this.AG_nCarattereFinale < 0)
-                text = text.Substring(0, text.Length + this.AG_nCarattereFinale);
+                sEtichetta = sEtichetta.Substring(0, sEtichetta.Length + this.AG_nCarattereFinale);
               stAvviso.nAvviso = 1;
               stAvviso.sNomeFile = "";
-              string str;
-              this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out str);
-              string sAvviso = str + text.Length.ToString() + ": " + text + ": ";
+              string sMsg;
+              this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out sMsg);
+              string sAvviso = sMsg + sEtichetta.Length.ToString() + ": " + sEtichetta + ": ";
               stAvviso.sAvviso = sAvviso;
               if (File.Exists(this.AG_sFileAvvisi))
                 this.swFileAvvisi = File.AppendText(this.AG_sFileAvvisi);
@@ -98,7 +98,7 @@ namespace Barcode
                 this.swFileAvvisi = File.CreateText(this.AG_sFileAvvisi);
               this.swFileAvvisi.WriteLine(DateTime.Now.ToString() + ";" + stAvviso.sNomeFile + ";" + stAvviso.nAvviso.ToString() + ";" + stAvviso.sAvviso);
               this.swFileAvvisi.Close();
-              this.AccodaEtichetta(text);
+              this.AccodaEtichetta(sEtichetta);
               this.txtEtichetta.Text = "";
               this.AG_bAccodaUSB = false;
             }
@@ -126,23 +126,23 @@ namespace Barcode
       // Nothing is queued while a barcode is being processed or when the box is empty.
       if (this.AG_bElaboraBarcode || !(this.txtEtichetta.Text != ""))
         return;
-      string str = this.txtEtichetta.Text;
-      if ((this.AG_nCarattereInizialeTxt != 0 || this.AG_nCarattereFinaleTxt != 0) && str.Length >= this.AG_nCarattereFinaleTxt - this.AG_nCarattereInizialeTxt)
+      string sEtichetta = this.txtEtichetta.Text;
+      if ((this.AG_nCarattereInizialeTxt != 0 || this.AG_nCarattereFinaleTxt != 0) && sEtichetta.Length >= this.AG_nCarattereFinaleTxt - this.AG_nCarattereInizialeTxt)
       {
-        this.AccodaEtichetta(str);
+        this.AccodaEtichetta(sEtichetta);
       }
       else
       {
         // A code shorter than the configured range is ignored silently, without a warning.
-        if (str.Length < this.AG_nCarattereFinale - this.AG_nCarattereIniziale)
+        if (sEtichetta.Length < this.AG_nCarattereFinale - this.AG_nCarattereIniziale)
           return;
         if (this.AG_nCarattereIniziale > 1)
-          str = str.Substring(this.AG_nCarattereIniziale - 1);
-        if (this.AG_nCarattereFinale > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 < str.Length)
-          str = str.Substring(0, this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1);
+          sEtichetta = sEtichetta.Substring(this.AG_nCarattereIniziale - 1);
+        if (this.AG_nCarattereFinale > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 > 0 && this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1 < sEtichetta.Length)
+          sEtichetta = sEtichetta.Substring(0, this.AG_nCarattereFinale - this.AG_nCarattereIniziale + 1);
         else if (this.AG_nCarattereFinale < 0)
-          str = str.Substring(0, str.Length + this.AG_nCarattereFinale);
-        this.AccodaEtichetta(str);
+          sEtichetta = sEtichetta.Substring(0, sEtichetta.Length + this.AG_nCarattereFinale);
+        this.AccodaEtichetta(sEtichetta);
       }
     }
 
@@ -150,19 +150,19 @@ namespace Barcode
     {
       try
       {
-        frmListaTcnTxt frmListaTcnTxt = new frmListaTcnTxt();
-        frmListaTcnTxt.frmBarcode = this;
-        frmListaTcnTxt.AG_sFileEti = this.txtEtichetta.Text;
-        frmListaTcnTxt.bAccodaListe = this.chkAccodaLista.Checked;
-        if (frmListaTcnTxt.ShowDialog() != DialogResult.OK)
+        frmListaTcnTxt frmLista = new frmListaTcnTxt();
+        frmLista.frmBarcode = this;
+        frmLista.AG_sFileEti = this.txtEtichetta.Text;
+        frmLista.bAccodaListe = this.chkAccodaLista.Checked;
+        if (frmLista.ShowDialog() != DialogResult.OK)
           return;
-        this.txtEtichetta.Text = frmListaTcnTxt.AG_sFileSel;
-        int result;
-        if (!int.TryParse(this.AG_sTerminatoreEtichetta, out result))
+        this.txtEtichetta.Text = frmLista.AG_sFileSel;
+        int nTerminatori;
+        if (!int.TryParse(this.AG_sTerminatoreEtichetta, out nTerminatori))
           return;
         // The terminator setting is a count of carriage returns appended to the chosen entry; if
         // it does not parse as an integer, none are added.
-        for (int index = 0; index < result; ++index)
+        for (int index = 0; index < nTerminatori; ++index)
           this.txtEtichetta.Text += "\r";
       }
       catch (Exception ex)
@@ -186,11 +186,11 @@ namespace Barcode
       frmMain.stAvviso stAvviso;
       stAvviso.nAvviso = nIndice;
       stAvviso.sNomeFile = sNomeFile;
-      string str;
-      this.Funzioni.RisorsaStringa(sMsg, out str);
+      string sAvviso;
+      this.Funzioni.RisorsaStringa(sMsg, out sAvviso);
       if (sParametro != "")
-        str += sParametro;
-      stAvviso.sAvviso = str;
+        sAvviso += sParametro;
+      stAvviso.sAvviso = sAvviso;
       if (File.Exists(this.AG_sFileAvvisi))
         this.swFileAvvisi = File.AppendText(this.AG_sFileAvvisi);
       else
@@ -201,7 +201,7 @@ namespace Barcode
         return;
       // Invoke lets this be called from a thread other than the UI thread, such as a serial port
       // handler.
-      this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) str);
+      this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) sAvviso);
     }
 
     private void SalvaAvviso5(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
@@ -209,10 +209,10 @@ namespace Barcode
       frmMain.stAvviso stAvviso;
       stAvviso.nAvviso = nIndice;
       stAvviso.sNomeFile = sNomeFile;
-      string str = sMsg;
+      string sAvviso = sMsg;
       if (sParametro != "")
-        str += sParametro;
-      stAvviso.sAvviso = str;
+        sAvviso += sParametro;
+      stAvviso.sAvviso = sAvviso;
       if (File.Exists(this.AG_sFileAvvisi))
         this.swFileAvvisi = File.AppendText(this.AG_sFileAvvisi);
       else
@@ -221,7 +221,7 @@ namespace Barcode
       this.swFileAvvisi.Close();
       if (!bVisualizza)
         return;
-      this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) str);
+      this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) sAvviso);
     }
 
     public void SalvaErrore(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
@@ -256,9 +256,9 @@ namespace Barcode
       {
         stAvviso.nAvviso = 1;
         stAvviso.sNomeFile = "";
-        string str;
-        this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out str);
-        string sAvviso = str + e.ToString() + ": " + ((object) e.EventType).GetType()?.ToString() + ": " + e.EventType.GetTypeCode().ToString() + ": " + e.EventType.ToString();
+        string sMsg;
+        this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out sMsg);
+        string sAvviso = sMsg + e.ToString() + ": " + ((object) e.EventType).GetType()?.ToString() + ": " + e.EventType.GetTypeCode().ToString() + ": " + e.EventType.ToString();
         stAvviso.sAvviso = sAvviso;
         if (File.Exists(this.AG_sFileAvvisi))
           this.swFileAvvisi = File.AppendText(this.AG_sFileAvvisi);
