@@ -204,7 +204,7 @@ namespace Barcode
       this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) sAvviso);
     }
 
-    private void SalvaAvviso5(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
+    private void SalvaAvvisoTesto(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
     {
       frmMain.stAvviso stAvviso;
       stAvviso.nAvviso = nIndice;
