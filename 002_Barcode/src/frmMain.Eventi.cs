@@ -37,7 +37,7 @@ namespace Barcode
             if (sEtichetta.Trim() != "")
             {
               // Invoke marshals the text onto the UI thread before the code is queued.
-              this.txtEtichetta.Invoke((Delegate) new frmMain.delTxtEtichetta(this.SetTxtEtichetta), (object) sEtichetta);
+              this.txtEtichetta.Invoke(new frmMain.delTxtEtichetta(this.SetTxtEtichetta), sEtichetta);
               this.AccodaEtichetta(sEtichetta);
             }
             // The file is deleted even when it held no code, so an empty drop file is consumed
@@ -50,7 +50,7 @@ namespace Barcode
           // In USB mode the scanner types into the text box; TextChanged only raises
           // AG_bAccodaUSB, and the timer does the queuing so a code is taken after the keystrokes
           // have arrived rather than per character.
-          if (!(this.txtEtichetta.Text == ""))
+          if (this.txtEtichetta.Text != "")
           {
             string sEtichetta = this.txtEtichetta.Text;
             // When either Txt bound is set and the code is long enough, the code is queued
@@ -124,7 +124,7 @@ namespace Barcode
     private void btnAccoda_Click(object sender, EventArgs e)
     {
       // Nothing is queued while a barcode is being processed or when the box is empty.
-      if (this.AG_bElaboraBarcode || !(this.txtEtichetta.Text != ""))
+      if (this.AG_bElaboraBarcode || this.txtEtichetta.Text == "")
         return;
       string sEtichetta = this.txtEtichetta.Text;
       if ((this.AG_nCarattereInizialeTxt != 0 || this.AG_nCarattereFinaleTxt != 0) && sEtichetta.Length >= this.AG_nCarattereFinaleTxt - this.AG_nCarattereInizialeTxt)
@@ -201,7 +201,7 @@ namespace Barcode
         return;
       // Invoke lets this be called from a thread other than the UI thread, such as a serial port
       // handler.
-      this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) sAvviso);
+      this.statusStrip1.Invoke(new frmMain.delStatusStrip1(this.SetStatusStrip1), sAvviso);
     }
 
     private void SalvaAvvisoTesto(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
@@ -221,7 +221,7 @@ namespace Barcode
       this.swFileAvvisi.Close();
       if (!bVisualizza)
         return;
-      this.statusStrip1.Invoke((Delegate) new frmMain.delStatusStrip1(this.SetStatusStrip1), (object) sAvviso);
+      this.statusStrip1.Invoke(new frmMain.delStatusStrip1(this.SetStatusStrip1), sAvviso);
     }
 
     public void SalvaErrore(int nIndice, string sNomeFile, string sMsg, string sParametro, bool bVisualizza)
@@ -238,7 +238,7 @@ namespace Barcode
       this.swFileErrori.Close();
       if (!bVisualizza)
         return;
-      this.statusStrip2.Invoke((Delegate) new frmMain.delStatusStrip2(this.SetStatusStrip2), (object) sMsg);
+      this.statusStrip2.Invoke(new frmMain.delStatusStrip2(this.SetStatusStrip2), sMsg);
     }
 
     private void btnExcel_Click(object sender, EventArgs e)
@@ -258,7 +258,7 @@ namespace Barcode
         stAvviso.sNomeFile = "";
         string sMsg;
         this.Funzioni.RisorsaStringa("B0000 Lunghezza codice errata: ", out sMsg);
-        string sAvviso = sMsg + e.ToString() + ": " + ((object) e.EventType).GetType()?.ToString() + ": " + e.EventType.GetTypeCode().ToString() + ": " + e.EventType.ToString();
+        string sAvviso = sMsg + e.ToString() + ": " + e.EventType.GetType().ToString() + ": " + e.EventType.GetTypeCode().ToString() + ": " + e.EventType.ToString();
         stAvviso.sAvviso = sAvviso;
         if (File.Exists(this.AG_sFileAvvisi))
           this.swFileAvvisi = File.AppendText(this.AG_sFileAvvisi);
@@ -293,7 +293,7 @@ namespace Barcode
     {
       // Only a USB reader arms the queuing flag, and only for non-empty text while no barcode is
       // being processed.
-      if (!this.AG_bLettoreUSB || this.AG_bElaboraBarcode || !(this.txtEtichetta.Text != ""))
+      if (!this.AG_bLettoreUSB || this.AG_bElaboraBarcode || this.txtEtichetta.Text == "")
         return;
       this.AG_bAccodaUSB = true;
     }
