@@ -13,168 +13,168 @@ namespace Barcode
 				// The output file name is AG_sDirProduct + separator + AG_sNomeProgrammaStandard +
 				// "_" + AG_nProgressivo + ".rsl", so the same progressive number overwrites an
 				// earlier file of that number.
-				string text = AG_sDirProduct;
+				string sDir = AG_sDirProduct;
 				// The separator is added before concatenating, so the directory setting may be
 				// given with or without a trailing separator.
-				Funzioni.AggiungeSep(ref text);
-				using (StreamWriter streamWriter = new StreamWriter(text + AG_sNomeProgrammaStandard + "_" + AG_nProgressivo + ".rsl"))
+				Funzioni.AggiungeSep(ref sDir);
+				using (StreamWriter streamWriter = new StreamWriter(sDir + AG_sNomeProgrammaStandard + "_" + AG_nProgressivo + ".rsl"))
 				{
-					string value = "[GENERALI]";
-					streamWriter.WriteLine(value);
-					value = "DESCRIZIONE=" + sDescrizione;
-					streamWriter.WriteLine(value);
+					string sRiga = "[GENERALI]";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "DESCRIZIONE=" + sDescrizione;
+					streamWriter.WriteLine(sRiga);
 					// The size fields are concatenated as text and are never parsed, so callers
 					// must pass them already formatted; "SEL=10" is glued straight onto sAltezza.
-					value = "PEZZO SP=  " + sLunghezza + "   SEL=10" + sAltezza + " COL=L SPE=" + sSpessore;
-					streamWriter.WriteLine(value);
-					value = "[BASE 0]";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPR0  13  3Y2";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPR8  13  3Y7";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPL0  13  3Y12";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPL8  13  3Y17";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUR0  13  3U22";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUR8  13  3U27";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUV0  13  3U32";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUV8  13  3U37";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUL0  13  3U42";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUL8  10  3U47";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPR0  13  3Y2";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPR8  13  3Y7";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPL0  13  3Y12";
-					streamWriter.WriteLine(value);
-					value = "PCT=LPL8  13  3Y17";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUR0  13  3U22";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUR8  13  3U27";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUV0  13  3U32";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUV8  13  3U37";
-					streamWriter.WriteLine(value);
-					value = "PCT=SUL8  13  3U254";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3AL0";
-					streamWriter.WriteLine(value);
+					sRiga = "PEZZO SP=  " + sLunghezza + "   SEL=10" + sAltezza + " COL=L SPE=" + sSpessore;
+					streamWriter.WriteLine(sRiga);
+					sRiga = "[BASE 0]";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPR0  13  3Y2";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPR8  13  3Y7";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPL0  13  3Y12";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPL8  13  3Y17";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUR0  13  3U22";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUR8  13  3U27";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUV0  13  3U32";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUV8  13  3U37";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUL0  13  3U42";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUL8  10  3U47";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPR0  13  3Y2";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPR8  13  3Y7";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPL0  13  3Y12";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=LPL8  13  3Y17";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUR0  13  3U22";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUR8  13  3U27";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUV0  13  3U32";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUV8  13  3U37";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=SUL8  13  3U254";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3AL0";
+					streamWriter.WriteLine(sRiga);
 					// The drilling, hinge and light codes are inserted between fixed prefix and
 					// suffix characters with no padding or check, so their length decides the
 					// shape of each line.
-					value = "PCT=ORZ0  13  3M2" + sForatura + "301";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3_2" + sCerniere + "101";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3E2" + sLuci1 + "O1";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3L2" + sLuci2 + "O1";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3M7 2O0";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3_7 1O0";
-					streamWriter.WriteLine(value);
-					value = "PCT=ORZ0  13  3E7 1O1";
-					streamWriter.WriteLine(value);
-					value = "[PR6]";
-					streamWriter.WriteLine(value);
-					value = "FX=0";
-					streamWriter.WriteLine(value);
-					value = "FY=0";
-					streamWriter.WriteLine(value);
-					value = "FZ=0";
-					streamWriter.WriteLine(value);
-					value = "STP=4";
-					streamWriter.WriteLine(value);
-					value = "EXPA=YL";
-					streamWriter.WriteLine(value);
-					string text2 = "";
-					string text3 = "";
-					string text4 = "";
-					string text5 = "";
-					string text6 = "";
-					string text7 = "";
+					sRiga = "PCT=ORZ0  13  3M2" + sForatura + "301";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3_2" + sCerniere + "101";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3E2" + sLuci1 + "O1";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3L2" + sLuci2 + "O1";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3M7 2O0";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3_7 1O0";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "PCT=ORZ0  13  3E7 1O1";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "[PR6]";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "FX=0";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "FY=0";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "FZ=0";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "STP=4";
+					streamWriter.WriteLine(sRiga);
+					sRiga = "EXPA=YL";
+					streamWriter.WriteLine(sRiga);
+					string sDescrizione1 = "";
+					string sDescrizione2 = "";
+					string sDescrizione3 = "";
+					string sDescrizione4 = "";
+					string sDescrizione5 = "";
+					string sDescrizione6 = "";
 					// This loop always writes six face sections, LA1 to LA6, whether or not a face
 					// has any machining.
 					for (int i = 1; i <= 6; i++)
 					{
-						value = "LA" + System.Convert.ToString(i) + "=0\u0080";
-						streamWriter.WriteLine(value);
+						sRiga = "LA" + System.Convert.ToString(i) + "=0\u0080";
+						streamWriter.WriteLine(sRiga);
 						switch (i)
 						{
 						case 1:
 						case 2:
-							// text2 to text7 are only ever empty here, so each face description is
+							// sDescrizione1 to sDescrizione6 are only ever empty here, so each face description is
 							// written as a bare "DESCRIZIONE=".
-							value = "DESCRIZIONE=";
+							sRiga = "DESCRIZIONE=";
 							if (i == 1)
 							{
-								value += text2;
+								sRiga += sDescrizione1;
 							}
 							if (i == 2)
 							{
-								value += text3;
+								sRiga += sDescrizione2;
 							}
-							streamWriter.WriteLine(value);
+							streamWriter.WriteLine(sRiga);
 							// Faces 1-2 take the dimensions as length, height, thickness; faces 3
 							// and 5 swap height and thickness; faces 4 and 6 put height first and
 							// length last. Reordering these changes which face each machining
 							// lands on.
-							value = "X=" + sLunghezza + " Y=" + sAltezza + " Z=" + sSpessore;
-							streamWriter.WriteLine(value);
+							sRiga = "X=" + sLunghezza + " Y=" + sAltezza + " Z=" + sSpessore;
+							streamWriter.WriteLine(sRiga);
 							break;
 						case 3:
 						case 5:
-							value = "DESCRIZIONE=";
+							sRiga = "DESCRIZIONE=";
 							if (i == 3)
 							{
-								value += text4;
+								sRiga += sDescrizione3;
 							}
 							if (i == 5)
 							{
-								value += text6;
+								sRiga += sDescrizione5;
 							}
-							streamWriter.WriteLine(value);
-							value = "X=" + sLunghezza + " Y=" + sSpessore + " Z=" + sAltezza;
-							streamWriter.WriteLine(value);
+							streamWriter.WriteLine(sRiga);
+							sRiga = "X=" + sLunghezza + " Y=" + sSpessore + " Z=" + sAltezza;
+							streamWriter.WriteLine(sRiga);
 							break;
 						case 4:
 						case 6:
-							value = "DESCRIZIONE=";
+							sRiga = "DESCRIZIONE=";
 							if (i == 4)
 							{
-								value += text5;
+								sRiga += sDescrizione4;
 							}
 							if (i == 6)
 							{
-								value += text7;
+								sRiga += sDescrizione6;
 							}
-							streamWriter.WriteLine(value);
-							value = "X=" + sAltezza + " Y=" + sSpessore + " Z=" + sLunghezza;
-							streamWriter.WriteLine(value);
+							streamWriter.WriteLine(sRiga);
+							sRiga = "X=" + sAltezza + " Y=" + sSpessore + " Z=" + sLunghezza;
+							streamWriter.WriteLine(sRiga);
 							break;
 						}
 						// Only face 1 gets drilling, and only when sForatura is non-empty; a null
 						// sForatura is not equal to "" and would still write the lines.
 						if (i == 1 && sForatura != "")
 						{
-							value = "AR1=L3";
-							streamWriter.WriteLine(value);
-							value = "PFM=3L" + sForatura + "21";
-							streamWriter.WriteLine(value);
+							sRiga = "AR1=L3";
+							streamWriter.WriteLine(sRiga);
+							sRiga = "PFM=3L" + sForatura + "21";
+							streamWriter.WriteLine(sRiga);
 						}
-						value = "PP03=99697 111  1";
-						streamWriter.WriteLine(value);
+						sRiga = "PP03=99697 111  1";
+						streamWriter.WriteLine(sRiga);
 					}
 				}
 			}
@@ -210,38 +210,38 @@ namespace Barcode
 		{
 			try
 			{
-				bool result = false;
+				bool bTrovato = false;
 				frmMain.stPezzoLista stPezzoLista = default(frmMain.stPezzoLista);
 				stPezzoLista.Resetta();
-				int num = 0;
-				while (num < this.AG_aPezziLista.Count)
+				int nIndice = 0;
+				while (nIndice < this.AG_aPezziLista.Count)
 				{
 					// Each entry is copied into a working struct first, so the list entry only
 					// changes through the indexed copy below.
-					this.CopiaPezzoLista(-1, ref stPezzoLista, (frmMain.stPezzoLista)this.AG_aPezziLista[num]);
+					this.CopiaPezzoLista(-1, ref stPezzoLista, (frmMain.stPezzoLista)this.AG_aPezziLista[nIndice]);
 					if (stPezzoLista.sEtichetta == sEtichetta)
 					{
 						if (bAccodato)
 						{
 							stPezzoLista.bAccodato = true;
 							frmMain.stPezzoLista stPezzoLista2 = default(frmMain.stPezzoLista);
-							// Copying with index num writes the queued flag back into the list,
+							// Copying with index nIndice writes the queued flag back into the list,
 							// apart from stPezzoLista1.
-							this.CopiaPezzoLista(num, ref stPezzoLista2, stPezzoLista);
+							this.CopiaPezzoLista(nIndice, ref stPezzoLista2, stPezzoLista);
 						}
 						this.CopiaPezzoLista(-1, ref stPezzoLista1, stPezzoLista);
 						// Invoke is used because the grid may be updated from a thread other than
 						// the UI thread.
 						this.grdLista.Invoke(new frmMain.delGrdListaCurCell(this.SetGrdListaCurCell), new object[]
 						{
-							num
+							nIndice
 						});
-						result = true;
+						bTrovato = true;
 						break;
 					}
-					num++;
+					nIndice++;
 				}
-				if (!result)
+				if (!bTrovato)
 				{
 					// A missing label is logged and shown only when bErrore is set; otherwise it
 					// just returns false.
