@@ -147,13 +147,13 @@ namespace Barcode
 
 				}
 			}
-			catch( Exception generatedExceptionName)
+			catch( Exception exc)
 			{
 
 				stErrore stErr;	
 				stErr.nErrore= 1 ;  
 				stErr.sNomeFile="" ;
-				stErr.sErrore= generatedExceptionName.Message;
+				stErr.sErrore= exc.Message;
 
 				// AppendText keeps earlier entries, and CreateText is used only when the file does
 				// not exist yet. Each entry is one line: time-file-code-message-stack.
@@ -165,10 +165,10 @@ namespace Barcode
 				{
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				} 	 						
-				swFileErrori.WriteLine(DateTime.Now.ToString() + "-" + stErr.sNomeFile + "-" +  stErr.nErrore.ToString() + "-" +  stErr.sErrore + "-" +  generatedExceptionName.StackTrace.ToString() );
+				swFileErrori.WriteLine(DateTime.Now.ToString() + "-" + stErr.sNomeFile + "-" +  stErr.nErrore.ToString() + "-" +  stErr.sErrore + "-" +  exc.StackTrace.ToString() );
 				swFileErrori.Close();
 
-				VisualizzaErrore( generatedExceptionName.Message);
+				VisualizzaErrore( exc.Message);
 				return; 
 			}	
 
@@ -199,13 +199,13 @@ namespace Barcode
 				ScriveXml();
 
 			}
-			catch( Exception generatedExceptionName)
+			catch( Exception exc)
 			{
 
 				stErrore stErr;	
 				stErr.nErrore= 1 ;  
 				stErr.sNomeFile="" ;
-				stErr.sErrore= generatedExceptionName.Message;
+				stErr.sErrore= exc.Message;
 
 				if(File.Exists(AG_sFileErrori))
 				{
@@ -215,10 +215,10 @@ namespace Barcode
 				{
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				} 	 						
-				swFileErrori.WriteLine(DateTime.Now.ToString() + "-" + stErr.sNomeFile + "-" +  stErr.nErrore.ToString() + "-" +  stErr.sErrore + "-" +  generatedExceptionName.StackTrace.ToString() );
+				swFileErrori.WriteLine(DateTime.Now.ToString() + "-" + stErr.sNomeFile + "-" +  stErr.nErrore.ToString() + "-" +  stErr.sErrore + "-" +  exc.StackTrace.ToString() );
 				swFileErrori.Close();
 
-				VisualizzaErrore( generatedExceptionName.Message);
+				VisualizzaErrore( exc.Message);
 
 			} 
 		}
@@ -377,14 +377,14 @@ namespace Barcode
 				Cursor.Current=Cursors.Default;
 
 			}
-			catch( Exception generatedExceptionName)
+			catch( Exception exc)
 			{
 				Cursor.Current=Cursors.Default;
 				
 				stErrore stErr;	
 				stErr.nErrore= 1 ;  
 				stErr.sNomeFile="" ;
-				stErr.sErrore= generatedExceptionName.Message;
+				stErr.sErrore= exc.Message;
 
 				if(File.Exists(AG_sFileErrori))
 				{
@@ -394,10 +394,10 @@ namespace Barcode
 				{
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				} 	 						
-				swFileErrori.WriteLine(DateTime.Now.ToString() + "-" + stErr.sNomeFile + "-" +  stErr.nErrore.ToString() + "-" +  stErr.sErrore + "-" +  generatedExceptionName.StackTrace.ToString() );
+				swFileErrori.WriteLine(DateTime.Now.ToString() + "-" + stErr.sNomeFile + "-" +  stErr.nErrore.ToString() + "-" +  stErr.sErrore + "-" +  exc.StackTrace.ToString() );
 				swFileErrori.Close();
 
-				VisualizzaErrore( generatedExceptionName.Message);
+				VisualizzaErrore( exc.Message);
 				return;
 			}	
 		}
