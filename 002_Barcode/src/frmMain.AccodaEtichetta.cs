@@ -425,21 +425,21 @@ namespace Barcode
 						}
 						else if (AG_aColonneListerWscCnc2000[1] == "")
 						{
-							string s1 = "";
+							string sVariabili = "";
 							int iCiclo;
 							// GetUpperBound is inclusive, so every variable is appended.
 							for (iCiclo=0;iCiclo<=Campo.sVariabile.GetUpperBound(0);iCiclo++)
 							{
-								s1 = s1 + Funzioni.RisorsaStringa(4544) + Campo.sVariabile[iCiclo]+"?";
+								sVariabili = sVariabili + Funzioni.RisorsaStringa(4544) + Campo.sVariabile[iCiclo]+"?";
 							}
 
 							if (AG_sDirProgrammi != "")
 							{
-								sAccoda = Funzioni.RisorsaStringa(4558) + sSubDir + Campo.sProgramma + sEstensioneFile + Funzioni.RisorsaStringa(4572) + Campo.sCommento + Funzioni.RisorsaStringa(4588) + Campo.sRipetizioni + Funzioni.RisorsaStringa(4604) + Campo.sMirror + Funzioni.RisorsaStringa(4620) + Campo.sLunghezza +Funzioni.RisorsaStringa(4636) +Campo.sAltezza + Funzioni.RisorsaStringa(4652) + Campo.sSpessore + "?"+s1;
+								sAccoda = Funzioni.RisorsaStringa(4558) + sSubDir + Campo.sProgramma + sEstensioneFile + Funzioni.RisorsaStringa(4572) + Campo.sCommento + Funzioni.RisorsaStringa(4588) + Campo.sRipetizioni + Funzioni.RisorsaStringa(4604) + Campo.sMirror + Funzioni.RisorsaStringa(4620) + Campo.sLunghezza +Funzioni.RisorsaStringa(4636) +Campo.sAltezza + Funzioni.RisorsaStringa(4652) + Campo.sSpessore + "?"+sVariabili;
 							}
 							else
 							{
-								sAccoda = Funzioni.RisorsaStringa(4558) + Campo.sProgramma + sEstensioneFile + Funzioni.RisorsaStringa(4572) + Campo.sCommento + Funzioni.RisorsaStringa(4588) + Campo.sRipetizioni + Funzioni.RisorsaStringa(4604) + Campo.sMirror + Funzioni.RisorsaStringa(4620) + Campo.sLunghezza +Funzioni.RisorsaStringa(4636) +Campo.sAltezza + Funzioni.RisorsaStringa(4652) + Campo.sSpessore + "?"+s1;
+								sAccoda = Funzioni.RisorsaStringa(4558) + Campo.sProgramma + sEstensioneFile + Funzioni.RisorsaStringa(4572) + Campo.sCommento + Funzioni.RisorsaStringa(4588) + Campo.sRipetizioni + Funzioni.RisorsaStringa(4604) + Campo.sMirror + Funzioni.RisorsaStringa(4620) + Campo.sLunghezza +Funzioni.RisorsaStringa(4636) +Campo.sAltezza + Funzioni.RisorsaStringa(4652) + Campo.sSpessore + "?"+sVariabili;
 							}
 						}
 						else
@@ -626,23 +626,23 @@ namespace Barcode
 						}
 						else if (AG_aColonneListerWscCnc2000[1] == "")
 						{
-							string s1 = "";
+							string sVariabili = "";
 							int iCiclo;
 							int j = 3;
 							for (iCiclo = 0;iCiclo<=Campo.sVariabile.GetUpperBound(0);iCiclo++)
 							{
 								// Variables are numbered from 3. For example, three variables a, b
 								// and c give " 0,3,a? 0,4,b? 0,5,c?".
-								s1 = s1 + " 0," + j.ToString() + "," +Campo.sVariabile[iCiclo]+"?";
+								sVariabili = sVariabili + " 0," + j.ToString() + "," +Campo.sVariabile[iCiclo]+"?";
 								j++;
 							}
 							if (AG_sDirProgrammi!="")
 							{
-								sAccoda = sSubDir + Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4724) + Campo.sLunghezza + "?"+ Campo.sAltezza +"?"+ Campo.sSpessore +Funzioni.RisorsaStringa(4762)+s1;
+								sAccoda = sSubDir + Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4724) + Campo.sLunghezza + "?"+ Campo.sAltezza +"?"+ Campo.sSpessore +Funzioni.RisorsaStringa(4762)+sVariabili;
 							}
 							else
 							{
-								sAccoda = Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4724) + Campo.sLunghezza + "?"+ Campo.sAltezza +"?"+ Campo.sSpessore +Funzioni.RisorsaStringa(4762)+s1;
+								sAccoda = Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4724) + Campo.sLunghezza + "?"+ Campo.sAltezza +"?"+ Campo.sSpessore +Funzioni.RisorsaStringa(4762)+sVariabili;
 							}
 						}
 						else
@@ -818,19 +818,19 @@ namespace Barcode
 						}
 						else if (AG_aColonneListerWscCnc2000[1] == "")
 						{
-							string s1 = "";
+							string sVariabili = "";
 							int iCiclo;
 							for (iCiclo = 0;iCiclo<=Campo.sVariabile.GetUpperBound(0);iCiclo++)
 							{
-								s1 = s1 + Campo.sVariabile[iCiclo]+"?";
+								sVariabili = sVariabili + Campo.sVariabile[iCiclo]+"?";
 							}
 							if (AG_sDirProgrammi!="")
 							{
-								sAccoda = sSubDir + Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sLunghezza +"?"+ Campo.sAltezza+ "?"+ Campo.sSpessore+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4874)+s1;
+								sAccoda = sSubDir + Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sLunghezza +"?"+ Campo.sAltezza+ "?"+ Campo.sSpessore+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4874)+sVariabili;
 							}
 							else
 							{
-								sAccoda = Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sLunghezza +"?"+ Campo.sAltezza+ "?"+ Campo.sSpessore+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4874)+s1;
+								sAccoda = Campo.sProgramma+sEstensioneFile +"?"+ Campo.sCommento+ "?"+ Campo.sLunghezza +"?"+ Campo.sAltezza+ "?"+ Campo.sSpessore+ "?"+ Campo.sMirror +Funzioni.RisorsaStringa(4874)+sVariabili;
 							}
 						}
 						else
