@@ -23,17 +23,17 @@ namespace Barcode
 				string value = "";
 				string text2 = "";
 				string a = "";
-				int num = 0;
+				int nIndice = 0;
 				// Walks the nineteen triples of AG_aCampiEtichetta: index 0 to 56, with only
 				// multiples of 3 starting a triple. In each triple, the first entry and the third
 				// are passed through to CalcolaCampoEtichetta, and the middle entry is the tag
 				// that picks the target field. Changing the count here means changing the switch
 				// below as well.
-				while (num < 57)
+				while (nIndice < 57)
 				{
-					if (num % 3 == 0)
+					if (nIndice % 3 == 0)
 					{
-						switch (num)
+						switch (nIndice)
 						{
 						case 0:
 							text = this.AG_aCampiEtichetta[0];
@@ -677,7 +677,7 @@ namespace Barcode
 					}
 					// The counter advances on every step, so the two entries inside each triple
 					// are skipped without doing any work.
-					num++;
+					nIndice++;
 				}
 			}
 			catch (Exception ex)
