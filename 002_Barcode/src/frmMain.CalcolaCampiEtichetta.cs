@@ -118,7 +118,7 @@ namespace Barcode
 						case 48:
 							text = this.AG_aCampiEtichetta[48];
 							value = this.AG_aCampiEtichetta[49];
-							text2 = this.AG_aCampiEtichetta[frmMain.AG_cMaxVariabili];
+							text2 = this.AG_aCampiEtichetta[50];
 							break;
 						case 51:
 							text = this.AG_aCampiEtichetta[51];
