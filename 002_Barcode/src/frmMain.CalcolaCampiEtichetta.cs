@@ -7,10 +7,6 @@ namespace Barcode
 {
 	public partial class frmMain : Form
 	{
-		/// <summary>
-		/// Keeps this method as its own frame, so the stack trace written to the error file names
-		/// it.
-		/// </summary>
 		private void CalcolaCampiEtichetta(string sEtichetta, ref frmMain.stPezzoLista stPezzoLista)
 		{
 			// Any failure while reading a field ends processing of all remaining triples. The
