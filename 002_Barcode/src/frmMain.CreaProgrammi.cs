@@ -315,7 +315,7 @@ namespace Barcode
 				int i;
 				// Items are removed from last to first so the indices still to be removed do not
 				// shift.
-				for (i = this.statusStrip1.Items.Count - 1; i >= 0; i += -1)
+				for (i = this.statusStrip1.Items.Count - 1; i >= 0; i--)
 				{
 					this.statusStrip1.Items.RemoveAt(i);
 				}
@@ -323,7 +323,7 @@ namespace Barcode
 			if (this.statusStrip2.Items.Count > 0)
 			{
 				int i;
-				for (i = this.statusStrip2.Items.Count - 1; i >= 0; i += -1)
+				for (i = this.statusStrip2.Items.Count - 1; i >= 0; i--)
 				{
 					this.statusStrip2.Items.RemoveAt(i);
 				}
