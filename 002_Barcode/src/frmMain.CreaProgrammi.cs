@@ -211,25 +211,25 @@ namespace Barcode
 			try
 			{
 				bool bTrovato = false;
-				frmMain.stPezzoLista stPezzoLista = default(frmMain.stPezzoLista);
-				stPezzoLista.Resetta();
+				frmMain.stPezzoLista stPezzoCorrente = default(frmMain.stPezzoLista);
+				stPezzoCorrente.Resetta();
 				int nIndice = 0;
 				while (nIndice < this.AG_aPezziLista.Count)
 				{
 					// Each entry is copied into a working struct first, so the list entry only
 					// changes through the indexed copy below.
-					this.CopiaPezzoLista(-1, ref stPezzoLista, (frmMain.stPezzoLista)this.AG_aPezziLista[nIndice]);
-					if (stPezzoLista.sEtichetta == sEtichetta)
+					this.CopiaPezzoLista(-1, ref stPezzoCorrente, (frmMain.stPezzoLista)this.AG_aPezziLista[nIndice]);
+					if (stPezzoCorrente.sEtichetta == sEtichetta)
 					{
 						if (bAccodato)
 						{
-							stPezzoLista.bAccodato = true;
+							stPezzoCorrente.bAccodato = true;
 							frmMain.stPezzoLista stPezzoLista2 = default(frmMain.stPezzoLista);
 							// Copying with index nIndice writes the queued flag back into the list,
 							// apart from stPezzoLista1.
-							this.CopiaPezzoLista(nIndice, ref stPezzoLista2, stPezzoLista);
+							this.CopiaPezzoLista(nIndice, ref stPezzoLista2, stPezzoCorrente);
 						}
-						this.CopiaPezzoLista(-1, ref stPezzoLista1, stPezzoLista);
+						this.CopiaPezzoLista(-1, ref stPezzoLista1, stPezzoCorrente);
 						// Invoke is used because the grid may be updated from a thread other than
 						// the UI thread.
 						this.grdLista.Invoke(new frmMain.delGrdListaCurCell(this.SetGrdListaCurCell), new object[]
