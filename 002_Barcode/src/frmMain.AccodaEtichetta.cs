@@ -503,10 +503,10 @@ namespace Barcode
 										{
 											stDispositivo Disp;
 											Disp = (stDispositivo)AG_aDispositivi[iAng];
-											int nDyspos = Convert.ToInt32(Disp.sIndice);
+											int nDispositivo = Convert.ToInt32(Disp.sIndice);
 											if (Disp.sDescrizione.ToUpper()==Funzioni.RisorsaStringa(4694))
 											{
-												AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDyspos,1);
+												AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDispositivo,1);
 												break;
 											}
 										}
@@ -577,10 +577,10 @@ namespace Barcode
 									{
 										stDispositivo Disp;
 										Disp = (stDispositivo)AG_aDispositivi[iAng];
-										int nDyspos = Convert.ToInt32(Disp.sIndice);
+										int nDispositivo = Convert.ToInt32(Disp.sIndice);
 										if (Disp.sDescrizione.ToUpper()==Funzioni.RisorsaStringa(4694))
 										{
-											AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDyspos,1);
+											AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDispositivo,1);
 											break;
 										}
 									}
@@ -766,7 +766,7 @@ namespace Barcode
 									{
 										stDispositivo Disp;
 										Disp = (stDispositivo)AG_aDispositivi[iAng];
-										int nDyspos = Convert.ToInt32(Disp.sIndice);
+										int nDispositivo = Convert.ToInt32(Disp.sIndice);
 										if (Disp.sDescrizione.ToUpper()==Funzioni.RisorsaStringa(4694))
 										{
 											if (AG_nCliente == 4)
@@ -774,11 +774,11 @@ namespace Barcode
 												// For client 4, the device receives the part height.
 												// A height that cannot be parsed throws and ends in
 												// the catch block.
-												AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivoDouble(nDyspos,Convert.ToDouble(Campo.sAltezza));
+												AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivoDouble(nDispositivo,Convert.ToDouble(Campo.sAltezza));
 											}
 											else
 											{
-												AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDyspos,1);
+												AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDispositivo,1);
 											}
 											break;
 										}
@@ -888,10 +888,10 @@ namespace Barcode
 									{
 										stDispositivo Disp;
 										Disp = (stDispositivo)AG_aDispositivi[iAng];
-										int nDyspos = Convert.ToInt32(Disp.sIndice);
+										int nDispositivo = Convert.ToInt32(Disp.sIndice);
 										if (Disp.sDescrizione.ToUpper()==Funzioni.RisorsaStringa(4694))
 										{
-											AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDyspos,1);
+											AG_bOkAlbatrosDisp = AG_Albatros.SettaDispositivo(nDispositivo,1);
 											break;
 										}
 									}
