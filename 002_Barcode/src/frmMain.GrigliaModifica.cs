@@ -32,9 +32,9 @@ namespace Barcode
                 if(e.Value != null) { sValue = e.Value.ToString(); }                
                 // The column name, not its position, picks the field. Reordering columns is
                 // harmless, but renaming one makes its edits silently ignored.
-                string sValueName = grdLista.Columns[ e.ColumnIndex ].Name;
+                string sNomeColonna = grdLista.Columns[ e.ColumnIndex ].Name;
                 
-                switch (sValueName)
+                switch (sNomeColonna)
 				{
 					// Etichetta, Programma, the variables and DataAccodamento are stored as typed. The
 					// other text fields are trimmed.
