@@ -8,11 +8,11 @@ namespace Raldenia.Traduzioni
     internal static class Stringhe
     {
         internal const string DatiSpessori = "DatiSpessori.txt";
-        internal const string PunteggiatriLista = ";";
-        internal const string PunteggiatriListaRitorno = "\r";
+        internal const string SeparatoreCampi = ";";
+        internal const string RitornoCarrello = "\r";
         internal const string Nessuno = "";
-        internal const string Listaprogressivi_0000000028 = "Caratteri letti dalla seriale: ";
-        internal const string Listaprogressivi_0000000032 = "Lettura in corso, caratteri scartati: ";
+        internal const string CaratteriLettiSeriale = "Caratteri letti dalla seriale: ";
+        internal const string CaratteriScartatiSeriale = "Lettura in corso, caratteri scartati: ";
 
         internal static string Risorsa(string sRisorsa)
         {

@@ -33,7 +33,7 @@ namespace Barcode
 						sLettoTrim = sLetto.Trim();
 						// Lines without the list separator are skipped, as are rows with fewer
 						// than four fields.
-						if (sLettoTrim.IndexOf(Stringhe.PunteggiatriLista) >= 0)
+						if (sLettoTrim.IndexOf(Stringhe.SeparatoreCampi) >= 0)
 						{
 							sLettoSplit = sLettoTrim.Split(';');
 							if (sLettoSplit.Length >= 4)
@@ -45,7 +45,7 @@ namespace Barcode
 									// sSpessore is assigned before the sizes are parsed. If a size
 									// field is not an integer, the piece keeps the new thickness,
 									// and possibly a new length, when the catch returns false.
-									stPezzoLista1.sSpessore = sLettoSplit[1].Replace(Stringhe.PunteggiatriListaRitorno, Stringhe.Nessuno);
+									stPezzoLista1.sSpessore = sLettoSplit[1].Replace(Stringhe.RitornoCarrello, Stringhe.Nessuno);
 
 									// Allowances are added to the current sizes, not substituted:
 									// sLunghezza "1000" with a field of "5" becomes "1005". A
@@ -83,7 +83,7 @@ namespace Barcode
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				}
 
-				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + exp.StackTrace.ToString());
+				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.SeparatoreCampi + stErrore1.sNomeFile + Stringhe.SeparatoreCampi + stErrore1.nErrore.ToString() + Stringhe.SeparatoreCampi + stErrore1.sErrore + Stringhe.SeparatoreCampi + exp.StackTrace.ToString());
 				swFileErrori.Close();
 
 				VisualizzaErrore(exp.Message);
@@ -172,7 +172,7 @@ namespace Barcode
 
 					string sAppoggio;
 
-					Funzioni.RisorsaStringa(Stringhe.Listaprogressivi_0000000032, out sAppoggio);
+					Funzioni.RisorsaStringa(Stringhe.CaratteriScartatiSeriale, out sAppoggio);
 					sAppoggio = sAppoggio + sReadString.Length.ToString();
 
 					stAvviso2.sAvviso = sAppoggio;
@@ -186,7 +186,7 @@ namespace Barcode
 						swFileAvvisi = File.CreateText(AG_sFileAvvisi);
 					}
 
-					swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stAvviso2.sNomeFile + Stringhe.PunteggiatriLista + stAvviso2.nAvviso.ToString() + Stringhe.PunteggiatriLista + stAvviso2.sAvviso);
+					swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.SeparatoreCampi + stAvviso2.sNomeFile + Stringhe.SeparatoreCampi + stAvviso2.nAvviso.ToString() + Stringhe.SeparatoreCampi + stAvviso2.sAvviso);
 					swFileAvvisi.Close();
 
 					VisualizzaAvviso(sAppoggio);
@@ -202,7 +202,7 @@ namespace Barcode
 
 				string sAppoggio2;
 			
-				Funzioni.RisorsaStringa(Stringhe.Listaprogressivi_0000000028, out sAppoggio2);
+				Funzioni.RisorsaStringa(Stringhe.CaratteriLettiSeriale, out sAppoggio2);
 
 				// sReadString is still empty at this point, so this first notice always records a
 				// length of 0. The second notice, written after the read, holds the real data.
@@ -222,7 +222,7 @@ namespace Barcode
 					swFileAvvisi = File.CreateText(AG_sFileAvvisi);
 				}
           
-				swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stAvviso1.sNomeFile + Stringhe.PunteggiatriLista + stAvviso1.nAvviso.ToString() + Stringhe.PunteggiatriLista + stAvviso1.sAvviso);
+				swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.SeparatoreCampi + stAvviso1.sNomeFile + Stringhe.SeparatoreCampi + stAvviso1.nAvviso.ToString() + Stringhe.SeparatoreCampi + stAvviso1.sAvviso);
 				swFileAvvisi.Close();
 
 				SerialPort spLettura = (SerialPort)sender;
@@ -268,7 +268,7 @@ namespace Barcode
            
 				stAvviso1.nAvviso = 2;
            
-				Funzioni.RisorsaStringa(Stringhe.Listaprogressivi_0000000028, out sAppoggio2);
+				Funzioni.RisorsaStringa(Stringhe.CaratteriLettiSeriale, out sAppoggio2);
 
 				sAppoggio2 = sAppoggio2 + sReadString.Length.ToString();
 				sAppoggio2 = sAppoggio2 + System.Environment.NewLine;
@@ -287,7 +287,7 @@ namespace Barcode
 					swFileAvvisi = File.CreateText(AG_sFileAvvisi);
 				}
           
-				swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stAvviso1.sNomeFile + Stringhe.PunteggiatriLista + stAvviso1.nAvviso.ToString() + Stringhe.PunteggiatriLista + stAvviso1.sAvviso);
+				swFileAvvisi.WriteLine(DateTime.Now.ToString() + Stringhe.SeparatoreCampi + stAvviso1.sNomeFile + Stringhe.SeparatoreCampi + stAvviso1.nAvviso.ToString() + Stringhe.SeparatoreCampi + stAvviso1.sAvviso);
 				swFileAvvisi.Close();
 
 				// If text character bounds are configured and the reading is long enough, the raw
@@ -353,7 +353,7 @@ namespace Barcode
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				}
 
-				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + exp.StackTrace.ToString());
+				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.SeparatoreCampi + stErrore1.sNomeFile + Stringhe.SeparatoreCampi + stErrore1.nErrore.ToString() + Stringhe.SeparatoreCampi + stErrore1.sErrore + Stringhe.SeparatoreCampi + exp.StackTrace.ToString());
 				swFileErrori.Close();
 
 				VisualizzaErrore(exp.Message);
@@ -789,7 +789,7 @@ namespace Barcode
 					swFileErrori = File.CreateText(AG_sFileErrori);
 				}
 
-				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.PunteggiatriLista + stErrore1.sNomeFile + Stringhe.PunteggiatriLista + stErrore1.nErrore.ToString() + Stringhe.PunteggiatriLista + stErrore1.sErrore + Stringhe.PunteggiatriLista + exp.StackTrace.ToString());
+				swFileErrori.WriteLine(DateTime.Now.ToString() + Stringhe.SeparatoreCampi + stErrore1.sNomeFile + Stringhe.SeparatoreCampi + stErrore1.nErrore.ToString() + Stringhe.SeparatoreCampi + stErrore1.sErrore + Stringhe.SeparatoreCampi + exp.StackTrace.ToString());
 				swFileErrori.Close();
 
 				VisualizzaErrore(exp.Message);

@@ -7,7 +7,7 @@ namespace Barcode
 {
 	public partial class frmMain : Form
 	{
-		#region Stringhe AS400
+		#region Strutture
 
 		/// <summary>
 		/// Value type: assigning or passing it copies the fields, so a Resetta call on a copy
@@ -289,7 +289,7 @@ namespace Barcode
 
 		#endregion
 
-		#region ListAscii
+		#region Avvisi ed errori
 
 		/// <summary>
 		/// Notice tied to a file, with a progressive number alongside its code.
