@@ -1,9 +1,6 @@
 using System;
-using System.Windows.Forms;
 using System.Threading;
-using System.Resources;
 using System.IO;
-using OLEAlbatros;
 
 #pragma warning disable CS0168
 

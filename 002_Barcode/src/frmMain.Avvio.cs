@@ -1,11 +1,5 @@
 using System;
-using System.ComponentModel;
 using System.Windows.Forms;
-using System.Data.OleDb;
-using System.Threading;
-using System.Resources;
-using OLEAlbatros;
-using System.Diagnostics;
 namespace Barcode
 {
 	public partial class frmMain : System.Windows.Forms.Form

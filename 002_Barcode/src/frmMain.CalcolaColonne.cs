@@ -4,12 +4,8 @@
 /**** Funzione: Lettore codici a barre per postazione taglio. ****/
 
 using System;
-using System.ComponentModel;
-using System.Data;
 using System.IO;
-using System.Diagnostics;
 using System.Text;
-using System.Windows.Forms;
 
 
 namespace Barcode

@@ -1,7 +1,5 @@
 using System;
-using System.Data;
 using System.Text;
-using System.ComponentModel;
 
 using System.Windows.Forms;
 using System.IO;

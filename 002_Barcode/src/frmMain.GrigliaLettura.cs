@@ -2,10 +2,6 @@ using System;
 using System.IO;
 using System.Windows.Forms;
 using System.Drawing;
-using OLEAlbatros;
-using System.Diagnostics;
-using System.Security;
-using System.Security.Cryptography;
 
 namespace Barcode
 {

@@ -1,10 +1,6 @@
 using System;
 using System.IO;
-using System.IO.Ports;
-using System.Runtime.Remoting;
-using System.Windows.Forms;
 using System.Xml;
-using OLEAlbatros;
 using TpaUBQ;
 
 namespace Barcode

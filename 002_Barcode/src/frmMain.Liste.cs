@@ -1,6 +1,4 @@
 using System;
-using System.Collections.Generic;
-using System.Collections;
 using System.Windows.Forms;
 using System.IO;
 using TpaUBQ;

@@ -1,11 +1,4 @@
 using System;
-using System.Media;
-using System.Drawing.Text;
-using OLEAlbatros;
-using Microsoft.Win32;
-using System.Security.Cryptography;
-using System.Linq;
-using System.Data.SqlClient;
 
 namespace Barcode
 {

@@ -1,11 +1,7 @@
 using System;
 using System.IO;
-using System.Threading;
 using System.Windows.Forms;
-using System.Diagnostics;
 using Raldenia.Traduzioni;
-
-using System.Net.NetworkInformation;
 using System.IO.Ports;
 
 

@@ -1,6 +1,3 @@
-using OLEAlbatros;
-using System.Data.SqlClient;
-using System.Net.NetworkInformation;
 using System.Windows.Forms;
 
 namespace Barcode

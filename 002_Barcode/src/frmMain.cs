@@ -1,10 +1,7 @@
-using Albatros = OLEAlbatros;
 using System;
 using System.Text;
 using System.IO;
-using System.Collections;
 using System.Globalization;
-using System.Drawing;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using System.Threading; //Sleep

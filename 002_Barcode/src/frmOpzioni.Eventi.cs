@@ -1,7 +1,6 @@
 namespace Barcode
 {
 	using System;
-	using System.ComponentModel;
 	using System.Windows.Forms;
 	using System.IO;
 	using System.Globalization;

@@ -1,6 +1,3 @@
-using System.Windows.Forms;
-using System.Drawing;
-
 namespace Barcode
 {
     public partial class frmOpzioni : System.Windows.Forms.Form
