@@ -14,10 +14,10 @@ namespace Barcode
 			{
 				// These start empty so that the compiler sees them as assigned. Every triple
 				// overwrites all three before any use.
-				string text = "";
-				string value = "";
-				string text2 = "";
-				string a = "";
+				string sCampo1 = "";
+				string sCampo2 = "";
+				string sCampo3 = "";
+				string sTag = "";
 				int nIndice = 0;
 				// Walks the nineteen triples of AG_aCampiEtichetta: index 0 to 56, with only
 				// multiples of 3 starting a triple. In each triple, the first entry and the third
@@ -31,132 +31,132 @@ namespace Barcode
 						switch (nIndice)
 						{
 						case 0:
-							text = this.AG_aCampiEtichetta[0];
-							value = this.AG_aCampiEtichetta[1];
-							text2 = this.AG_aCampiEtichetta[2];
+							sCampo1 = this.AG_aCampiEtichetta[0];
+							sCampo2 = this.AG_aCampiEtichetta[1];
+							sCampo3 = this.AG_aCampiEtichetta[2];
 							break;
 						case 3:
-							text = this.AG_aCampiEtichetta[3];
-							value = this.AG_aCampiEtichetta[4];
-							text2 = this.AG_aCampiEtichetta[5];
+							sCampo1 = this.AG_aCampiEtichetta[3];
+							sCampo2 = this.AG_aCampiEtichetta[4];
+							sCampo3 = this.AG_aCampiEtichetta[5];
 							break;
 						case 6:
-							text = this.AG_aCampiEtichetta[6];
-							value = this.AG_aCampiEtichetta[7];
-							text2 = this.AG_aCampiEtichetta[8];
+							sCampo1 = this.AG_aCampiEtichetta[6];
+							sCampo2 = this.AG_aCampiEtichetta[7];
+							sCampo3 = this.AG_aCampiEtichetta[8];
 							break;
 						case 9:
-							text = this.AG_aCampiEtichetta[9];
-							value = this.AG_aCampiEtichetta[10];
-							text2 = this.AG_aCampiEtichetta[11];
+							sCampo1 = this.AG_aCampiEtichetta[9];
+							sCampo2 = this.AG_aCampiEtichetta[10];
+							sCampo3 = this.AG_aCampiEtichetta[11];
 							break;
 						case 12:
-							text = this.AG_aCampiEtichetta[12];
-							value = this.AG_aCampiEtichetta[13];
-							text2 = this.AG_aCampiEtichetta[14];
+							sCampo1 = this.AG_aCampiEtichetta[12];
+							sCampo2 = this.AG_aCampiEtichetta[13];
+							sCampo3 = this.AG_aCampiEtichetta[14];
 							break;
 						case 15:
-							text = this.AG_aCampiEtichetta[15];
-							value = this.AG_aCampiEtichetta[16];
-							text2 = this.AG_aCampiEtichetta[17];
+							sCampo1 = this.AG_aCampiEtichetta[15];
+							sCampo2 = this.AG_aCampiEtichetta[16];
+							sCampo3 = this.AG_aCampiEtichetta[17];
 							break;
 						case 18:
-							text = this.AG_aCampiEtichetta[18];
-							value = this.AG_aCampiEtichetta[19];
-							text2 = this.AG_aCampiEtichetta[20];
+							sCampo1 = this.AG_aCampiEtichetta[18];
+							sCampo2 = this.AG_aCampiEtichetta[19];
+							sCampo3 = this.AG_aCampiEtichetta[20];
 							break;
 						case 21:
-							text = this.AG_aCampiEtichetta[21];
-							value = this.AG_aCampiEtichetta[22];
-							text2 = this.AG_aCampiEtichetta[23];
+							sCampo1 = this.AG_aCampiEtichetta[21];
+							sCampo2 = this.AG_aCampiEtichetta[22];
+							sCampo3 = this.AG_aCampiEtichetta[23];
 							break;
 						case 24:
-							text = this.AG_aCampiEtichetta[24];
-							value = this.AG_aCampiEtichetta[25];
-							text2 = this.AG_aCampiEtichetta[26];
+							sCampo1 = this.AG_aCampiEtichetta[24];
+							sCampo2 = this.AG_aCampiEtichetta[25];
+							sCampo3 = this.AG_aCampiEtichetta[26];
 							break;
 						case 27:
-							text = this.AG_aCampiEtichetta[27];
-							value = this.AG_aCampiEtichetta[28];
-							text2 = this.AG_aCampiEtichetta[29];
+							sCampo1 = this.AG_aCampiEtichetta[27];
+							sCampo2 = this.AG_aCampiEtichetta[28];
+							sCampo3 = this.AG_aCampiEtichetta[29];
 							break;
 						case 30:
-							text = this.AG_aCampiEtichetta[30];
-							value = this.AG_aCampiEtichetta[31];
-							text2 = this.AG_aCampiEtichetta[32];
+							sCampo1 = this.AG_aCampiEtichetta[30];
+							sCampo2 = this.AG_aCampiEtichetta[31];
+							sCampo3 = this.AG_aCampiEtichetta[32];
 							break;
 						case 33:
-							text = this.AG_aCampiEtichetta[33];
-							value = this.AG_aCampiEtichetta[34];
-							text2 = this.AG_aCampiEtichetta[35];
+							sCampo1 = this.AG_aCampiEtichetta[33];
+							sCampo2 = this.AG_aCampiEtichetta[34];
+							sCampo3 = this.AG_aCampiEtichetta[35];
 							break;
 						case 36:
-							text = this.AG_aCampiEtichetta[36];
-							value = this.AG_aCampiEtichetta[37];
-							text2 = this.AG_aCampiEtichetta[38];
+							sCampo1 = this.AG_aCampiEtichetta[36];
+							sCampo2 = this.AG_aCampiEtichetta[37];
+							sCampo3 = this.AG_aCampiEtichetta[38];
 							break;
 						case 39:
-							text = this.AG_aCampiEtichetta[39];
-							value = this.AG_aCampiEtichetta[40];
-							text2 = this.AG_aCampiEtichetta[41];
+							sCampo1 = this.AG_aCampiEtichetta[39];
+							sCampo2 = this.AG_aCampiEtichetta[40];
+							sCampo3 = this.AG_aCampiEtichetta[41];
 							break;
 						case 42:
-							text = this.AG_aCampiEtichetta[42];
-							value = this.AG_aCampiEtichetta[43];
-							text2 = this.AG_aCampiEtichetta[44];
+							sCampo1 = this.AG_aCampiEtichetta[42];
+							sCampo2 = this.AG_aCampiEtichetta[43];
+							sCampo3 = this.AG_aCampiEtichetta[44];
 							break;
 						case 45:
-							text = this.AG_aCampiEtichetta[45];
-							value = this.AG_aCampiEtichetta[46];
-							text2 = this.AG_aCampiEtichetta[47];
+							sCampo1 = this.AG_aCampiEtichetta[45];
+							sCampo2 = this.AG_aCampiEtichetta[46];
+							sCampo3 = this.AG_aCampiEtichetta[47];
 							break;
 						case 48:
-							text = this.AG_aCampiEtichetta[48];
-							value = this.AG_aCampiEtichetta[49];
-							text2 = this.AG_aCampiEtichetta[50];
+							sCampo1 = this.AG_aCampiEtichetta[48];
+							sCampo2 = this.AG_aCampiEtichetta[49];
+							sCampo3 = this.AG_aCampiEtichetta[50];
 							break;
 						case 51:
-							text = this.AG_aCampiEtichetta[51];
-							value = this.AG_aCampiEtichetta[52];
-							text2 = this.AG_aCampiEtichetta[53];
+							sCampo1 = this.AG_aCampiEtichetta[51];
+							sCampo2 = this.AG_aCampiEtichetta[52];
+							sCampo3 = this.AG_aCampiEtichetta[53];
 							break;
 						case 54:
-							text = this.AG_aCampiEtichetta[54];
-							value = this.AG_aCampiEtichetta[55];
-							text2 = this.AG_aCampiEtichetta[56];
+							sCampo1 = this.AG_aCampiEtichetta[54];
+							sCampo2 = this.AG_aCampiEtichetta[55];
+							sCampo3 = this.AG_aCampiEtichetta[56];
 							break;
 						}
 						// Tags are fetched from string resources on every triple, so they follow
 						// the resource text rather than the literal braces written here. A triple
 						// whose tag matches none of them changes nothing in the record.
-						Funzioni.RisorsaStringa("{Prog}", out a);
+						Funzioni.RisorsaStringa("{Prog}", out sTag);
 						// Each tag is checked independently, not as an else-chain. If two triples
 						// carry the same tag, the field is read twice, and the later triple is
 						// handled last.
-						if (value == a)
+						if (sCampo2 == sTag)
 						{
 							// stPezzoLista is passed by ref, so fields filled before any exception
 							// remain set in the caller's record even when the loop stops early.
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sProgramma);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sProgramma);
 						}
-						Funzioni.RisorsaStringa("{Com}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Com}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sCommento);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sCommento);
 						}
-						Funzioni.RisorsaStringa("{Ripetizioni}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Ripetizioni}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sRipetizioni);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sRipetizioni);
 						}
-						Funzioni.RisorsaStringa("{Area}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Area}", out sTag);
+						if (sCampo2 == sTag)
 						{
 							// A recognised area code is replaced by its machine area and also sets
 							// sMirror, alternating between "LWIN" and "NO". An unknown code stays
 							// exactly as read from the label, and sMirror is then left untouched.
 							// The lookup is case-sensitive, so "a1" is not mapped.
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sArea);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sArea);
 							// Copied to a local so that the switch tests the value read from the
 							// label before the cases overwrite sArea.
 							string sArea = stPezzoLista.sArea;
@@ -311,363 +311,363 @@ namespace Barcode
 						// Triples are handled in array order, so a {Mir} triple placed after the
 						// {Area} triple overrides the mirror set by the area table. A {Mir} triple
 						// placed before it is overwritten whenever the area code is recognised.
-						Funzioni.RisorsaStringa("{Mir}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Mir}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sMirror);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sMirror);
 						}
-						Funzioni.RisorsaStringa("{Lun}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Lun}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sLunghezza);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sLunghezza);
 						}
-						Funzioni.RisorsaStringa("{Alz}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Alz}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sAltezza);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sAltezza);
 						}
-						Funzioni.RisorsaStringa("{Spe}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{Spe}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sSpessore);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sSpessore);
 						}
-						Funzioni.RisorsaStringa("{CA}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{CA}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sCarico);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sCarico);
 						}
-						Funzioni.RisorsaStringa("{SC}", out a);
-						if (value == a)
+						Funzioni.RisorsaStringa("{SC}", out sTag);
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sScarico);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sScarico);
 						}
 						// Extra-value tags are the {Var0} resource string plus a suffix. B gives
 						// slot 0, J gives 1, K gives 2, and C through H give 3 to 8. HA through HZ
 						// give 9 to 34, and Ha through Ho give 35 to 49. For example, suffix "HC"
 						// fills sVariabile[11].
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "B";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "B";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[0]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[0]);
 						}
 						// For customer 4 only, the fields tagged with suffixes J and K are read
 						// through the ASCII variant. All other extra values use the normal reader
 						// for every customer.
 						if (this.AG_nCliente != 4)
 						{
-							Funzioni.RisorsaStringa("{Var0}", out a);
-							a += "J";
-							if (value == a)
+							Funzioni.RisorsaStringa("{Var0}", out sTag);
+							sTag += "J";
+							if (sCampo2 == sTag)
 							{
-								this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[1]);
+								this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[1]);
 							}
-							Funzioni.RisorsaStringa("{Var0}", out a);
-							a += "K";
-							if (value == a)
+							Funzioni.RisorsaStringa("{Var0}", out sTag);
+							sTag += "K";
+							if (sCampo2 == sTag)
 							{
-								this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[2]);
+								this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[2]);
 							}
 						}
 						else
 						{
-							Funzioni.RisorsaStringa("{Var0}", out a);
-							a += "J";
-							if (value == a)
+							Funzioni.RisorsaStringa("{Var0}", out sTag);
+							sTag += "J";
+							if (sCampo2 == sTag)
 							{
-								this.CalcolaCampoEtichettaAscii(sEtichetta, text, text2, ref stPezzoLista.sVariabile[1]);
+								this.CalcolaCampoEtichettaAscii(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[1]);
 							}
-							Funzioni.RisorsaStringa("{Var0}", out a);
-							a += "K";
-							if (value == a)
+							Funzioni.RisorsaStringa("{Var0}", out sTag);
+							sTag += "K";
+							if (sCampo2 == sTag)
 							{
-								this.CalcolaCampoEtichettaAscii(sEtichetta, text, text2, ref stPezzoLista.sVariabile[2]);
+								this.CalcolaCampoEtichettaAscii(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[2]);
 							}
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "C";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "C";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[3]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[3]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "D";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "D";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[4]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[4]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "E";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "E";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[5]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[5]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "F";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "F";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[6]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[6]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "G";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "G";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[7]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[7]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "H";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "H";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[8]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[8]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HA";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HA";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[9]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[9]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HB";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HB";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[10]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[10]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HC";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HC";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[11]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[11]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HD";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HD";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[12]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[12]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HE";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HE";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[13]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[13]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HF";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HF";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[14]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[14]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HG";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HG";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[15]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[15]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HH";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HH";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[16]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[16]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HI";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HI";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[17]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[17]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HJ";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HJ";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[18]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[18]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HK";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HK";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[19]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[19]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HL";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HL";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[20]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[20]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HM";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HM";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[21]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[21]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HN";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HN";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[22]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[22]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HO";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HO";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[23]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[23]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HP";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HP";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[24]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[24]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HQ";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HQ";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[25]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[25]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HR";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HR";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[26]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[26]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HS";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HS";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[27]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[27]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HT";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HT";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[28]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[28]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HU";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HU";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[29]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[29]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HV";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HV";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[30]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[30]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HW";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HW";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[31]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[31]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HX";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HX";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[32]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[32]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HY";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HY";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[33]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[33]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "HZ";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "HZ";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[34]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[34]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
 						// Lower-case suffixes are distinct tags because the == comparison is
 						// ordinal and case-sensitive, so "Ha" (slot 35) never matches "HA" (slot
 						// 9).
-						a += "Ha";
-						if (value == a)
+						sTag += "Ha";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[35]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[35]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hb";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hb";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[36]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[36]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hc";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hc";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[37]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[37]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hd";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hd";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[38]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[38]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "He";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "He";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[39]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[39]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hf";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hf";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[40]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[40]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hg";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hg";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[41]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[41]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hh";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hh";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[42]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[42]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hi";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hi";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[43]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[43]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hj";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hj";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[44]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[44]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hk";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hk";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[45]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[45]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hl";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hl";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[46]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[46]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hm";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hm";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[47]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[47]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Hn";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Hn";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[48]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[48]);
 						}
-						Funzioni.RisorsaStringa("{Var0}", out a);
-						a += "Ho";
-						if (value == a)
+						Funzioni.RisorsaStringa("{Var0}", out sTag);
+						sTag += "Ho";
+						if (sCampo2 == sTag)
 						{
-							this.CalcolaCampoEtichetta(sEtichetta, text, text2, ref stPezzoLista.sVariabile[49]);
+							this.CalcolaCampoEtichetta(sEtichetta, sCampo1, sCampo3, ref stPezzoLista.sVariabile[49]);
 						}
 					}
 					// The counter advances on every step, so the two entries inside each triple
