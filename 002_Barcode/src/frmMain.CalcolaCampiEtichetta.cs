@@ -695,18 +695,7 @@ namespace Barcode
 				}
 				// One tab-separated line: time, file name, error code, message and stack trace.
 				// Anything reading this file relies on that column order.
-				this.swFileErrori.WriteLine(string.Concat(new string[]
-				{
-					DateTime.Now.ToString(),
-					"\t",
-					stErrore.sNomeFile,
-					"\t",
-					stErrore.nErrore.ToString(),
-					"\t",
-					stErrore.sErrore,
-					"\t",
-					ex.StackTrace.ToString()
-				}));
+				this.swFileErrori.WriteLine(DateTime.Now.ToString() + "\t" + stErrore.sNomeFile + "\t" + stErrore.nErrore.ToString() + "\t" + stErrore.sErrore + "\t" + ex.StackTrace.ToString());
 				// Closed right away so the file is not held open between errors and the next write
 				// can reopen it.
 				this.swFileErrori.Close();

@@ -249,10 +249,10 @@ namespace Barcode
 						frmMain.stAvviso stAvviso = default(frmMain.stAvviso);
 						stAvviso.nAvviso = 1;
 						stAvviso.sNomeFile = "";
-						string text;
-						this.Funzioni.RisorsaStringa("30726", out text);
-						text += sEtichetta;
-						stAvviso.sAvviso = text;
+						string sAvviso;
+						this.Funzioni.RisorsaStringa("30726", out sAvviso);
+						sAvviso += sEtichetta;
+						stAvviso.sAvviso = sAvviso;
 						if (System.IO.File.Exists(this.AG_sFileAvvisi))
 						{
 							this.swFileAvvisi = System.IO.File.AppendText(this.AG_sFileAvvisi);
